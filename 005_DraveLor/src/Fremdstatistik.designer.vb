@@ -1,0 +1,125 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Fremdstatistik
+    Inherits DraveLor_Template.Statistic_template
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.pb_symbol = New System.Windows.Forms.PictureBox()
+        Me.SplitContainer1.Panel2.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        CType(Me.m_DataView, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.m_PanelBottom.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.pb_symbol, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'SplitContainer1
+        '
+        Me.SplitContainer1.Size = New System.Drawing.Size(903, 550)
+        Me.SplitContainer1.SplitterDistance = 435
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(13, 34)
+        '
+        'm_select_Fahrzeug
+        '
+        Me.m_select_Fahrzeug.Location = New System.Drawing.Point(555, 50)
+        '
+        'm_select_Abladestelle
+        '
+        Me.m_select_Abladestelle.Location = New System.Drawing.Point(373, 50)
+        '
+        'm_select_Produkt
+        '
+        Me.m_select_Produkt.Location = New System.Drawing.Point(194, 50)
+        '
+        'm_select_Kunde
+        '
+        Me.m_select_Kunde.Location = New System.Drawing.Point(16, 50)
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(552, 34)
+        '
+        'Label5
+        '
+        Me.Label5.Location = New System.Drawing.Point(370, 34)
+        '
+        'Label4
+        '
+        Me.Label4.Location = New System.Drawing.Point(191, 34)
+        '
+        'm_btnClose
+        '
+        Me.m_btnClose.Location = New System.Drawing.Point(854, 17)
+        '
+        'm_DataView
+        '
+        Me.m_DataView.RowFilter = "Datum >= '2014-1-10' AND Datum <= '2014-1-10'"
+        '
+        'm_PanelBottom
+        '
+        Me.m_PanelBottom.Size = New System.Drawing.Size(904, 62)
+        '
+        'Panel1
+        '
+        Me.Panel1.Controls.Add(Me.pb_symbol)
+        Me.Panel1.Size = New System.Drawing.Size(904, 60)
+        Me.Panel1.Controls.SetChildIndex(Me.TLabel2, 0)
+        Me.Panel1.Controls.SetChildIndex(Me.pb_symbol, 0)
+        '
+        'TLabel2
+        '
+        Me.TLabel2.Size = New System.Drawing.Size(904, 60)
+        Me.TLabel2.Text = "Statistik Fremdwiegung"
+        '
+        'pb_symbol
+        '
+        Me.pb_symbol.BackColor = System.Drawing.Color.Transparent
+        Me.pb_symbol.Image = My.Resources.piechart
+        Me.pb_symbol.Location = New System.Drawing.Point(14, 7)
+        Me.pb_symbol.Name = "pb_symbol"
+        Me.pb_symbol.Size = New System.Drawing.Size(40, 39)
+        Me.pb_symbol.SizeMode = System.Windows.Forms.PictureBoxSizeMode.StretchImage
+        Me.pb_symbol.TabIndex = 19
+        Me.pb_symbol.TabStop = False
+        '
+        'Fremdstatistik
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Name = "Fremdstatistik"
+        Me.Size = New System.Drawing.Size(904, 669)
+        Me.SplitContainer1.Panel2.ResumeLayout(False)
+        Me.SplitContainer1.Panel2.PerformLayout()
+        Me.SplitContainer1.ResumeLayout(False)
+        CType(Me.m_DataView, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.m_PanelBottom.ResumeLayout(False)
+        Me.m_PanelBottom.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        CType(Me.pb_symbol, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Public WithEvents pb_symbol As System.Windows.Forms.PictureBox
+
+End Class

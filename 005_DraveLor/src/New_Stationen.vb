@@ -1,0 +1,42 @@
+Imports Winscale_Connect
+
+''' <summary>
+''' Adds one workstation; the caller supplies the project and the DataSet whose first table receives
+''' it.
+''' </summary>
+Public Class New_Stationen
+    Inherits NewInputDataTemplate
+
+    Private m_project As Project
+    Private m_DS As DataSet
+
+    Public Sub New(ByVal iproject As Project, ByVal iDS As DataSet)
+
+        MyBase.New()
+
+        InitializeComponent()
+        m_project = iproject
+        m_DS = iDS
+    End Sub
+
+    Private Sub New_Stationen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        ' Proposes highest stored Nummer plus one, e.g. 12 gives 13; the field stays editable.
+        mf_Nummer.Text = CStr(m_project.Database.GetHighestID("T_Stationen", "Nummer") + 1)
+    End Sub
+
+    Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
+        'add row in DB
+        Me.m_DS.Tables(0).Rows.Add()
+        Me.m_DS.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
+        Me.m_DS.Tables(0).Rows(0).Item("Bezeichnung") = mf_Bezeichnung.Text
+        Me.m_DS.Tables(0).Rows(0).Item("Nummer") = mf_Nummer.Text
+
+        'write data
+        m_project.Database.writeData(m_DS, "T_Stationen")
+
+        Close()
+
+
+    End Sub
+
+End Class

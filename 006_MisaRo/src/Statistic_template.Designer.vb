@@ -1,0 +1,366 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class Statistic_template
+    Inherits MisaRo.Background
+
+    'Das Formular überschreibt den Löschvorgang, um die Komponentenliste zu bereinigen.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        Try
+            If disposing AndAlso components IsNot Nothing Then
+                components.Dispose()
+            End If
+        Finally
+            MyBase.Dispose(disposing)
+        End Try
+    End Sub
+
+    'Wird vom Windows Form-Designer benötigt.
+    Private components As System.ComponentModel.IContainer
+
+    'Hinweis: Die folgende Prozedur ist für den Windows Form-Designer erforderlich.
+    'Das Bearbeiten ist mit dem Windows Form-Designer möglich.  
+    'Das Bearbeiten mit dem Code-Editor ist nicht möglich.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Statistic_template))
+        Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
+        Me.ToolTip1 = New System.Windows.Forms.ToolTip(Me.components)
+        Me.m_btnClose = New System.Windows.Forms.Button()
+        Me.m_FilterStr = New System.Windows.Forms.Label()
+        Me.m_btnResetFilter = New System.Windows.Forms.Button()
+        Me.m_btnOpenFilterDialog = New System.Windows.Forms.Button()
+        Me.m_btnCallPrintOptions = New System.Windows.Forms.Button()
+        Me.btn_nachbearbeitung = New System.Windows.Forms.Button()
+        Me.m_refresh = New System.Windows.Forms.Button()
+        Me.SplitContainer1 = New System.Windows.Forms.SplitContainer()
+        Me.m_FilterButtonPanel = New System.Windows.Forms.Panel()
+        Me.m_quickfilterDelete = New System.Windows.Forms.Button()
+        Me.m_searchPic = New System.Windows.Forms.PictureBox()
+        Me.m_DataGrid = New System.Windows.Forms.DataGridView()
+        Me.m_FilterBoxForSystem = New System.Windows.Forms.Label()
+        Me.TLabel1 = New Drasania_CustomControls.TLabel()
+        Me.TLabel3 = New Drasania_CustomControls.TLabel()
+        Me.m_datum_von = New System.Windows.Forms.DateTimePicker()
+        Me.m_datum_bis = New System.Windows.Forms.DateTimePicker()
+        Me.m_printresult = New System.Windows.Forms.TextBox()
+        Me.m_PanelBottom.SuspendLayout()
+        Me.Panel1.SuspendLayout()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SplitContainer1.Panel1.SuspendLayout()
+        Me.SplitContainer1.SuspendLayout()
+        Me.m_FilterButtonPanel.SuspendLayout()
+        CType(Me.m_searchPic, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.m_DataGrid, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'm_PanelBottom
+        '
+        Me.m_PanelBottom.Controls.Add(Me.m_refresh)
+        Me.m_PanelBottom.Controls.Add(Me.btn_nachbearbeitung)
+        Me.m_PanelBottom.Controls.Add(Me.m_printresult)
+        Me.m_PanelBottom.Controls.Add(Me.m_btnCallPrintOptions)
+        Me.m_PanelBottom.Controls.Add(Me.m_datum_bis)
+        Me.m_PanelBottom.Controls.Add(Me.m_datum_von)
+        Me.m_PanelBottom.Controls.Add(Me.TLabel3)
+        Me.m_PanelBottom.Controls.Add(Me.TLabel1)
+        Me.m_PanelBottom.Controls.Add(Me.m_btnClose)
+        Me.m_PanelBottom.Size = New System.Drawing.Size(883, 62)
+        '
+        'Panel1
+        '
+        Me.Panel1.Size = New System.Drawing.Size(883, 60)
+        '
+        'TLabel2
+        '
+        Me.TLabel2.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.TLabel2.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.TLabel2.Location = New System.Drawing.Point(0, 0)
+        Me.TLabel2.Size = New System.Drawing.Size(883, 60)
+        '
+        'ImageList1
+        '
+        Me.ImageList1.ImageStream = CType(resources.GetObject("ImageList1.ImageStream"), System.Windows.Forms.ImageListStreamer)
+        Me.ImageList1.TransparentColor = System.Drawing.Color.Magenta
+        Me.ImageList1.Images.SetKeyName(0, "AddNew.bmp")
+        Me.ImageList1.Images.SetKeyName(1, "btn_beenden.bmp")
+        Me.ImageList1.Images.SetKeyName(2, "Computer.bmp")
+        Me.ImageList1.Images.SetKeyName(3, "Copy.bmp")
+        Me.ImageList1.Images.SetKeyName(4, "Cut.bmp")
+        Me.ImageList1.Images.SetKeyName(5, "DBIco.bmp")
+        Me.ImageList1.Images.SetKeyName(6, "Delete.bmp")
+        Me.ImageList1.Images.SetKeyName(7, "Filter.bmp")
+        Me.ImageList1.Images.SetKeyName(8, "FilterAktiv.bmp")
+        Me.ImageList1.Images.SetKeyName(9, "InsertHyperlink.bmp")
+        Me.ImageList1.Images.SetKeyName(10, "InsertImage.bmp")
+        Me.ImageList1.Images.SetKeyName(11, "paste.bmp")
+        Me.ImageList1.Images.SetKeyName(12, "print.bmp")
+        Me.ImageList1.Images.SetKeyName(13, "RefreshIco.bmp")
+        Me.ImageList1.Images.SetKeyName(14, "Save.bmp")
+        Me.ImageList1.Images.SetKeyName(15, "search.bmp")
+        Me.ImageList1.Images.SetKeyName(16, "SettingsIco.bmp")
+        Me.ImageList1.Images.SetKeyName(17, "StatusEye.bmp")
+        '
+        'm_btnClose
+        '
+        Me.m_btnClose.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.m_btnClose.BackgroundImage = My.Resources.Resources._Exit
+        Me.m_btnClose.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.m_btnClose.ImageKey = "(none)"
+        Me.m_btnClose.Location = New System.Drawing.Point(831, 15)
+        Me.m_btnClose.Name = "m_btnClose"
+        Me.m_btnClose.Size = New System.Drawing.Size(45, 40)
+        Me.m_btnClose.TabIndex = 16
+        Me.ToolTip1.SetToolTip(Me.m_btnClose, "Ansicht schliessen")
+        Me.m_btnClose.UseVisualStyleBackColor = True
+        '
+        'm_FilterStr
+        '
+        Me.m_FilterStr.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.m_FilterStr.BackColor = System.Drawing.Color.DarkGray
+        Me.m_FilterStr.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.m_FilterStr.Location = New System.Drawing.Point(3, 2)
+        Me.m_FilterStr.Name = "m_FilterStr"
+        Me.m_FilterStr.Size = New System.Drawing.Size(837, 46)
+        Me.m_FilterStr.TabIndex = 3
+        Me.ToolTip1.SetToolTip(Me.m_FilterStr, "Aktiver Filter")
+        '
+        'm_btnResetFilter
+        '
+        Me.m_btnResetFilter.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.m_btnResetFilter.BackColor = System.Drawing.SystemColors.Control
+        Me.m_btnResetFilter.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Center
+        Me.m_btnResetFilter.ImageKey = "Filter.bmp"
+        Me.m_btnResetFilter.ImageList = Me.ImageList1
+        Me.m_btnResetFilter.Location = New System.Drawing.Point(842, 0)
+        Me.m_btnResetFilter.Name = "m_btnResetFilter"
+        Me.m_btnResetFilter.Size = New System.Drawing.Size(34, 26)
+        Me.m_btnResetFilter.TabIndex = 2
+        Me.ToolTip1.SetToolTip(Me.m_btnResetFilter, "Filter löschen")
+        Me.m_btnResetFilter.UseVisualStyleBackColor = False
+        '
+        'm_btnOpenFilterDialog
+        '
+        Me.m_btnOpenFilterDialog.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.m_btnOpenFilterDialog.Location = New System.Drawing.Point(842, 25)
+        Me.m_btnOpenFilterDialog.Name = "m_btnOpenFilterDialog"
+        Me.m_btnOpenFilterDialog.Size = New System.Drawing.Size(34, 23)
+        Me.m_btnOpenFilterDialog.TabIndex = 4
+        Me.m_btnOpenFilterDialog.Text = "..."
+        Me.ToolTip1.SetToolTip(Me.m_btnOpenFilterDialog, "Filterdialog aufrufen")
+        Me.m_btnOpenFilterDialog.UseVisualStyleBackColor = True
+        '
+        'm_btnCallPrintOptions
+        '
+        Me.m_btnCallPrintOptions.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.m_btnCallPrintOptions.BackgroundImage = My.Resources.Resources.Printer
+        Me.m_btnCallPrintOptions.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.m_btnCallPrintOptions.ImageKey = "(none)"
+        Me.m_btnCallPrintOptions.Location = New System.Drawing.Point(532, 10)
+        Me.m_btnCallPrintOptions.Name = "m_btnCallPrintOptions"
+        Me.m_btnCallPrintOptions.Size = New System.Drawing.Size(49, 35)
+        Me.m_btnCallPrintOptions.TabIndex = 15
+        Me.ToolTip1.SetToolTip(Me.m_btnCallPrintOptions, "Druckauftrag anstossen")
+        Me.m_btnCallPrintOptions.UseVisualStyleBackColor = True
+        '
+        'btn_nachbearbeitung
+        '
+        Me.btn_nachbearbeitung.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.btn_nachbearbeitung.BackgroundImage = My.Resources.Resources.Werkzeug
+        Me.btn_nachbearbeitung.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.btn_nachbearbeitung.ImageKey = "(none)"
+        Me.btn_nachbearbeitung.Location = New System.Drawing.Point(401, 10)
+        Me.btn_nachbearbeitung.Name = "btn_nachbearbeitung"
+        Me.btn_nachbearbeitung.Size = New System.Drawing.Size(49, 35)
+        Me.btn_nachbearbeitung.TabIndex = 14
+        Me.ToolTip1.SetToolTip(Me.btn_nachbearbeitung, "Nachbearbeitung")
+        Me.btn_nachbearbeitung.UseVisualStyleBackColor = True
+        '
+        'm_refresh
+        '
+        Me.m_refresh.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
+        Me.m_refresh.BackgroundImage = CType(resources.GetObject("m_refresh.BackgroundImage"), System.Drawing.Image)
+        Me.m_refresh.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.m_refresh.ImageKey = "(none)"
+        Me.m_refresh.Location = New System.Drawing.Point(319, 10)
+        Me.m_refresh.Name = "m_refresh"
+        Me.m_refresh.Size = New System.Drawing.Size(49, 35)
+        Me.m_refresh.TabIndex = 13
+        Me.ToolTip1.SetToolTip(Me.m_refresh, "Daten aktualisieren")
+        Me.m_refresh.UseVisualStyleBackColor = True
+        '
+        'SplitContainer1
+        '
+        Me.SplitContainer1.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.SplitContainer1.BorderStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        Me.SplitContainer1.Location = New System.Drawing.Point(0, 59)
+        Me.SplitContainer1.Name = "SplitContainer1"
+        Me.SplitContainer1.Orientation = System.Windows.Forms.Orientation.Horizontal
+        '
+        'SplitContainer1.Panel1
+        '
+        Me.SplitContainer1.Panel1.Controls.Add(Me.m_FilterButtonPanel)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.m_DataGrid)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.m_FilterBoxForSystem)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.m_FilterStr)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.m_btnResetFilter)
+        Me.SplitContainer1.Panel1.Controls.Add(Me.m_btnOpenFilterDialog)
+        '
+        'SplitContainer1.Panel2
+        '
+        Me.SplitContainer1.Panel2.AutoScroll = True
+        Me.SplitContainer1.Size = New System.Drawing.Size(882, 550)
+        Me.SplitContainer1.SplitterDistance = 453
+        Me.SplitContainer1.TabIndex = 12
+        '
+        'm_FilterButtonPanel
+        '
+        Me.m_FilterButtonPanel.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.m_FilterButtonPanel.AutoScroll = True
+        Me.m_FilterButtonPanel.BackColor = System.Drawing.Color.Silver
+        Me.m_FilterButtonPanel.Controls.Add(Me.m_quickfilterDelete)
+        Me.m_FilterButtonPanel.Controls.Add(Me.m_searchPic)
+        Me.m_FilterButtonPanel.Location = New System.Drawing.Point(3, 49)
+        Me.m_FilterButtonPanel.Name = "m_FilterButtonPanel"
+        Me.m_FilterButtonPanel.Size = New System.Drawing.Size(875, 29)
+        Me.m_FilterButtonPanel.TabIndex = 7
+        '
+        'm_quickfilterDelete
+        '
+        Me.m_quickfilterDelete.BackgroundImage = My.Resources.Resources.Abort
+        Me.m_quickfilterDelete.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.m_quickfilterDelete.Location = New System.Drawing.Point(20, -1)
+        Me.m_quickfilterDelete.Name = "m_quickfilterDelete"
+        Me.m_quickfilterDelete.Size = New System.Drawing.Size(21, 23)
+        Me.m_quickfilterDelete.TabIndex = 1
+        Me.m_quickfilterDelete.UseVisualStyleBackColor = True
+        '
+        'm_searchPic
+        '
+        Me.m_searchPic.BackgroundImage = My.Resources.Resources.png_search
+        Me.m_searchPic.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
+        Me.m_searchPic.Location = New System.Drawing.Point(1, 0)
+        Me.m_searchPic.Name = "m_searchPic"
+        Me.m_searchPic.Size = New System.Drawing.Size(21, 20)
+        Me.m_searchPic.TabIndex = 0
+        Me.m_searchPic.TabStop = False
+        '
+        'm_DataGrid
+        '
+        Me.m_DataGrid.AllowUserToAddRows = False
+        Me.m_DataGrid.AllowUserToDeleteRows = False
+        Me.m_DataGrid.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+            Or System.Windows.Forms.AnchorStyles.Left) _
+            Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
+        Me.m_DataGrid.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
+        Me.m_DataGrid.Location = New System.Drawing.Point(3, 80)
+        Me.m_DataGrid.Name = "m_DataGrid"
+        Me.m_DataGrid.ReadOnly = True
+        Me.m_DataGrid.SelectionMode = System.Windows.Forms.DataGridViewSelectionMode.FullRowSelect
+        Me.m_DataGrid.Size = New System.Drawing.Size(875, 366)
+        Me.m_DataGrid.TabIndex = 0
+        '
+        'm_FilterBoxForSystem
+        '
+        Me.m_FilterBoxForSystem.AutoSize = True
+        Me.m_FilterBoxForSystem.Location = New System.Drawing.Point(681, 25)
+        Me.m_FilterBoxForSystem.Name = "m_FilterBoxForSystem"
+        Me.m_FilterBoxForSystem.Size = New System.Drawing.Size(39, 13)
+        Me.m_FilterBoxForSystem.TabIndex = 5
+        Me.m_FilterBoxForSystem.Text = "Label1"
+        Me.m_FilterBoxForSystem.Visible = False
+        '
+        'TLabel1
+        '
+        Me.TLabel1.AutoSize = True
+        Me.TLabel1.ForeColor = System.Drawing.Color.White
+        Me.TLabel1.Location = New System.Drawing.Point(15, 9)
+        Me.TLabel1.Name = "TLabel1"
+        Me.TLabel1.Size = New System.Drawing.Size(62, 13)
+        Me.TLabel1.TabIndex = 3
+        Me.TLabel1.Text = "Datum von:"
+        Me.TLabel1.TextAlign = System.Drawing.ContentAlignment.BottomRight
+        '
+        'TLabel3
+        '
+        Me.TLabel3.AutoSize = True
+        Me.TLabel3.ForeColor = System.Drawing.Color.White
+        Me.TLabel3.Location = New System.Drawing.Point(162, 9)
+        Me.TLabel3.Name = "TLabel3"
+        Me.TLabel3.Size = New System.Drawing.Size(57, 13)
+        Me.TLabel3.TabIndex = 4
+        Me.TLabel3.Text = "Datum bis:"
+        '
+        'm_datum_von
+        '
+        Me.m_datum_von.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.m_datum_von.Location = New System.Drawing.Point(18, 25)
+        Me.m_datum_von.Name = "m_datum_von"
+        Me.m_datum_von.Size = New System.Drawing.Size(101, 20)
+        Me.m_datum_von.TabIndex = 11
+        '
+        'm_datum_bis
+        '
+        Me.m_datum_bis.Format = System.Windows.Forms.DateTimePickerFormat.Custom
+        Me.m_datum_bis.Location = New System.Drawing.Point(165, 25)
+        Me.m_datum_bis.Name = "m_datum_bis"
+        Me.m_datum_bis.Size = New System.Drawing.Size(101, 20)
+        Me.m_datum_bis.TabIndex = 12
+        '
+        'm_printresult
+        '
+        Me.m_printresult.Location = New System.Drawing.Point(587, 9)
+        Me.m_printresult.Name = "m_printresult"
+        Me.m_printresult.Size = New System.Drawing.Size(38, 20)
+        Me.m_printresult.TabIndex = 13
+        Me.m_printresult.Text = "4"
+        Me.m_printresult.Visible = False
+        '
+        'Statistic_template
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
+        Me.Controls.Add(Me.SplitContainer1)
+        Me.Name = "Statistic_template"
+        Me.Size = New System.Drawing.Size(883, 669)
+        Me.Controls.SetChildIndex(Me.SplitContainer1, 0)
+        Me.Controls.SetChildIndex(Me.m_PanelBottom, 0)
+        Me.Controls.SetChildIndex(Me.Panel1, 0)
+        Me.m_PanelBottom.ResumeLayout(False)
+        Me.m_PanelBottom.PerformLayout()
+        Me.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel1.ResumeLayout(False)
+        Me.SplitContainer1.Panel1.PerformLayout()
+        CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.SplitContainer1.ResumeLayout(False)
+        Me.m_FilterButtonPanel.ResumeLayout(False)
+        CType(Me.m_searchPic, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.m_DataGrid, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Protected WithEvents SplitContainer1 As System.Windows.Forms.SplitContainer
+    Friend WithEvents m_FilterBoxForSystem As System.Windows.Forms.Label
+    Friend WithEvents m_FilterStr As System.Windows.Forms.Label
+    Friend WithEvents m_btnResetFilter As System.Windows.Forms.Button
+    Friend WithEvents m_btnOpenFilterDialog As System.Windows.Forms.Button
+    Friend WithEvents TLabel3 As Drasania_CustomControls.TLabel
+    Friend WithEvents TLabel1 As Drasania_CustomControls.TLabel
+    Public WithEvents btn_nachbearbeitung As System.Windows.Forms.Button
+    Friend WithEvents m_FilterButtonPanel As System.Windows.Forms.Panel
+    Friend WithEvents m_quickfilterDelete As System.Windows.Forms.Button
+    Friend WithEvents m_searchPic As System.Windows.Forms.PictureBox
+    Public WithEvents m_btnClose As System.Windows.Forms.Button
+    Public WithEvents m_datum_von As System.Windows.Forms.DateTimePicker
+    Public WithEvents m_datum_bis As System.Windows.Forms.DateTimePicker
+    Public WithEvents m_printresult As System.Windows.Forms.TextBox
+    Public WithEvents m_btnCallPrintOptions As System.Windows.Forms.Button
+    Public WithEvents m_refresh As System.Windows.Forms.Button
+    Public WithEvents m_DataGrid As System.Windows.Forms.DataGridView
+End Class

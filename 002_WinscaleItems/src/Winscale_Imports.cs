@@ -278,6 +278,12 @@ namespace Winscale_Items
             Access = 0,
             SQL = 1 // Sprich MSSQL
         }
+
+        public enum ConnectionType
+        {
+            notConnected = 0,
+            isConnected = 1
+        }
     }
 
     public class printOptions

@@ -48,7 +48,10 @@ Public Class Connection
     Private m_Connectionstring As String = ""
     Public ReadOnly Property Connectionstring() As String
         Get
-            m_Connectionstring = String.Format("Provider={3};Data Source={0};Initial Catalog={1};Integrated Security={2}", DataSource, InitialCatalog, IntegratedSecurity, Provider)
+            ' Integrated Security (SSPI/True): login as the user of the operating system, no password.
+            Dim user As String = ""
+            If UCase(IntegratedSecurity) = "SSPI" Or UCase(IntegratedSecurity) = "TRUE" Then user = Environment.UserName
+            m_Connectionstring = String.Format("Server={0};Database={1};User ID={2}", DataSource, InitialCatalog, user)
             Return m_Connectionstring
         End Get
     End Property

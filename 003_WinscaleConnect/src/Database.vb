@@ -1,5 +1,5 @@
 Imports System.Text
-Imports System.Data.OleDb
+Imports MySqlConnector
 Imports Winscale_Utils
 Imports Winscale_Items
 
@@ -21,7 +21,7 @@ Public MustInherit Class DatabaseBase
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Overridable ReadOnly Property Connection() As System.Data.OleDb.OleDbConnection Implements IDatabase.Connection
+    Public Overridable ReadOnly Property Connection() As MySqlConnection Implements IDatabase.Connection
         Get
             Return Nothing
         End Get
@@ -33,7 +33,7 @@ Public MustInherit Class DatabaseBase
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Overridable ReadOnly Property DataAdapter() As System.Data.OleDb.OleDbDataAdapter Implements IDatabase.DataAdapter
+    Public Overridable ReadOnly Property DataAdapter() As MySqlDataAdapter Implements IDatabase.DataAdapter
         Get
             Return Nothing
         End Get
@@ -46,11 +46,11 @@ Public MustInherit Class DatabaseBase
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Overridable Property CommandBuilder() As System.Data.OleDb.OleDbCommandBuilder Implements IDatabase.CommandBuilder
+    Public Overridable Property CommandBuilder() As MySqlCommandBuilder Implements IDatabase.CommandBuilder
         Get
             Return Nothing
         End Get
-        Set(ByVal value As System.Data.OleDb.OleDbCommandBuilder)
+        Set(ByVal value As MySqlCommandBuilder)
 
         End Set
     End Property
@@ -93,7 +93,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>Dataset with table content</returns>
     ''' <remarks></remarks>
     Public Function getdata(ByVal tablename As String, ByVal FilterString As String) As DataSet Implements IDatabase.getdata
-        Dim OldCommand = New OleDbCommand()
+        Dim OldCommand = New MySqlCommand()
         Dim DSTemp = New DataSet()
         Dim Result As DataSet = Nothing
 
@@ -125,7 +125,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>Dataset with table content</returns>
     ''' <remarks></remarks>
     Public Function getdataFromField(ByVal tablename As String, ByVal Columnname As String) As DataSet Implements IDatabase.getdataFromField
-        Dim OldCommand = New OleDbCommand()
+        Dim OldCommand = New MySqlCommand()
         Dim DSTemp = New DataSet()
         Dim Result As DataSet = Nothing
 
@@ -147,15 +147,17 @@ Public MustInherit Class DatabaseBase
     ''' <param name="tablename"></param>
     ''' <remarks></remarks>
     Public Sub writeData(ByVal DS As DataSet, ByVal tablename As String) Implements IDatabase.writeData
+        ' GetDatasetBySQLString names its one table "0"; it is written back under the table name.
+        If DS.Tables(tablename) Is Nothing AndAlso DS.Tables.Contains("0") Then DS.Tables("0").TableName = tablename
         Dim Columnames As String = GetAllFieldsAsString(DS.Tables(tablename))
-        Dim OldCommand As New OleDbCommand
+        Dim OldCommand As New MySqlCommand
 
         OldCommand.Connection = Connection
         OldCommand.CommandText = String.Format("Select {0} from {1}", Columnames, tablename)
 
         DataAdapter.SelectCommand = OldCommand
 
-        CommandBuilder = New OleDbCommandBuilder(DataAdapter)
+        CommandBuilder = New MySqlCommandBuilder(DataAdapter)
         CommandBuilder.QuotePrefix = "["
         CommandBuilder.QuoteSuffix = "]"
         CommandBuilder.GetUpdateCommand()
@@ -287,7 +289,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>The number of affected rows.</returns>
     ''' <remarks></remarks>
     Public Function ExecuteNonQuery(ByVal SqlCommand As String) As Integer Implements IDatabase.ExecuteNonQuery
-        Using command As OleDbCommand = Connection.CreateCommand()
+        Using command As MySqlCommand = Connection.CreateCommand()
             command.CommandText = SqlCommand
             Return command.ExecuteNonQuery()
         End Using
@@ -301,7 +303,7 @@ Public MustInherit Class DatabaseBase
     ''' <remarks></remarks>
     Public Function ExecuteNonQueryVar(ByVal SqlCommand As String) As Object Implements IDatabase.ExecuteNonQueryVar
 
-        Using command As OleDbCommand = Connection.CreateCommand()
+        Using command As MySqlCommand = Connection.CreateCommand()
             command.CommandText = SqlCommand
             Return command.ExecuteNonQuery()
         End Using
@@ -314,7 +316,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>scalar integer value of the function.</returns>
     ''' <remarks></remarks>
     Public Function ExecuteScalar(ByVal SqlCommand As String) As Integer Implements IDatabase.ExecuteScalar
-        Using command As OleDbCommand = Connection.CreateCommand()
+        Using command As MySqlCommand = Connection.CreateCommand()
             command.CommandText = SqlCommand
             Return command.ExecuteScalar()
         End Using
@@ -327,7 +329,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>scalar object value of the function.</returns>
     ''' <remarks></remarks>
     Public Function ExecuteScalarDouble(ByVal SqlCommand As String) As Object Implements IDatabase.ExecuteScalarDouble
-        Using command As OleDbCommand = Connection.CreateCommand()
+        Using command As MySqlCommand = Connection.CreateCommand()
             command.CommandText = SqlCommand
             Return command.ExecuteScalar()
         End Using
@@ -340,7 +342,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>scalar String value of the function.</returns>
     ''' <remarks></remarks>
     Public Function ExecuteScalarString(ByVal sqlCommand As String) As String Implements IDatabase.ExecuteScalarString
-        Using command As OleDbCommand = Connection.CreateCommand()
+        Using command As MySqlCommand = Connection.CreateCommand()
             command.CommandText = sqlCommand
             Return command.ExecuteScalar()
         End Using
@@ -353,8 +355,8 @@ Public MustInherit Class DatabaseBase
     ''' <returns>IDataReader filled with result table</returns>
     ''' <remarks>do not forget to close the reader and set it to nothing ofter finishing the operation.</remarks>
     Public Function ExecuteReader(ByVal SQLCommand As String) As IDataReader Implements IDatabase.ExecuteReader
-        Dim myCommand As OleDbCommand
-        Dim myReader As OleDbDataReader = Nothing
+        Dim myCommand As MySqlCommand
+        Dim myReader As MySqlDataReader = Nothing
 
         ' create the Command
         myCommand = Connection.CreateCommand()
@@ -374,7 +376,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>List of entries from table column.</returns>
     ''' <remarks></remarks>
     Public Function GetListFromTableColumn(ByVal tablename As String, ByVal columnname As String) As List(Of String) Implements IDatabase.GetListFromTableColumn
-        Dim myReader As OleDbDataReader
+        Dim myReader As MySqlDataReader
         Dim List As New List(Of String)
         Dim Key As String
 
@@ -401,7 +403,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>Dictionary of Filter list of table</returns>
     ''' <remarks></remarks>
     Public Function GetFilterListDataFromTableColumn(ByVal tablename As String, ByVal columname As String) As Dictionary(Of String, String) Implements IDatabase.GetFilterListDataFromTableColumn
-        Dim myReader As OleDbDataReader
+        Dim myReader As MySqlDataReader
         Dim List As New Dictionary(Of String, String)
         Dim Key As String
 
@@ -431,7 +433,7 @@ Public MustInherit Class DatabaseBase
     ''' <remarks></remarks>
     Public Function GetNextFreeIdFromTable(ByVal tablename As String, ByVal IDColumnname As String) As Integer Implements IDatabase.GetNextFreeIdFromTable
         Dim Result As Integer
-        Result = ExecuteScalar(String.Format("SELECT TOP 1 {0} FROM {1} ORDER BY {0} DESC", IDColumnname, tablename))
+        Result = ExecuteScalar(String.Format("SELECT {0} FROM {1} ORDER BY {0} DESC LIMIT 1", IDColumnname, tablename))
         Result += 1
         Return Result
     End Function
@@ -443,7 +445,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>dataset of the execution of the sql string.</returns>
     ''' <remarks></remarks>
     Public Function GetDatasetBySQLString(ByVal SQLString As String) As DataSet Implements IDatabase.GetDatasetBySQLString
-        Dim OldCommand = New OleDbCommand()
+        Dim OldCommand = New MySqlCommand()
         Dim DSTemp = New DataSet()
         Dim Result As DataSet = Nothing
 
@@ -466,7 +468,7 @@ Public MustInherit Class DatabaseBase
     ''' <remarks></remarks>
     Public Function GetHighestID(ByVal Tabelname As String, ByVal Columname As String) As Integer Implements IDatabase.GetHighestID
         Dim Result As Integer = 0
-        Result = ExecuteScalar(String.Format("SELECT TOP 1 {0} FROM {1} ORDER BY {0} DESC", Columname, Tabelname))
+        Result = ExecuteScalar(String.Format("SELECT {0} FROM {1} ORDER BY {0} DESC LIMIT 1", Columname, Tabelname))
 
         Return Result
     End Function
@@ -480,7 +482,7 @@ Public MustInherit Class DatabaseBase
     ''' <remarks></remarks>
     Public Function GetHighestIDwithFilter(ByVal Tabelname As String, ByVal Columname As String, ByVal Filter As String) As Integer Implements IDatabase.GetHighestIDwithFilter
         Dim Result As Integer = 0
-        Result = ExecuteScalar(String.Format("SELECT TOP 1 {0} FROM {1} WHERE " + Filter + " ORDER BY {0} DESC ", Columname, Tabelname))
+        Result = ExecuteScalar(String.Format("SELECT {0} FROM {1} WHERE " + Filter + " ORDER BY {0} DESC LIMIT 1", Columname, Tabelname))
 
         Return Result
     End Function
@@ -630,7 +632,7 @@ Public MustInherit Class DatabaseBase
     ''' <returns>highest id in the table</returns>
     ''' <remarks>This will be used to build up the next free id for the table.</remarks>
     Public Function GetTopValueFromOneColumn_Integer(ByVal tablename As String, ByVal columnname As String) As Integer Implements IDatabase.GetTopValueFromOneColumn_Integer
-        Return ExecuteScalar(String.Format("SELECT TOP 1 {1} FROM {0}", tablename, columnname))
+        Return ExecuteScalar(String.Format("SELECT {1} FROM {0} LIMIT 1", tablename, columnname))
     End Function
 
 
@@ -649,9 +651,9 @@ Public Class DatabaseSql
     Inherits DatabaseBase
 
 #Region "Variables"
-    Private m_dbconnection As New OleDbConnection()
-    Private m_DataAdapter As New OleDbDataAdapter()
-    Private m_CommandBuilder As New OleDbCommandBuilder()
+    Private m_dbconnection As New MySqlConnection()
+    Private m_DataAdapter As New MySqlDataAdapter()
+    Private m_CommandBuilder As New MySqlCommandBuilder()
 
     Private m_DatabasePath As String
 
@@ -666,7 +668,7 @@ Public Class DatabaseSql
     ''' <value></value>
     ''' <returns></returns>
     ''' <remarks></remarks>
-    Public Overrides ReadOnly Property Connection() As System.Data.OleDb.OleDbConnection
+    Public Overrides ReadOnly Property Connection() As MySqlConnection
         Get
             Return m_dbconnection
         End Get
@@ -678,7 +680,7 @@ Public Class DatabaseSql
     ''' <value>The DataAdapter object for the database.</value>
     ''' <returns>The Data Adapter</returns>
     ''' <remarks></remarks>
-    Public Overrides ReadOnly Property DataAdapter() As System.Data.OleDb.OleDbDataAdapter
+    Public Overrides ReadOnly Property DataAdapter() As MySqlDataAdapter
         Get
             Return m_DataAdapter
         End Get
@@ -690,11 +692,11 @@ Public Class DatabaseSql
     ''' <value>Gets or sets the Command Builder.</value>
     ''' <returns>the command builder to build commands</returns>
     ''' <remarks></remarks>
-    Public Overrides Property CommandBuilder() As System.Data.OleDb.OleDbCommandBuilder
+    Public Overrides Property CommandBuilder() As MySqlCommandBuilder
         Get
             Return m_CommandBuilder
         End Get
-        Set(ByVal value As System.Data.OleDb.OleDbCommandBuilder)
+        Set(ByVal value As MySqlCommandBuilder)
             m_CommandBuilder = value
         End Set
     End Property

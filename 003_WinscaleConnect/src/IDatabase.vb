@@ -1,18 +1,18 @@
-Imports System.Data.OleDb
+Imports MySqlConnector
 Imports Winscale_Items
 
 ''' <summary>
-''' Contract for database access, bound to OleDb types through the connection, adapter and command
+''' Contract for database access, bound to MySqlConnector types through the connection, adapter and command
 ''' builder properties.
 ''' </summary>
 Public Interface IDatabase
 
-    ReadOnly Property Connection() As OleDbConnection
-    ReadOnly Property DataAdapter() As OleDbDataAdapter
+    ReadOnly Property Connection() As MySqlConnection
+    ReadOnly Property DataAdapter() As MySqlDataAdapter
     ''' <summary>
     ''' Unlike Connection and DataAdapter, this property can be replaced by the caller.
     ''' </summary>
-    Property CommandBuilder() As OleDbCommandBuilder
+    Property CommandBuilder() As MySqlCommandBuilder
 
     Function GetAllFieldsAsString(ByVal table As DataTable) As String
     Function getdata(ByVal tablename As String, ByVal FilterString As String) As DataSet

@@ -1,7 +1,6 @@
 Imports Winscale_Utils.Global_Winscale_Utils
 Imports Winscale_Utils.Message_Winscale_Utils
 Imports System.Data.OleDb
-Imports Interop.OPCSiemensDAAutomation
 Imports Winscale_Items
 
 

@@ -28,6 +28,8 @@ Public Class Project
     Private m_groupName As String
     Private m_SecMask As String
     Private m_loginName As String
+    Private m_saveGuid As String = ""
+    Private m_relogProzess As Integer = 0
 
     Public Property LoginName() As String
         Get
@@ -35,6 +37,28 @@ Public Class Project
         End Get
         Set(ByVal value As String)
             m_loginName = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' ID_GUID der Wägung, die aus Hofliste oder Statistik zur Bearbeitung übergeben wird
+    ''' </summary>
+    Public Property SaveGuid() As String
+        Get
+            Return m_saveGuid
+        End Get
+        Set(ByVal value As String)
+            m_saveGuid = value
+        End Set
+    End Property
+    ''' <summary>
+    ''' Anmeldevorgang: 0 = keiner, 1 = erneute Anmeldung läuft, 2 = angemeldet
+    ''' </summary>
+    Public Property RelogProzess() As Integer
+        Get
+            Return m_relogProzess
+        End Get
+        Set(ByVal value As Integer)
+            m_relogProzess = value
         End Set
     End Property
     ''' <summary>

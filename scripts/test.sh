@@ -8,7 +8,7 @@ export MONO_IOMAP=all
 rm -rf tests/DraveLor.Tests/TestResults
 status=0
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/DraveLor.Tests/DraveLor.Tests.vbproj --no-build -nologo \
-  --logger "trx;LogFileName=results.trx" || status=$?
+  --logger "trx;LogFileName=results.trx" -- RunConfiguration.TestSessionTimeout=900000 || status=$?
 # One plain closing line with the counts.
 python3 - <<'PY'
 import glob, re

@@ -157,6 +157,8 @@ Public MustInherit Class DatabaseBase
 
         DataAdapter.SelectCommand = OldCommand
 
+        ' The builder of an earlier write would still build the commands for its own table.
+        If CommandBuilder IsNot Nothing Then CommandBuilder.DataAdapter = Nothing
         CommandBuilder = New MySqlCommandBuilder(DataAdapter)
         CommandBuilder.QuotePrefix = "["
         CommandBuilder.QuoteSuffix = "]"

@@ -192,6 +192,7 @@ Public Class ConfigWaageMaximum
         Dim listitem As New ConfigComListItems()
         Dim splitArray As String()
 
+        If SR.EndOfStream Then SR.Close() : Exit Sub ' Erster Start: die Datei wurde eben leer angelegt
         splitArray = SR.ReadLine.Split(";")
         Waage1Max = splitArray(1)
         splitArray = SR.ReadLine.Split(";")

@@ -236,7 +236,7 @@ Partial Public Class OPC_connect
         If m_ISconnected = True Then
 
             ' G_OPC_TankNr holds the Winscale tank name, and it is swapped here for the container
-            ' number the controller uses. P1 to P4 go to containers 1 to 4, S1 to 5 and P6 to 6.
+            ' number the controller uses. P1 to P4 go to containers 1 to 4, S1 to 5 and P7 to 6.
             ' T10 to T19 go to 7 to 16, and T30 to T39 go to 17 to 26. For example "T12" writes
             ' Bef_Behaelter_9 to item TankBef_9. Containers 27 to 30 are never written here, and
             ' any other name writes nothing. Because of On Error Resume Next, a failed Write is
@@ -258,7 +258,7 @@ Partial Public Class OPC_connect
                 Case Is = "S1"
                     OPCBef_Behaelter5.Write(Bef_Behaelter_5)
 
-                Case Is = "P6"
+                Case Is = "P7"
                     OPCBef_Behaelter6.Write(Bef_Behaelter_6)
 
                 Case Is = "T10"

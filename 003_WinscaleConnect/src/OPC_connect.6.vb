@@ -30,8 +30,8 @@ Partial Public Class OPC_connect
                 Lese_Tankbefehle()
                 data = m_Project.Database.getdata("Tanklager", "")
 
-                For Zaehler = 0 To data.Tables(0).Rows.Count
-                    Tankname = data.Tables(0).Rows(0).Item("TankNr")
+                For Zaehler = 0 To data.Tables(0).Rows.Count - 1
+                    Tankname = data.Tables(0).Rows(Zaehler).Item("TankNr")
                     ' Each tank name maps to one fixed status field. Tanks P1 to P4 use fields 1
                     ' to 4, S1 uses field 5 and P7 uses field 6. Tanks T10 to T19 use fields 7 to
                     ' 16 and T30 to T39 use fields 17 to 26. A name outside this list changes
@@ -41,197 +41,196 @@ Partial Public Class OPC_connect
                         ' a word of 768 (512 + 256) sets both flags; a word of 513 sets only the
                         ' lock, because 513 And 256 = 0.
                         If (RM_Behaelter_1 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         ' Value 256 is bit 8 and drives AuswahlErhitzung independently of the lock
                         ' bit.
                         If (RM_Behaelter_1 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P2" Then
                         If (RM_Behaelter_2 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_2 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P3" Then
                         If (RM_Behaelter_3 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_3 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P4" Then
                         If (RM_Behaelter_4 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_4 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "S1" Then
                         ' S1 sits between P4 and P7 in the field numbering and takes field 5.
                         If (RM_Behaelter_5 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_5 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P7" Then
                         ' P7 takes field 6, so there is no field for a P5 or P6 tank.
                         If (RM_Behaelter_6 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_6 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T10" Then
                         ' The T tanks start at field 7. Their field number is the tank number
                         ' minus 3 for T10 to T19.
                         If (RM_Behaelter_7 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_7 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T11" Then
                         If (RM_Behaelter_8 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_8 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T12" Then
                         If (RM_Behaelter_9 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_9 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T13" Then
                         If (RM_Behaelter_10 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_10 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T14" Then
                         If (RM_Behaelter_11 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_11 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T15" Then
                         If (RM_Behaelter_12 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_12 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T16" Then
                         If (RM_Behaelter_13 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_13 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T17" Then
                         If (RM_Behaelter_14 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_14 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T18" Then
                         If (RM_Behaelter_15 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_15 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T19" Then
                         If (RM_Behaelter_16 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_16 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T30" Then
                         ' From T30 onward the field number is the tank number minus 13, so T30
                         ' uses field 17 and T39 uses field 26.
                         If (RM_Behaelter_17 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_17 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T31" Then
                         If (RM_Behaelter_18 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_18 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T32" Then
                         If (RM_Behaelter_19 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_19 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T33" Then
                         If (RM_Behaelter_20 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_20 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T34" Then
                         If (RM_Behaelter_21 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_21 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T35" Then
                         If (RM_Behaelter_22 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_22 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T36" Then
                         If (RM_Behaelter_23 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_23 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T37" Then
                         If (RM_Behaelter_24 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_24 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T38" Then
                         If (RM_Behaelter_25 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_25 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T39" Then
                         If (RM_Behaelter_26 And 512) = 512 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_26 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     End If
                 Next
-                data = Nothing
                 m_Project.Database.writeData(data, "Tanklager")
             End If
         Catch
@@ -255,191 +254,191 @@ Partial Public Class OPC_connect
                 Lese_Tankbefehle()
                 data = m_Project.Database.getdata("Tanklager", "")
 
-                For Zaehler = 0 To data.Tables(0).Rows.Count
-                    Tankname = data.Tables(0).Rows(0).Item("TankNr")
+                For Zaehler = 0 To data.Tables(0).Rows.Count - 1
+                    Tankname = data.Tables(0).Rows(Zaehler).Item("TankNr")
                     If Tankname = "P1" Then
                         ' This test and the next one use the same mask, so the two flags are
                         ' always set together or not at all.
                         If (RM_Behaelter_1 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_1 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P2" Then
                         If (RM_Behaelter_2 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_2 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P3" Then
                         If (RM_Behaelter_3 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_3 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P4" Then
                         If (RM_Behaelter_4 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_4 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "S1" Then
                         If (RM_Behaelter_5 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_5 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "P7" Then
                         If (RM_Behaelter_6 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_6 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T10" Then
                         If (RM_Behaelter_7 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_7 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T11" Then
                         If (RM_Behaelter_8 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_8 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T12" Then
                         If (RM_Behaelter_9 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_9 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T13" Then
                         If (RM_Behaelter_10 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_10 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T14" Then
                         If (RM_Behaelter_11 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_11 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T15" Then
                         If (RM_Behaelter_12 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_12 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T16" Then
                         If (RM_Behaelter_13 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_13 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T17" Then
                         If (RM_Behaelter_14 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_14 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T18" Then
                         If (RM_Behaelter_15 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_15 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T19" Then
                         If (RM_Behaelter_16 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_16 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T30" Then
                         If (RM_Behaelter_17 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_17 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T31" Then
                         If (RM_Behaelter_18 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_18 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T32" Then
                         If (RM_Behaelter_19 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_19 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T33" Then
                         If (RM_Behaelter_20 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_20 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T34" Then
                         If (RM_Behaelter_21 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_21 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T35" Then
                         If (RM_Behaelter_22 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_22 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T36" Then
                         If (RM_Behaelter_23 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_23 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T37" Then
                         If (RM_Behaelter_24 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_24 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T38" Then
                         If (RM_Behaelter_25 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_25 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     ElseIf Tankname = "T39" Then
                         If (RM_Behaelter_26 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("Tank_Gesperrt") = True
+                            data.Tables(0).Rows(Zaehler).Item("Tank_Gesperrt") = True
                         End If
                         If (RM_Behaelter_26 And 256) = 256 Then
-                            data.Tables(0).Rows(0).Item("AuswahlErhitzung") = True
+                            data.Tables(0).Rows(Zaehler).Item("AuswahlErhitzung") = True
                         End If
                     End If
                 Next

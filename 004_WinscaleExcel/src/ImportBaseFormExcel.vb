@@ -206,10 +206,11 @@ Public Class ImportBaseFormExcel
             'Datensätze deklarieren
             dsData = m_project.Database.getdata(m_cbTables.Text, "WHERE ID_GUID = 'aaaaaa'")
 
-            ' 1 + HeaderRowText.Text is a numeric addition, and grid row 0 is skipped. Example:
-            ' header rows 1 and row count 10 read grid rows 2 to 10. r2 counts the rows appended
-            ' to the DataSet from 0.
-            For r = CInt(1 + HeaderRowText.Text) To CInt(RowCountText.Text)
+            ' Grid rows 1 and up hold the rows ReadSheet filled, header and hidden rows already
+            ' left out; the first row without a sheet row number ends them. r2 counts the rows
+            ' appended to the DataSet from 0.
+            For r = 1 To CInt(RowCountText.Text)
+                If ExcelSheetGrid.Rows(r).HeaderCell.Value Is Nothing Then Exit For
 
                 'neue Row erzeugen
                 dsData.Tables(0).Rows.Add()
@@ -283,6 +284,7 @@ Public Class ImportBaseFormExcel
 
         For r = 0 To dstmp.Tables(0).Columns.Count - 1
             FieldListbox.Items.Add(dstmp.Tables(0).Columns(r).ColumnName)
+            m_FieldNameList(dstmp.Tables(0).Columns(r).ColumnName) = dstmp.Tables(0).Columns(r).ColumnName
         Next
 
     End Sub

@@ -1,5 +1,5 @@
 Public Class DQS_Benutzer
-    Inherits DraveLor.template
+    Inherits MisaRo.template
 
     Public Sub New(ByVal iproject As Winscale_Connect.Project)
         MyBase.New(iproject)

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Detail_Equipement
-    Inherits DraveLor.NewInputDataTemplate
+    Inherits MisaRo.NewInputDataTemplate
 
     'Formular überschreibt Dispose, um die Komponentenliste zu bereinigen.
     <System.Diagnostics.DebuggerNonUserCode()> _

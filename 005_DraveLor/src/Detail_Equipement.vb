@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 
 Public Class Detail_Equipement
-    Inherits DraveLor.NewInputDataTemplate
+    Inherits MisaRo.NewInputDataTemplate
 
     Private m_project As Project
     Private m_EquipmentDetailHelper As New EquipmentDetailHelper

@@ -1,7 +1,7 @@
 Imports Winscale_Connect
 
 Public Class New_Equipement
-    Inherits DraveLor.NewInputDataTemplate
+    Inherits MisaRo.NewInputDataTemplate
 
     Private m_project As Winscale_Connect.Project
     Private m_DS As DataSet

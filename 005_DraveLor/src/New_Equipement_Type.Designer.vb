@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class New_Equipement_Type
-    Inherits DraveLor.NewInputDataTemplate
+    Inherits MisaRo.NewInputDataTemplate
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

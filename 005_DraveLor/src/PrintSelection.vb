@@ -8,6 +8,18 @@ Public Class PrintSelection
   '2  - Nur aktuellen Datensatz Drucken
   Private m_resultBox As TextBox
 
+  Public Enum printModus
+    showAll = 0
+    showFiltered = 1
+    showselectedRows = 2
+  End Enum
+
+  Public Enum PrintOptions
+    ganzeListe = 0
+    aktuellSichtbareFelder = 1
+    aktuellsterDatensatz = 2
+  End Enum
+
 
   'Hier wird die Form aufgerufen.
   Public Sub New(ByVal iresultbox As TextBox)

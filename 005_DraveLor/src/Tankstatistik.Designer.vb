@@ -2,7 +2,7 @@ Imports Winscale_Utils
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class Tankstatistik
-    Inherits DraveLor.Statistic_template
+    Inherits MisaRo.Statistic_template
 
     'Control overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _

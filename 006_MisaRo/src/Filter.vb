@@ -169,6 +169,7 @@ Public Class Filter
     End Sub
 
     Private Sub ui_deleteSelectedRow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ui_deleteSelectedRow.Click
+        If ui_GridView.SelectedRows.Count = 0 Then Exit Sub
         ui_GridView.SelectedRows(0).Cells(1).Value = ""
     End Sub
 

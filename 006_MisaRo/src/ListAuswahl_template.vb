@@ -47,7 +47,6 @@ System.ComponentModel.Description("Use ParameterControl as script selection")> _
         ' LinkedTable holds the SQL text; only the first result table is used.
         m_DS = m_project.Database.GetDatasetBySQLString(m_linkedTable)
         m_DataView = New DataView(m_DS.Tables(0))
-        m_DataView.AddNew()
     End Sub
 
     Private Sub ListAuswahl_template_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load

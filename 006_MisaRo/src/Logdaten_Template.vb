@@ -26,7 +26,7 @@ Public Class Logdaten_Template
     Private m_initprocess As Boolean = True
     Public m_DataView As New DataView
 
-    Private m_aliasTableName As String
+    Private m_aliasTableName As String = ""
 
     <System.ComponentModel.Browsable(True)>
     <System.ComponentModel.Category("TemplateControl")>
@@ -209,7 +209,7 @@ Public Class Logdaten_Template
     Private Sub m_DataGrid_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles m_DataGrid.ColumnWidthChanged
         If m_initprocess = False Then
             ' Widths are stored per column name under the alias table name.
-            m_project.Database.UpdateSizeInSystemField(CLng(e.Column.Width), e.Column.Name, m_aliasTableName)
+            m_project.Database.UpdateSizeInSystemField(CLng(e.Column.Width), e.Column.Name, IIf(m_aliasTableName.Length > 1, m_aliasTableName, m_linkedTable))
         End If
     End Sub
 

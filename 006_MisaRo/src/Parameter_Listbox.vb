@@ -39,6 +39,7 @@ Public Class Parameter_Listbox
     Private Sub ui_lb_parameter_MouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles ui_lb_parameter.MouseDoubleClick
         ' Needs a selected grid row and a selected list item. Single quotes are doubled before the
         ' value is wrapped, so O'Brien becomes 'O''Brien'.
+        If Me.ui_lb_parameter.SelectedItems.Count = 0 Then Exit Sub
         Me.m_ParentForm.ui_GridView.SelectedRows(0).Cells(1).Value = Me.m_ParentForm.BuildFieldString(Me.m_ParentForm.ui_GridView.SelectedRows(0).Cells(1).Value, Me.m_ParentForm.ui_GridView.SelectedRows(0).Cells(0).Value, "'" & Replace(CStr(Me.ui_lb_parameter.SelectedItems(0)), "'", "''") & "'")
         Me.m_ParentForm.ui_GridView.SelectedRows(0).Cells(6).Value = Me.m_ParentForm.BuildFieldString(Me.m_ParentForm.ui_GridView.SelectedRows(0).Cells(6).Value, Me.m_ParentForm.ui_GridView.SelectedRows(0).Cells(5).Value, "'" & Replace(CStr(Me.ui_lb_parameter.SelectedItems(0)), "'", "''") & "'")
     End Sub

@@ -44,6 +44,25 @@ Partial Class Statistic_template
         Me.m_datum_von = New System.Windows.Forms.DateTimePicker()
         Me.m_datum_bis = New System.Windows.Forms.DateTimePicker()
         Me.m_printresult = New System.Windows.Forms.TextBox()
+        Me.Label1 = New System.Windows.Forms.Label()
+        Me.m_RowCount = New System.Windows.Forms.TextBox()
+        Me.Label2 = New System.Windows.Forms.Label()
+        Me.m_sum_nettogewicht = New System.Windows.Forms.TextBox()
+        Me.Label3 = New System.Windows.Forms.Label()
+        Me.Label4 = New System.Windows.Forms.Label()
+        Me.Label5 = New System.Windows.Forms.Label()
+        Me.Label6 = New System.Windows.Forms.Label()
+        Me.m_select_Kunde = New System.Windows.Forms.TextBox()
+        Me.m_select_Produkt = New System.Windows.Forms.TextBox()
+        Me.m_select_Abladestelle = New System.Windows.Forms.TextBox()
+        Me.m_select_Fahrzeug = New System.Windows.Forms.TextBox()
+        Me.m_select_qualitaet = New System.Windows.Forms.TextBox()
+        Me.m_select_Einzellage = New System.Windows.Forms.TextBox()
+        Me.m_select_Sorte = New System.Windows.Forms.TextBox()
+        Me.m_select_Leseart = New System.Windows.Forms.TextBox()
+        Me.m_gebucht_gesamt = New System.Windows.Forms.RadioButton()
+        Me.m_gebucht_ungeprueft = New System.Windows.Forms.RadioButton()
+        Me.m_gebucht_geprueft = New System.Windows.Forms.RadioButton()
         Me.m_PanelBottom.SuspendLayout()
         Me.Panel1.SuspendLayout()
         CType(Me.SplitContainer1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -212,6 +231,25 @@ Partial Class Statistic_template
         'SplitContainer1.Panel2
         '
         Me.SplitContainer1.Panel2.AutoScroll = True
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label1)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_RowCount)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label2)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_sum_nettogewicht)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label3)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label4)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label5)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.Label6)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Kunde)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Produkt)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Abladestelle)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Fahrzeug)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_qualitaet)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Einzellage)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Sorte)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_select_Leseart)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_gebucht_gesamt)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_gebucht_ungeprueft)
+        Me.SplitContainer1.Panel2.Controls.Add(Me.m_gebucht_geprueft)
         Me.SplitContainer1.Size = New System.Drawing.Size(882, 550)
         Me.SplitContainer1.SplitterDistance = 453
         Me.SplitContainer1.TabIndex = 12
@@ -320,6 +358,141 @@ Partial Class Statistic_template
         Me.m_printresult.Text = "4"
         Me.m_printresult.Visible = False
         '
+        'Label1
+        '
+        Me.Label1.AutoSize = True
+        Me.Label1.Location = New System.Drawing.Point(10, 10)
+        Me.Label1.Name = "Label1"
+        Me.Label1.Text = "Anzahl:"
+        '
+        'm_RowCount
+        '
+        Me.m_RowCount.Location = New System.Drawing.Point(58, 7)
+        Me.m_RowCount.Name = "m_RowCount"
+        Me.m_RowCount.Size = New System.Drawing.Size(75, 20)
+        '
+        'Label2
+        '
+        Me.Label2.AutoSize = True
+        Me.Label2.Location = New System.Drawing.Point(540, 10)
+        Me.Label2.Name = "Label2"
+        Me.Label2.Text = "Summe Nettogewicht:"
+        '
+        'm_sum_nettogewicht
+        '
+        Me.m_sum_nettogewicht.Location = New System.Drawing.Point(651, 7)
+        Me.m_sum_nettogewicht.Name = "m_sum_nettogewicht"
+        Me.m_sum_nettogewicht.Size = New System.Drawing.Size(116, 20)
+        '
+        'Label3
+        '
+        Me.Label3.AutoSize = True
+        Me.Label3.Location = New System.Drawing.Point(10, 39)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Text = "Kunde:"
+        '
+        'm_select_Kunde
+        '
+        Me.m_select_Kunde.Location = New System.Drawing.Point(13, 55)
+        Me.m_select_Kunde.Name = "m_select_Kunde"
+        Me.m_select_Kunde.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Kunde.Tag = "Kunde"
+        '
+        'Label4
+        '
+        Me.Label4.AutoSize = True
+        Me.Label4.Location = New System.Drawing.Point(160, 39)
+        Me.Label4.Name = "Label4"
+        Me.Label4.Text = "Produkt:"
+        '
+        'm_select_Produkt
+        '
+        Me.m_select_Produkt.Location = New System.Drawing.Point(163, 55)
+        Me.m_select_Produkt.Name = "m_select_Produkt"
+        Me.m_select_Produkt.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Produkt.Tag = "Produktname"
+        '
+        'Label5
+        '
+        Me.Label5.AutoSize = True
+        Me.Label5.Location = New System.Drawing.Point(314, 39)
+        Me.Label5.Name = "Label5"
+        Me.Label5.Text = "Abladestelle:"
+        '
+        'm_select_Abladestelle
+        '
+        Me.m_select_Abladestelle.Location = New System.Drawing.Point(317, 55)
+        Me.m_select_Abladestelle.Name = "m_select_Abladestelle"
+        Me.m_select_Abladestelle.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Abladestelle.Tag = "bauName"
+        '
+        'Label6
+        '
+        Me.Label6.AutoSize = True
+        Me.Label6.Location = New System.Drawing.Point(462, 39)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Text = "Fahrzeug:"
+        '
+        'm_select_Fahrzeug
+        '
+        Me.m_select_Fahrzeug.Location = New System.Drawing.Point(465, 55)
+        Me.m_select_Fahrzeug.Name = "m_select_Fahrzeug"
+        Me.m_select_Fahrzeug.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Fahrzeug.Tag = "Fahrzeug"
+        '
+        'm_select_qualitaet
+        '
+        Me.m_select_qualitaet.Location = New System.Drawing.Point(13, 55)
+        Me.m_select_qualitaet.Name = "m_select_qualitaet"
+        Me.m_select_qualitaet.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_qualitaet.Visible = False
+        '
+        'm_select_Einzellage
+        '
+        Me.m_select_Einzellage.Location = New System.Drawing.Point(163, 55)
+        Me.m_select_Einzellage.Name = "m_select_Einzellage"
+        Me.m_select_Einzellage.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Einzellage.Visible = False
+        '
+        'm_select_Sorte
+        '
+        Me.m_select_Sorte.Location = New System.Drawing.Point(317, 55)
+        Me.m_select_Sorte.Name = "m_select_Sorte"
+        Me.m_select_Sorte.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Sorte.Visible = False
+        '
+        'm_select_Leseart
+        '
+        Me.m_select_Leseart.Location = New System.Drawing.Point(465, 55)
+        Me.m_select_Leseart.Name = "m_select_Leseart"
+        Me.m_select_Leseart.Size = New System.Drawing.Size(134, 20)
+        Me.m_select_Leseart.Visible = False
+        '
+        'm_gebucht_gesamt
+        '
+        Me.m_gebucht_gesamt.AutoSize = True
+        Me.m_gebucht_gesamt.Checked = True
+        Me.m_gebucht_gesamt.Location = New System.Drawing.Point(439, 88)
+        Me.m_gebucht_gesamt.Name = "m_gebucht_gesamt"
+        Me.m_gebucht_gesamt.Text = "gesamt"
+        Me.m_gebucht_gesamt.Visible = False
+        '
+        'm_gebucht_ungeprueft
+        '
+        Me.m_gebucht_ungeprueft.AutoSize = True
+        Me.m_gebucht_ungeprueft.Location = New System.Drawing.Point(353, 88)
+        Me.m_gebucht_ungeprueft.Name = "m_gebucht_ungeprueft"
+        Me.m_gebucht_ungeprueft.Text = "ungeprüft"
+        Me.m_gebucht_ungeprueft.Visible = False
+        '
+        'm_gebucht_geprueft
+        '
+        Me.m_gebucht_geprueft.AutoSize = True
+        Me.m_gebucht_geprueft.Location = New System.Drawing.Point(210, 88)
+        Me.m_gebucht_geprueft.Name = "m_gebucht_geprueft"
+        Me.m_gebucht_geprueft.Text = "geprüft und verrechnet"
+        Me.m_gebucht_geprueft.Visible = False
+        '
         'Statistic_template
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
@@ -363,4 +536,23 @@ Partial Class Statistic_template
     Public WithEvents m_btnCallPrintOptions As System.Windows.Forms.Button
     Public WithEvents m_refresh As System.Windows.Forms.Button
     Public WithEvents m_DataGrid As System.Windows.Forms.DataGridView
+    Public WithEvents Label1 As System.Windows.Forms.Label
+    Public WithEvents m_RowCount As System.Windows.Forms.TextBox
+    Public WithEvents Label2 As System.Windows.Forms.Label
+    Public WithEvents m_sum_nettogewicht As System.Windows.Forms.TextBox
+    Public WithEvents Label3 As System.Windows.Forms.Label
+    Public WithEvents Label4 As System.Windows.Forms.Label
+    Public WithEvents Label5 As System.Windows.Forms.Label
+    Public WithEvents Label6 As System.Windows.Forms.Label
+    Public WithEvents m_select_Kunde As System.Windows.Forms.TextBox
+    Public WithEvents m_select_Produkt As System.Windows.Forms.TextBox
+    Public WithEvents m_select_Abladestelle As System.Windows.Forms.TextBox
+    Public WithEvents m_select_Fahrzeug As System.Windows.Forms.TextBox
+    Public WithEvents m_select_qualitaet As System.Windows.Forms.TextBox
+    Public WithEvents m_select_Einzellage As System.Windows.Forms.TextBox
+    Public WithEvents m_select_Sorte As System.Windows.Forms.TextBox
+    Public WithEvents m_select_Leseart As System.Windows.Forms.TextBox
+    Public WithEvents m_gebucht_gesamt As System.Windows.Forms.RadioButton
+    Public WithEvents m_gebucht_ungeprueft As System.Windows.Forms.RadioButton
+    Public WithEvents m_gebucht_geprueft As System.Windows.Forms.RadioButton
 End Class

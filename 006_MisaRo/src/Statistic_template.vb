@@ -5,7 +5,7 @@ Public Class Statistic_template
     Inherits Background
     Public m_SQLStringForTable As String = ""
 
-    Private m_aliasTableName As String
+    Private m_aliasTableName As String = ""
     Private m_linkedTable As String = ""
     Private m_SqlString As String = ""
     Private m_FilterFromForm As String = ""
@@ -193,7 +193,7 @@ Public Class Statistic_template
     Private Sub m_DataGrid_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles m_DataGrid.ColumnWidthChanged
         ' Widths are saved per column under the alias table name.
         If m_initprocess = False Then
-            m_project.Database.UpdateSizeInSystemField(e.Column.Width, e.Column.Name, m_aliasTableName)
+            m_project.Database.UpdateSizeInSystemField(e.Column.Width, e.Column.Name, IIf(m_aliasTableName.Length > 1, m_aliasTableName, m_linkedTable))
         End If
     End Sub
 
@@ -219,6 +219,13 @@ Public Class Statistic_template
     End Sub
 
     Private Sub SetCalcualation()
+        ' Count and net weight of the rows the filter shows.
+        m_RowCount.Text = m_DataView.Count
+        If m_DataView.Count > 0 Then
+            m_sum_nettogewicht.Text = Format(CDbl(m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)), "###,##0")
+        Else
+            m_sum_nettogewicht.Text = 0
+        End If
     End Sub
 
     ''' <summary>
@@ -259,20 +266,22 @@ Public Class Statistic_template
 
     Private Function BuildFilterString() As String
         Dim Filter As String = ""
+        For Each box As TextBox In New TextBox() {m_select_Kunde, m_select_Produkt, m_select_Abladestelle, m_select_Fahrzeug}
+            If box.Text <> "" Then Filter &= IIf(Filter = "", "", " AND ") & "[" & box.Tag & "] Like '" & box.Text.Replace("'", "''") & "%'"
+        Next
 
-        ' Filter is always empty here, so only the first branch runs.
         If Filter = "" Then
             ' Dates are written as year-month-day without zero padding, e.g. 2024-3-5. The time of
             ' day on the pickers is not included.
-            Filter = "DATUMAUSFAHRT >= '" & m_datum_von.Value.Year.ToString & "-" & m_datum_von.Value.Month.ToString & "-" & m_datum_von.Value.Day.ToString & "' AND DATUMAUSFAHRT <= '" & m_datum_bis.Value.Year.ToString & "-" & m_datum_bis.Value.Month.ToString & "-" & m_datum_bis.Value.Day.ToString & "'"
+            Filter = "Datum >= '" & m_datum_von.Value.Year.ToString & "-" & m_datum_von.Value.Month.ToString & "-" & m_datum_von.Value.Day.ToString & "' AND Datum <= '" & m_datum_bis.Value.Year.ToString & "-" & m_datum_bis.Value.Month.ToString & "-" & m_datum_bis.Value.Day.ToString & "'"
         Else
-            Filter &= " AND DATUMAUSFAHRT >= '" & m_datum_von.Value.Year.ToString & "-" & m_datum_von.Value.Month.ToString & "-" & m_datum_von.Value.Day.ToString & "' AND DATUMAUSFAHRT <= '" & m_datum_bis.Value.Year.ToString & "-" & m_datum_bis.Value.Month.ToString & "-" & m_datum_bis.Value.Day.ToString & "'"
+            Filter &= " AND Datum >= '" & m_datum_von.Value.Year.ToString & "-" & m_datum_von.Value.Month.ToString & "-" & m_datum_von.Value.Day.ToString & "' AND Datum <= '" & m_datum_bis.Value.Year.ToString & "-" & m_datum_bis.Value.Month.ToString & "-" & m_datum_bis.Value.Day.ToString & "'"
         End If
 
         Return Filter
     End Function
 
-    Private Sub m_select_Erzeuger_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub m_select_Erzeuger_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_select_Kunde.TextChanged, m_select_Produkt.TextChanged, m_select_Abladestelle.TextChanged, m_select_Fahrzeug.TextChanged
         SetNewFilter()
 
     End Sub
@@ -305,6 +314,20 @@ Public Class Statistic_template
         OpenPrintDialog()
 
     End Sub
+
+    ''' <summary>
+    ''' Text of the checked radio button: "gesamt" unless another one is checked.
+    ''' </summary>
+    Function getLieferart() As String
+        Dim tmp As String = "gesamt"
+        If m_gebucht_geprueft.Checked = True Then
+            tmp = "geprüft und verrechnet"
+        End If
+        If m_gebucht_ungeprueft.Checked = True Then
+            tmp = "ungeprüft"
+        End If
+        Return tmp
+    End Function
 
     Public Overridable Sub OpenPrintDialog()
 

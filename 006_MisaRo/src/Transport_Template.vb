@@ -20,7 +20,7 @@ Public Class Transport_Template
     ''' </summary>
     Private m_initprocess As Boolean = True
     Public m_DataView As New DataView
-    Private m_aliasTableName As String
+    Private m_aliasTableName As String = ""
     Private m_linkedTable As String = ""
     Private m_SqlString As String = ""
     Private m_quickbarFilter As String = ""
@@ -203,7 +203,7 @@ Public Class Transport_Template
     Private Sub m_DataGrid_ColumnWidthChanged(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewColumnEventArgs) Handles m_DataGrid.ColumnWidthChanged
         If Not m_initprocess Then
             ' Widths are stored per column name under the alias table name.
-            m_project.Database.UpdateSizeInSystemField(e.Column.Width, e.Column.Name, m_aliasTableName)
+            m_project.Database.UpdateSizeInSystemField(e.Column.Width, e.Column.Name, IIf(m_aliasTableName.Length > 1, m_aliasTableName, m_linkedTable))
         End If
     End Sub
     ''' <summary>
@@ -269,7 +269,7 @@ Public Class Transport_Template
             ' Compute sums the underlying table with the view's own filter expression, so the
             ' total covers exactly the visible rows. It is skipped when no rows match and the
             ' total stays 0.
-            mengenumme = m_DataView.Table.Compute("SUM(Bruttogewicht)", m_DataView.RowFilter)
+            mengenumme = m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)
         Else
             mengenumme = 0
         End If

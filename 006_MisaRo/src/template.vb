@@ -238,8 +238,12 @@ Public Class template
         AddNewRow()
     End Sub
     Public Sub m_btnRowDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnRowDelete.Click
-        Dim result As MsgBoxResult
         If m_DataGrid.SelectedRows.Count > 0 Then
+            DeleteRow()
+        End If
+    End Sub
+    Public Overridable Sub DeleteRow()
+        Dim result As MsgBoxResult
             result = MsgBox("Ausgewählten Datensatz löschen ?", MsgBoxStyle.YesNo, "Löschbestätigung")
             If result = MsgBoxResult.Yes Then
                 ' Called before removal so an override can still read the selected row.
@@ -252,7 +256,6 @@ Public Class template
 
             End If
             m_DataGrid.Refresh()
-        End If
 
     End Sub
     Private Sub m_btnCallPrintOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnCallPrintOptions.Click

@@ -1,0 +1,81 @@
+Imports System.IO
+Imports System.IO.Compression
+Imports System.Reflection
+Imports Winscale_Excel
+
+''' <summary>
+''' Imports a workbook made here into T_EAK_Nummer through ImportBaseFormExcel's own handlers. The
+''' form answers only by MsgBox (a modal dialog), so a timer notes each dialog's caption and closes it.
+''' </summary>
+Public Class ExcelImportTests
+    Private ReadOnly m_project As Project = TestDb.OpenProject()
+    Private m_form As ImportBaseFormExcel
+    Private ReadOnly m_captions As New List(Of String)
+
+    Private Function Ctl(Of T)(name As String) As T
+        Return CType(GetType(ImportBaseFormExcel).GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(m_form), T)
+    End Function
+
+    Private Sub Assign(column As Integer, field As String)
+        Ctl(Of DataGridView)("ExcelSheetGrid").ClearSelection()
+        Ctl(Of DataGridView)("ExcelSheetGrid").Columns(column).Selected = True
+        Ctl(Of ListBox)("FieldListbox").SelectedItem = field
+        Ctl(Of Button)("AssignButton").PerformClick()
+    End Sub
+
+    Private Function Import() As String
+        m_captions.Clear()
+        Ctl(Of Button)("ImportButton").PerformClick()
+        Return String.Join(",", m_captions)
+    End Function
+
+    <Fact>
+    Public Sub SheetRowsLandInTableAfterEveryColumnIsAssigned()
+        Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim file = Path.Combine(Path.GetTempPath(), tag & ".xlsx")
+        WriteWorkbook(file, {"Nummer", "Bezeichnung"}, {"170101", tag}, {"170102", tag})
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot m_form).ToArray()
+                                        m_captions.Add(f.Text)
+                                        f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+
+        m_form = New ImportBaseFormExcel(m_project)
+        m_form.Show()
+        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
+        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
+        Ctl(Of TextBox)("HeaderRowText").Text = "1"
+        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Assign(0, "EAK_Nummer")
+        Assert.Equal("Warnung", Import()) ' column B has no field yet
+        Assign(1, "EAK_Bezeichnung")
+        Assert.Equal("Hinweis", Import())
+        closer.Stop()
+
+        Dim rows = m_project.Database.getdata("T_EAK_Nummer", "WHERE EAK_Bezeichnung = '" & tag & "'").Tables(0)
+        Assert.Equal(2, rows.Rows.Count)
+        Assert.Single(rows.Select("EAK_Nummer = '170101'"))
+    End Sub
+
+    ' The smallest .xlsx package ExcelDataReader reads: one sheet of text cells.
+    Private Shared Sub WriteWorkbook(file As String, ParamArray rows As String()())
+        Const main = "xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""
+        Const rels = "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/"
+        Dim data = String.Concat(rows.Select(Function(r, i) "<row r=""" & (i + 1) & """>" &
+            String.Concat(r.Select(Function(v, j) "<c r=""" & ChrW(65 + j) & (i + 1) & """ t=""inlineStr""><is><t>" & v & "</t></is></c>")) & "</row>"))
+        Using zip = ZipFile.Open(file, ZipArchiveMode.Create)
+            For Each part In {({"_rels/.rels", rels & "officeDocument"" Target=""xl/workbook.xml""/></Relationships>"}),
+                              ({"xl/workbook.xml", "<workbook " & main & "><sheets><sheet name=""Tabelle1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"}),
+                              ({"xl/_rels/workbook.xml.rels", rels & "worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"}),
+                              ({"xl/worksheets/sheet1.xml", "<worksheet " & main & "><sheetData>" & data & "</sheetData></worksheet>"})}
+                Using w As New StreamWriter(zip.CreateEntry(part(0)).Open())
+                    w.Write(part(1))
+                End Using
+            Next
+        End Using
+    End Sub
+End Class

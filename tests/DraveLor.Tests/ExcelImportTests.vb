@@ -26,6 +26,7 @@ Public Class ExcelImportTests
     Private Function Import() As String
         m_captions.Clear()
         Ctl(Of Button)("ImportButton").PerformClick()
+        Application.DoEvents() ' takes up the quit message of the program's Application.Exit
         Return String.Join(",", m_captions)
     End Function
 

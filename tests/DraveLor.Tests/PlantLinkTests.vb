@@ -6,8 +6,9 @@ Public Module Meldungen
     Public Function Quittiert(ByVal aufruf As Action, Optional ByVal datei As String = Nothing) As List(Of String)
         Dim titel As New List(Of String)
         Dim t As New Timer With {.Interval = 20}
+        Dim offen = Application.OpenForms.Cast(Of Form).ToList()
         AddHandler t.Tick, Sub()
-                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).Except(offen).ToList()
                                    titel.Add(f.Text)
                                    Dim feld = Steuerelemente(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                                    If datei IsNot Nothing AndAlso feld IsNot Nothing Then

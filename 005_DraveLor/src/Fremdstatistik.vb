@@ -46,7 +46,7 @@ Public Class Fremdstatistik
                 iReport = New Rep_Tagestatsistik
                 DataTable = m_DataView.ToTable
                 iReport.SetDataSource(DataTable)
-                iReport.SetParameterValue("iHeaderText", "Tagesstatistik")
+                iReport.SetParameterValue("iHeaderText", "Fremdstatistik")
                 iReport.SetParameterValue("pDatumVon", pDatumVon)
                 iReport.SetParameterValue("pDatumBis", pDatumBis)
             Case 1
@@ -54,7 +54,7 @@ Public Class Fremdstatistik
                 iReport = New Rep_Tagestatsistik
                 DataTable = m_DataView.ToTable
                 iReport.SetDataSource(DataTable)
-                iReport.SetParameterValue("iHeaderText", "Tagesstatistik")
+                iReport.SetParameterValue("iHeaderText", "Fremdstatistik")
                 iReport.SetParameterValue("pDatumVon", pDatumVon)
                 iReport.SetParameterValue("pDatumBis", pDatumBis)
             Case 2
@@ -63,7 +63,7 @@ Public Class Fremdstatistik
                 iReport = New Rep_Tagestatsistik
                 DataTable = m_DataView.ToTable
                 iReport.SetDataSource(DataTable)
-                iReport.SetParameterValue("iHeaderText", "Tagesstatistik")
+                iReport.SetParameterValue("iHeaderText", "Fremdstatistik")
                 iReport.SetParameterValue("pDatumVon", pDatumVon)
                 iReport.SetParameterValue("pDatumBis", pDatumBis)
             ' Any other choice prints nothing and leaves the filter unchanged.

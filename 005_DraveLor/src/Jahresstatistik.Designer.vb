@@ -93,7 +93,7 @@ Partial Class Jahresstatistik
         Me.BtnExportExcel.TabIndex = 17
         Me.BtnExportExcel.Text = "Export Excel"
         Me.BtnExportExcel.UseVisualStyleBackColor = True
-        Me.BtnExportExcel.Visible = False
+        Me.BtnExportExcel.Visible = True
         '
         'Jahresstatistik
         '

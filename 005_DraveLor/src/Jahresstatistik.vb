@@ -213,14 +213,13 @@ Public Class Jahresstatistik
             n = FreeFile()
             FileOpen(n, sFile, OpenMode.Output)
 
-            ' The header has 17 fields and each data row has 17 values. The two lists must keep
+            ' The header has 16 fields and each data row has 16 values. The two lists must keep
             ' the same count and order.
             sAnmeldedaten = "Lieferscheinnummer;"
             sAnmeldedaten = sAnmeldedaten & "Datum;"
             sAnmeldedaten = sAnmeldedaten & "Zeit;"
-            sAnmeldedaten = sAnmeldedaten & "MandantenNr;"
-            sAnmeldedaten = sAnmeldedaten & "Mandant;"
-            sAnmeldedaten = sAnmeldedaten & "Mandantenname;"
+            sAnmeldedaten = sAnmeldedaten & "KundenNr;"
+            sAnmeldedaten = sAnmeldedaten & "Kundenname;"
             sAnmeldedaten = sAnmeldedaten & "MaterialNr;"
             sAnmeldedaten = sAnmeldedaten & "Materialbezeichnung;"
             sAnmeldedaten = sAnmeldedaten & "BehaelterNr;"

@@ -39,6 +39,9 @@ Public Class Monatsstatistik
     ''' </summary>
     Public Overrides Sub OpenPrintDialog()
         Dim selection As New PrintSelectionStatistic(m_printresult)
+        selection.m_printEinzellagen.Visible = True
+        selection.m_printQualitaet.Visible = True
+        selection.m_printSorten.Visible = True
         selection.ShowDialog()
         Dim FilterString As String = ""
         FilterString = m_DataView.RowFilter

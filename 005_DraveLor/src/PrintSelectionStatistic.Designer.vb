@@ -28,6 +28,9 @@ Partial Class PrintSelectionStatistic
         Me.m_printSingleRow = New System.Windows.Forms.RadioButton()
         Me.m_printAll = New System.Windows.Forms.RadioButton()
         Me.Cancel_Button = New System.Windows.Forms.Button()
+        Me.m_printEinzellagen = New System.Windows.Forms.RadioButton()
+        Me.m_printQualitaet = New System.Windows.Forms.RadioButton()
+        Me.m_printSorten = New System.Windows.Forms.RadioButton()
         Me.SuspendLayout()
         '
         'OK_Button
@@ -35,7 +38,7 @@ Partial Class PrintSelectionStatistic
         Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
         Me.OK_Button.BackgroundImage = My.Resources.Resources.Printer
         Me.OK_Button.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
-        Me.OK_Button.Location = New System.Drawing.Point(64, 137)
+        Me.OK_Button.Location = New System.Drawing.Point(64, 209)
         Me.OK_Button.Name = "OK_Button"
         Me.OK_Button.Size = New System.Drawing.Size(50, 33)
         Me.OK_Button.TabIndex = 0
@@ -80,10 +83,37 @@ Partial Class PrintSelectionStatistic
         Me.Cancel_Button.BackgroundImageLayout = System.Windows.Forms.ImageLayout.Stretch
         Me.Cancel_Button.Cursor = System.Windows.Forms.Cursors.Default
         Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Cancel_Button.Location = New System.Drawing.Point(171, 137)
+        Me.Cancel_Button.Location = New System.Drawing.Point(171, 209)
         Me.Cancel_Button.Name = "Cancel_Button"
         Me.Cancel_Button.Size = New System.Drawing.Size(48, 33)
         Me.Cancel_Button.TabIndex = 1
+        '
+        'm_printEinzellagen
+        '
+        Me.m_printEinzellagen.AutoSize = True
+        Me.m_printEinzellagen.Location = New System.Drawing.Point(53, 106)
+        Me.m_printEinzellagen.Name = "m_printEinzellagen"
+        Me.m_printEinzellagen.TabIndex = 4
+        Me.m_printEinzellagen.Text = "Einzellagen drucken"
+        Me.m_printEinzellagen.Visible = False
+        '
+        'm_printQualitaet
+        '
+        Me.m_printQualitaet.AutoSize = True
+        Me.m_printQualitaet.Location = New System.Drawing.Point(53, 130)
+        Me.m_printQualitaet.Name = "m_printQualitaet"
+        Me.m_printQualitaet.TabIndex = 5
+        Me.m_printQualitaet.Text = "Qualitäten drucken"
+        Me.m_printQualitaet.Visible = False
+        '
+        'm_printSorten
+        '
+        Me.m_printSorten.AutoSize = True
+        Me.m_printSorten.Location = New System.Drawing.Point(53, 154)
+        Me.m_printSorten.Name = "m_printSorten"
+        Me.m_printSorten.TabIndex = 6
+        Me.m_printSorten.Text = "Sorten drucken"
+        Me.m_printSorten.Visible = False
         '
         'PrintSelectionStatistic
         '
@@ -91,12 +121,15 @@ Partial Class PrintSelectionStatistic
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.CancelButton = Me.Cancel_Button
-        Me.ClientSize = New System.Drawing.Size(287, 186)
+        Me.ClientSize = New System.Drawing.Size(287, 258)
         Me.Controls.Add(Me.Cancel_Button)
         Me.Controls.Add(Me.OK_Button)
         Me.Controls.Add(Me.m_printAll)
         Me.Controls.Add(Me.m_printSingleRow)
         Me.Controls.Add(Me.m_printSelection)
+        Me.Controls.Add(Me.m_printEinzellagen)
+        Me.Controls.Add(Me.m_printQualitaet)
+        Me.Controls.Add(Me.m_printSorten)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedDialog
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.MaximizeBox = False
@@ -115,4 +148,7 @@ Partial Class PrintSelectionStatistic
     Friend WithEvents m_printSingleRow As System.Windows.Forms.RadioButton
     Friend WithEvents m_printAll As System.Windows.Forms.RadioButton
     Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents m_printEinzellagen As System.Windows.Forms.RadioButton
+    Friend WithEvents m_printQualitaet As System.Windows.Forms.RadioButton
+    Friend WithEvents m_printSorten As System.Windows.Forms.RadioButton
 End Class

@@ -29,6 +29,10 @@ Public Class PrintSelectionStatistic
         If m_printAll.Checked Then
             m_resultBox.Text = CStr(0)
         End If
+        ' 3, 5 and 6 are the grouped reports (Einzellagen, Qualitäten, Sorten), offered by Monatsstatistik.
+        If m_printEinzellagen.Checked Then m_resultBox.Text = CStr(3)
+        If m_printQualitaet.Checked Then m_resultBox.Text = CStr(5)
+        If m_printSorten.Checked Then m_resultBox.Text = CStr(6)
         Me.Close()
 
     End Sub

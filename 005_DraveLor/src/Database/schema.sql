@@ -680,10 +680,10 @@ CREATE TABLE [T_Karten] (
 --    hands ID_GUID on to Waegung.LoadData, which reads Wägungen.
 -- ---------------------------------------------------------------------------
 
--- Tages-, Jahres-, Fremdstatistik (MisaRo.Statistic_template filters DATUMAUSFAHRT,
--- the designers Datum; Jahresstatistik/Monatsstatistik count on Lieferart).
+-- Tages-, Jahres-, Fremdstatistik (MisaRo.Statistic_template filters Datum, Kunde, Produktname,
+-- bauName, Fahrzeug and sums Nettogewicht; Jahresstatistik counts on Lieferart).
 CREATE VIEW [Waegungsstatistik] AS
-  SELECT w.*, w.[Datum] AS [DATUMAUSFAHRT],
+  SELECT w.*,
          CASE WHEN w.[EinAusgang] = 1 THEN 'Wareneingang' ELSE 'Warenausgang' END AS [Lieferart]
   FROM [Wägungen] w;
 
@@ -697,10 +697,10 @@ CREATE VIEW [Tankstatistik] AS
   FROM [Wägungen] w;
 
 -- Transportstatistik (MisaRo.Transport_Template: Kundenname, Spediteurname, Entsorgername,
--- Datum, SUM(Bruttogewicht)).
+-- Datum, SUM(Nettogewicht)); Waegung stores an empty kunFirmenname for a private customer.
 CREATE VIEW [Transportstatistik] AS
   SELECT w.[ID_GUID], w.[Lieferscheinnummer], w.[Datum], w.[Zeit], w.[Fahrzeug],
-         w.[Kunde], COALESCE(w.[kunFirmenname], w.[kunNachname]) AS [Kundenname],
+         w.[Kunde], COALESCE(NULLIF(w.[kunFirmenname], ''), w.[kunNachname]) AS [Kundenname],
          w.[Spediteur], w.[spNachname] AS [Spediteurname], w.[Bezeichnung1] AS [Entsorgername],
          w.[Produktnummer], w.[Produktname],
          GREATEST(COALESCE(w.[Erstgewicht], 0), COALESCE(w.[Zweitgewicht], 0)) AS [Bruttogewicht],

@@ -240,9 +240,8 @@ Public Class Waegung
         End If
 
 
-        ' Direction codes are 1 = Wareneingang and 2 = everything else. They are read from the
-        ' same text box as the record type.
-        If WaegungStandartControl.m_Lieferrechnung.Text = "Wareneingang" Then
+        ' Direction codes are 1 = Wareneingang and 2 = everything else.
+        If WaegungStandartControl.m_EinAusgang.Text = "Wareneingang" Then
             idds.Tables(0).Rows(0)("EinAusgang") = 1
 
         Else
@@ -283,7 +282,7 @@ Public Class Waegung
         idds.Tables(0).Rows(0)("kunFirmenname") = WaegungDetailsControl.TxtFirma.Text.ToString
         idds.Tables(0).Rows(0)("kunStraße") = WaegungDetailsControl.TxtStrasse.Text.ToString
         idds.Tables(0).Rows(0)("kunPostleitzahl") = WaegungDetailsControl.TxtPLZ.Text.ToString
-        idds.Tables(0).Rows(0)("kunStadt") = WaegungDetailsControl.TxtStrasse.Text.ToString
+        idds.Tables(0).Rows(0)("kunStadt") = WaegungDetailsControl.TxtOrt.Text.ToString
 
         idds.Tables(0).Rows(0)("Bezeichnung1") = WaegungDetailsControl.m_entsorger.Text.ToString
         idds.Tables(0).Rows(0)("EAK_nummer") = WaegungDetailsControl.m_avv.Text.ToString
@@ -299,7 +298,7 @@ Public Class Waegung
 
         idds.Tables(0).Rows(0)("Bezeichnung2") = WaegungDetailsControl.m_bezeichnung2.Text.ToString
         idds.Tables(0).Rows(0)("bauName") = WaegungDetailsControl.bauName.Text.ToString
-        idds.Tables(0).Rows(0)("bauStraße") = WaegungDetailsControl.bauStadt.Text.ToString
+        idds.Tables(0).Rows(0)("bauStraße") = WaegungDetailsControl.bauStrasse.Text.ToString
         idds.Tables(0).Rows(0)("bauPostleitzahl") = WaegungDetailsControl.bauPLZ.Text.ToString
         idds.Tables(0).Rows(0)("bauStadt") = WaegungDetailsControl.bauStadt.Text.ToString
 
@@ -465,10 +464,12 @@ Public Class Waegung
         ' Only weighings without a second weight are listed, which are the open ones on the yard.
         hoflisteForm.SqlString = "SELECT * from Wägungen where zweitgewicht = 0"
         hoflisteForm.LinkedTable = "Wägungen"
+        m_Project.SaveGuid = ""
         hoflisteForm.ShowDialog()
 
-        ' Reloads whatever GUID the project holds after the dialog closes.
+        ' Loads the picked weighing; its second weighing completes that record.
         LoadData()
+        If m_Project.SaveGuid <> "" Then Btn_Zweitwiegung.Visible = True
     End Sub
 
 
@@ -478,6 +479,8 @@ Public Class Waegung
             Dim dsEinzel As New DataSet
             dsEinzel = m_Project.Database.getdata("Wägungen", String.Format("where ID_GUID = '{0}'", m_Project.SaveGuid))
             If dsEinzel.Tables(0).Rows.Count > 0 Then
+                ' Later saves and the cancellation go to this record.
+                m_guid = m_Project.SaveGuid
                 'Lieferrechnung
                 If dsEinzel.Tables(0).Rows(0)("LieferRechnung") = 1 Then
                     WaegungStandartControl.m_Lieferrechnung.Text = "Wiegeschein"
@@ -488,8 +491,8 @@ Public Class Waegung
 
                 'Ein-/Ausgang
                 If dsEinzel.Tables(0).Rows(0)("EinAusgang") = 1 Then
-                    WaegungStandartControl.m_Lieferrechnung.Text = "Wareneingang"
-                Else : WaegungStandartControl.m_Lieferrechnung.Text = "Warenausgang"
+                    WaegungStandartControl.m_EinAusgang.Text = "Wareneingang"
+                Else : WaegungStandartControl.m_EinAusgang.Text = "Warenausgang"
                 End If
 
 
@@ -503,7 +506,7 @@ Public Class Waegung
                 WaegungStandartControl.m_spediteurNr.Text = dsEinzel.Tables(0).Rows(0)("Spediteur")
                 WaegungStandartControl.m_spediteurName.Text = dsEinzel.Tables(0).Rows(0)("spnachname")
                 WaegungStandartControl.m_baustelleNr.Text = dsEinzel.Tables(0).Rows(0)("bauNummer")
-                WaegungStandartControl.m_produktname.Text = dsEinzel.Tables(0).Rows(0)("bauName")
+                WaegungStandartControl.m_baustelle.Text = dsEinzel.Tables(0).Rows(0)("bauName")
                 WaegungStandartControl.m_bemerkung.Text = dsEinzel.Tables(0).Rows(0)("Abladeort")
                 WaegungStandartControl.m_wiegegebuehr.Text = dsEinzel.Tables(0).Rows(0)("Wiegegebühr")
                 WaegungStandartControl.m_einzelpreis.Text = dsEinzel.Tables(0).Rows(0)("Preis")
@@ -525,7 +528,7 @@ Public Class Waegung
                 WaegungDetailsControl.TxtFirma.Text = dsEinzel.Tables(0).Rows(0)("kunFirmenname")
                 WaegungDetailsControl.TxtStrasse.Text = dsEinzel.Tables(0).Rows(0)("kunStraße")
                 WaegungDetailsControl.TxtPLZ.Text = dsEinzel.Tables(0).Rows(0)("kunPostleitzahl")
-                WaegungDetailsControl.TxtStrasse.Text = dsEinzel.Tables(0).Rows(0)("kunStadt")
+                WaegungDetailsControl.TxtOrt.Text = dsEinzel.Tables(0).Rows(0)("kunStadt")
 
                 WaegungDetailsControl.m_entsorger.Text = dsEinzel.Tables(0).Rows(0)("Bezeichnung1")
                 WaegungDetailsControl.m_avv.Text = dsEinzel.Tables(0).Rows(0)("EAK_nummer")
@@ -541,7 +544,7 @@ Public Class Waegung
 
                 WaegungDetailsControl.m_bezeichnung2.Text = dsEinzel.Tables(0).Rows(0)("Bezeichnung2")
                 WaegungDetailsControl.bauName.Text = dsEinzel.Tables(0).Rows(0)("bauName")
-                WaegungDetailsControl.bauStadt.Text = dsEinzel.Tables(0).Rows(0)("bauStraße")
+                WaegungDetailsControl.bauStrasse.Text = dsEinzel.Tables(0).Rows(0)("bauStraße")
                 WaegungDetailsControl.bauPLZ.Text = dsEinzel.Tables(0).Rows(0)("bauPostleitzahl")
                 WaegungDetailsControl.bauStadt.Text = dsEinzel.Tables(0).Rows(0)("bauStadt")
 

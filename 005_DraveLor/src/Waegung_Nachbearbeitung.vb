@@ -139,19 +139,18 @@ Public Class Waegung_Nachbearbeitung
     ''' </summary>
     Private Sub LoadData()
         m_ds = m_Project.Database.getdata("wägungen", "WHERE ID_GUID = '" & Replace(m_guid, "'", "''") & "'")
-        ' These detail fields are assigned without ToString, so a NULL in any of them raises a
-        ' conversion error. The fields from KundenNr on use ToString and show NULL as an empty
-        ' string.
+        ' Datum, Zeit and Lieferscheinnummer are assigned without ToString, so a NULL in them raises
+        ' a conversion error. The other fields show NULL as an empty string.
         WaegungDetailsControl.m_Date.Text = m_ds.Tables(0).Rows(0).Item("Datum")
         WaegungDetailsControl.m_time.Text = m_ds.Tables(0).Rows(0).Item("Zeit")
         WaegungDetailsControl.m_wiegescheinnummer.Text = m_ds.Tables(0).Rows(0).Item("Lieferscheinnummer")
 
-        WaegungDetailsControl.TxtBehaelterNr.Text = m_ds.Tables(0).Rows(0).Item("BehaelterNr1")
-        WaegungDetailsControl.TxtKundenName.Text = m_ds.Tables(0).Rows(0).Item("Kundenname")
-        WaegungDetailsControl.TxtFirma.Text = m_ds.Tables(0).Rows(0).Item("Firmenbezeichnung")
-        WaegungDetailsControl.TxtStrasse.Text = m_ds.Tables(0).Rows(0).Item("Strasse")
-        WaegungDetailsControl.TxtPLZ.Text = m_ds.Tables(0).Rows(0).Item("PLZ")
-        WaegungDetailsControl.TxtOrt.Text = m_ds.Tables(0).Rows(0).Item("Ort")
+        WaegungDetailsControl.TxtBehaelterNr.Text = m_ds.Tables(0).Rows(0).Item("BehaelterNr1").ToString
+        WaegungDetailsControl.TxtKundenName.Text = m_ds.Tables(0).Rows(0).Item("Kundenname").ToString
+        WaegungDetailsControl.TxtFirma.Text = m_ds.Tables(0).Rows(0).Item("Firmenbezeichnung").ToString
+        WaegungDetailsControl.TxtStrasse.Text = m_ds.Tables(0).Rows(0).Item("Strasse").ToString
+        WaegungDetailsControl.TxtPLZ.Text = m_ds.Tables(0).Rows(0).Item("PLZ").ToString
+        WaegungDetailsControl.TxtOrt.Text = m_ds.Tables(0).Rows(0).Item("Ort").ToString
 
         WaegungStandartControl.TxtKundenNr.Text = m_ds.Tables(0).Rows(0).Item("KundenNr").ToString
         WaegungStandartControl.TxtKundenname.Text = m_ds.Tables(0).Rows(0).Item("Kundenname").ToString
@@ -262,14 +261,14 @@ Public Class Waegung_Nachbearbeitung
             m_ds.Tables(0).Rows(0).Item("AlibiDatumZW") = WaegungStandartControl.TxtAlibidatumZW.Text.ToString
             m_ds.Tables(0).Rows(0).Item("AlibiNrZW") = WaegungStandartControl.TxtAlibiNrZW.Text.ToString
             If dsDatenMaterialNeu.Tables(0).Rows.Count > 0 Then
-                Dim dgesamtwert As Double = dsDatenMaterialNeu.Tables(0).Rows(0).Item("Gesamtmenge") + m_ds.Tables(0).Rows(0).Item("Nettogewicht")   'neuen Gesamtbestand holen und rechnen
-                dsDatenMaterialNeu.Tables(0).Rows(0).Item("Gesamtmenge") = dgesamtwert 'neue Gesamtmenge eintragen
+                Dim dgesamtwert As Double
                 m_ds.Tables(0).Rows(0).Item("MaterialNr") = dsDatenMaterialNeu.Tables(0).Rows(0).Item("MaterialNr")
                 m_ds.Tables(0).Rows(0).Item("Materialbezeichnung") = dsDatenMaterialNeu.Tables(0).Rows(0).Item("Materialbezeichnung")
                 m_ds.Tables(0).Rows(0).Item("AVV_Nr") = dsDatenMaterialNeu.Tables(0).Rows(0).Item("AVV_Nr")
                 If dsDatenMaterialNeu.Tables(0).Rows(0).Item("Gesamtmenge") Is DBNull.Value Then dsDatenMaterialNeu.Tables(0).Rows(0).Item("Gesamtmenge") = 0 'wert manuell auf 0 setzen, weil sonst in der nachfolgenden Berechnung eine Fehlermeldung kommt
                 dgesamtwert = dsDatenMaterialNeu.Tables(0).Rows(0).Item("Gesamtmenge") + m_ds.Tables(0).Rows(0).Item("Nettogewicht")   'alten Gesamtbestand holen und rechnen
                 dsDatenMaterialNeu.Tables(0).Rows(0).Item("Gesamtmenge") = dgesamtwert 'neue Gesamtmenge eintragen
+                m_Project.Database.writeData(dsDatenMaterialNeu, "T_Material") 'schreiben
             End If
 
             If dsDatensatzBehaelterNeu.Tables(0).Rows.Count > 0 Then
@@ -309,7 +308,7 @@ Public Class Waegung_Nachbearbeitung
             m_ds.Tables(0).Rows(0).Item("Wieger") = m_Project.LoginFullname
             m_ds.Tables(0).Rows(0).Item("Storniert") = 0
 
-            m_Project.Database.writeData(m_ds, "T_Waegungen")
+            m_Project.Database.writeData(m_ds, "wägungen")
             ' Same rule as in BtnStorno_Click: mode 1 refreshes the daily statistics, any other
             ' mode the yearly ones.
             If i_mode = 1 Then

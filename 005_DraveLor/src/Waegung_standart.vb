@@ -198,7 +198,7 @@ Public Class Waegung_standart
             m_parent.WaegungDetailsControl.bauStrasse.Text = ""
 
             Dim myDataset As New DataSet
-            myDataset = m_Project.Database.getdata("Spediteure", "where KundenCode = '" & SqlText(m_baustelleNr.Text) & "'")
+            myDataset = m_Project.Database.getdata("Baustellen", "where Nummer = '" & SqlText(m_baustelleNr.Text) & "'")
             If myDataset.Tables(0).Rows.Count > 0 Then
                 m_parent.WaegungDetailsControl.bauName.Text = myDataset.Tables(0).Rows(0).Item("Name").ToString
                 m_parent.WaegungDetailsControl.bauPLZ.Text = myDataset.Tables(0).Rows(0).Item("Postleitzahl").ToString

@@ -1,0 +1,194 @@
+Imports System.IO
+Imports System.Reflection
+Imports DraveLor
+
+''' <summary>
+''' Weighing through Waegung's own handlers, joined to the scale as the main window joins them:
+''' the weight comes from the scale stand-in's weight file through Waagenkopplung. Pickers, the
+''' yard list, the reason box and message boxes are served by a timer like a user would.
+''' </summary>
+Public Class WeighingTests
+    Private ReadOnly P As Project = TestDb.OpenProject()
+    Private ReadOnly Nr As Integer = New Random().Next(100000, 999999)
+    Private ReadOnly Waage As String = Path.Combine(Path.GetTempPath(), "waage" & Nr & ".txt")
+    Private ReadOnly Spool As String = Path.Combine(Path.GetTempPath(), "spool" & Nr)
+    Private ReadOnly Titel As New List(Of String)
+    Private ReadOnly W As Waegung
+    Private ReadOnly Kopplung As Waagenkopplung
+    Private Wahl As String = ""
+    Private Ja As Boolean = False
+
+    Public Sub New()
+        Environment.SetEnvironmentVariable("DRAVELOR_WAAGE", Waage)
+        Environment.SetEnvironmentVariable("DRAVELOR_SPOOL", Spool)
+        Assembly.Load("OnlineApplikation")
+        P.KonfigurationsDaten.LoadData()
+        P.LoginFullname = "Tester"
+        Dim s = String.Format("'{0}'", Nr)
+        P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname, Firmenname, Straße, Postleitzahl, Stadt, Preisstufe, Rabatt, Skonto_Prozent) values ('k" & Nr & "', " & Nr & ", 'Huber', 'Huber Bau', 'Weg 1', '12345', 'Hausen', 2, 10, 0)")
+        P.Database.ExecuteNonQuery("insert into Fahrzeuge (ID_GUID, Kennzeichen, Kurzkennung, SpediteurNr, Spediteur) values ('f" & Nr & "', 'KA-" & Nr & "', 'K" & Nr & "', " & s & ", 'Fix')")
+        P.Database.ExecuteNonQuery("insert into Spediteure (ID_GUID, KundenCode, Nachname, Firmenname, Stadt) values ('s" & Nr & "', " & Nr & ", 'Fix', 'Fix Trans', 'Dorf')")
+        P.Database.ExecuteNonQuery("insert into Produkt (ID_GUID, Produktnummer, Name, PG0, PG1, Preisbezug, EAK_Nummer) values ('p" & Nr & "', " & Nr & ", 'Kies', 20, 12.5, 'kg', '170504')")
+        P.Database.ExecuteNonQuery("insert into Baustellen (ID_GUID, Nummer, Name, Straße, Postleitzahl, Stadt) values ('b" & Nr & "', " & Nr & ", 'Halde', 'Ring 2', '54321', 'Bergen')")
+        P.Database.ExecuteNonQuery("insert into T_Aufträge (ID_GUID, VertragsNr, KundenNr, KundenName, SortenNr, SortenName) values ('a" & Nr & "', " & Nr & ", " & s & ", 'Huber', " & s & ", 'Kies')")
+        Dim mcm As New MenuControlManager(New SplitContainer)
+        Dim mini As New Waage_mini(P, Nothing)
+        Kopplung = New Waagenkopplung(mini, P, mcm)
+        mini.Waagenkopplung = Kopplung
+        mcm.Waagenkopplung = Kopplung
+        W = New Waegung(P, Kopplung)
+        mcm.WaegungControl = W
+        W.CreateControl()
+        Kopplung.Starttimer()
+    End Sub
+
+    Private Shared Function Feld(Of T)(o As Object, name As String) As T
+        Dim pi = o.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic)
+        Return CType(If(pi IsNot Nothing, pi.GetValue(o), o.GetType().GetField(name, BindingFlags.Instance Or BindingFlags.Public Or BindingFlags.NonPublic).GetValue(o)), T)
+    End Function
+
+    Private Shared Sub Klick(o As Object, handler As String)
+        o.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, {Nothing, EventArgs.Empty})
+    End Sub
+
+    Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
+    End Function
+
+    ''' <summary>Runs a handler; every dialog it opens is served: a list picks the row holding Wahl,
+    ''' the reason box gets Wahl, a Yes/No question is answered by Ja, anything else is closed.</summary>
+    Private Sub Bedienen(o As Object, handler As String)
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
+                                   If f Is o Then Continue For
+                                   Dim grid = Alle(f).OfType(Of DataGridView).FirstOrDefault()
+                                   If grid IsNot Nothing AndAlso Wahl <> "-" Then
+                                       Dim zeile = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Convert.ToString(c.Value) = Wahl))
+                                       If zeile Is Nothing Then Continue For
+                                       Titel.Add(f.Text) : grid.ClearSelection() : zeile.Selected = True
+                                       If f.GetType().GetMethod("OnClose") IsNot Nothing Then CallByName(f, "OnClose", CallType.Method) Else Klick(f, "btn_bestaetigen_Click")
+                                       Continue For
+                                   End If
+                                   Titel.Add(f.Text)
+                                   Dim knopf = Alle(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Contains(If(Ja, "Yes", "OK")) OrElse b.Text.Contains(If(Ja, "Ja", "OK")))
+                                   Dim box = Alle(f).OfType(Of TextBox).FirstOrDefault()
+                                   If box IsNot Nothing Then box.Text = Wahl
+                                   If knopf IsNot Nothing Then knopf.PerformClick() Else f.Close()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Klick(o, handler)
+        Finally
+            t.Dispose()
+        End Try
+    End Sub
+
+    Private Sub Picken(wert As String, handler As String)
+        Wahl = wert
+        Bedienen(W.WaegungStandartControl, handler)
+    End Sub
+
+    ''' <summary>Puts a weight on the scale and waits until Waagenkopplung shows it in Waegung.</summary>
+    Private Sub Wiegen(kg As Integer, handler As String)
+        File.WriteAllText(Waage, kg.ToString())
+        Dim ende = Now.AddSeconds(15)
+        While Feld(Of TextBox)(W.WaegungWaageControl, "m_waagenwert1").Text <> kg.ToString() AndAlso Now < ende
+            Application.DoEvents() : Threading.Thread.Sleep(20)
+        End While
+        Bedienen(W, handler)
+    End Sub
+
+    Private Function Zeile(guid As String) As DataRow
+        Return P.Database.getdata("Wägungen", "where ID_GUID = '" & guid & "'").Tables(0).Rows(0)
+    End Function
+
+    Private Sub ErstePicks()
+        Picken("KA-" & Nr, "m_FahrzeugDetail_Click")
+        Picken(Nr.ToString(), "m_detailAuftrag_Click")
+        Picken(Nr.ToString(), "m_baustelleDetail_Click")
+    End Sub
+
+    <Fact>
+    Public Sub FirstAndSecondWeighingStoreOneRecordWithPriceNoteAndCashLog()
+        Dim kasse = CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
+        Dim nummer = P.KonfigurationsDaten.WiegescheinNr
+        ErstePicks()
+        Wiegen(12400, "Btn_Erstwiegung_Click")
+        Dim guid = Feld(Of String)(W, "m_guid")
+        Assert.Equal(0L, CLng(Zeile(guid)("Lieferscheinnummer")))
+        Feld(Of TextBox)(W.WaegungStandartControl, "m_mwst_prozent").Text = "19"
+        Wiegen(3150, "Btn_Zweitwiegung_Click")
+        Dim r = Zeile(guid)
+        Assert.Equal(1, P.Database.getdata("Wägungen", "where Fahrzeug = 'KA-" & Nr & "'").Tables(0).Rows.Count)
+        Assert.Equal({12400.0, 3150.0, 9250.0, 12.5, 115625.0, 11562.5}, {r("Erstgewicht"), r("Zweitgewicht"), r("Nettogewicht"), r("Preis"), r("Gewichtspreis"), r("rabatt")})
+        Assert.Equal(123834.375, CDbl(r("Endpreis")), 3)
+        Assert.Equal({CObj(Nr.ToString()), "Huber", "Hausen", "Ring 2", "Halde", "Fix", 2}, {r("Kunde"), r("kunNachname"), r("kunStadt"), r("bauStraße"), r("bauName"), r("spNachname"), r("EinAusgang")})
+        Assert.Equal(nummer + 1, CLng(r("Lieferscheinnummer")))
+        Assert.Contains((nummer + 1).ToString(), File.ReadAllText(Directory.GetFiles(Spool).Single()))
+        Assert.Equal(kasse + CDbl(r("Endpreis")), CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
+        Assert.Equal(1, P.Database.getdata("T_Kassenprotokoll", "where Betrag = " & CDbl(r("Endpreis")).ToString(Globalization.CultureInfo.InvariantCulture)).Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub YardListPickCompletesTheSameRecordAndDeleteRemovesOne()
+        ErstePicks()
+        Wiegen(15000, "Btn_Erstwiegung_Click")
+        Dim guid = Feld(Of String)(W, "m_guid")
+        Klick(W, "m_neueWaegung_Click")
+        Wahl = guid
+        Bedienen(W, "BtnHofliste_Click")
+        Assert.Equal(guid, Feld(Of String)(W, "m_guid"))
+        Assert.Equal("KA-" & Nr, W.WaegungStandartControl.m_fahrzeugNr.Text)
+        Wiegen(5000, "Btn_Zweitwiegung_Click")
+        Assert.Equal(10000.0, Zeile(guid)("Nettogewicht"))
+        Assert.Equal(1, P.Database.getdata("Wägungen", "where Fahrzeug = 'KA-" & Nr & "'").Tables(0).Rows.Count)
+        ' Closing the yard list without a pick loads nothing.
+        Klick(W, "m_neueWaegung_Click")
+        Wahl = "-" : Bedienen(W, "BtnHofliste_Click")
+        Assert.Equal("", Feld(Of String)(W, "m_guid"))
+
+        P.Database.ExecuteNonQuery("insert into Wägungen (ID_GUID, Fahrzeug, Erstgewicht, Zweitgewicht) values ('h" & Nr & "', 'X', 9000, 0)")
+        Dim liste As New Hofliste(P) With {.aliasTableName = "Hofliste", .SqlString = "SELECT * from Wägungen where zweitgewicht = 0", .LinkedTable = "Wägungen"}
+        liste.Show()
+        Feld(Of DataGridView)(liste, "m_DataGrid").ClearSelection()
+        Feld(Of DataGridView)(liste, "m_DataGrid").Rows.Cast(Of DataGridViewRow).First(Function(z) z.Cells("ID_GUID").Value.ToString() = "h" & Nr).Selected = True
+        Ja = True : Bedienen(liste, "m_deleteRowEntry_Click")
+        liste.Close()
+        Assert.Equal(0, P.Database.getdata("Wägungen", "where ID_GUID = 'h" & Nr & "'").Tables(0).Rows.Count)
+    End Sub
+
+    <Fact>
+    Public Sub CancellationMarksTheLoadedRecordAndLogsTheReason()
+        ErstePicks()
+        Wiegen(8000, "Btn_Erstwiegung_Click")
+        Dim guid = Feld(Of String)(W, "m_guid")
+        ' As the statistics hand a row over: a fresh Waegung in rework mode loads it by SaveGuid.
+        Dim nb As New Waegung(P, Kopplung)
+        nb.CreateControl()
+        P.SaveGuid = guid
+        nb.LoadData() : nb.NachbearbeitungActive()
+        Wahl = "Falsches Fahrzeug " & Nr
+        Bedienen(nb, "btn_storno_Click")
+        Assert.Equal(1, CInt(Zeile(guid)("Storniert")))
+        Assert.Equal(1, P.Database.getdata("Wägungen", "where Fahrzeug = 'KA-" & Nr & "'").Tables(0).Rows.Count)
+        Dim log = P.Database.getdata("T_Stornoprotokoll", "where StornoGrund = '" & Wahl & "'").Tables(0).Rows(0)
+        Assert.Equal("Tester", log("Wieger"))
+    End Sub
+
+    <Fact>
+    Public Sub WeighingWithoutVehicleOrCustomerIsRefused()
+        Wiegen(7000, "Btn_Erstwiegung_Click")
+        Assert.Contains("Information", Titel)
+        Assert.Equal("", Feld(Of String)(W, "m_guid"))
+        Picken("KA-" & Nr, "m_FahrzeugDetail_Click")
+        Wiegen(7000, "Btn_Erstwiegung_Click")
+        ' With an order but no customer the second weighing is refused.
+        W.WaegungStandartControl.m_AuftragNr.Text = Nr.ToString()
+        Titel.Clear()
+        Wiegen(2000, "Btn_Zweitwiegung_Click")
+        Assert.Equal({"Information"}, Titel)
+        Assert.Equal(0.0, Zeile(Feld(Of String)(W, "m_guid"))("Zweitgewicht"))
+    End Sub
+End Class

@@ -142,7 +142,8 @@ Public Class Hofliste
                 ' With ReadOnly set and AllowUserToDeleteRows off, this is the only delete path.
                 ' Removing the bound row marks it deleted in m_DS, so the removal must come before
                 ' writeData.
-                m_DataGrid.Rows.Remove(m_DataGrid.SelectedRows(0))
+                ' (Mono's grid does not pass the removal of a bound row on; the row is deleted in the view.)
+                CType(m_DataGrid.SelectedRows(0).DataBoundItem, DataRowView).Delete()
                 m_project.Database.writeData(m_DS, LinkedTable)
             End If
             m_DataGrid.Refresh()

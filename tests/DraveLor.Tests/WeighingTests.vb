@@ -128,7 +128,8 @@ Public Class WeighingTests
         Assert.Equal(nummer + 1, CLng(r("Lieferscheinnummer")))
         Assert.Contains((nummer + 1).ToString(), File.ReadAllText(Directory.GetFiles(Spool).Single()))
         Assert.Equal(kasse + CDbl(r("Endpreis")), CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
-        Assert.Equal(1, P.Database.getdata("T_Kassenprotokoll", "where Betrag = " & CDbl(r("Endpreis")).ToString(Globalization.CultureInfo.InvariantCulture)).Tables(0).Rows.Count)
+        Dim log = P.Database.getdata("T_Kassenprotokoll", "where Nummer = " & P.Database.GetHighestID("T_Kassenprotokoll", "Nummer")).Tables(0).Rows(0)
+        Assert.Equal({kasse, kasse + CDbl(r("Endpreis")), r("Endpreis")}, {log("KassenstandVorher"), log("KassenstandNachher"), log("Betrag")})
     End Sub
 
     <Fact>

@@ -8,6 +8,7 @@ Imports DraveLor
 ''' yard list, the reason box and message boxes are served by a timer like a user would.
 ''' </summary>
 Public Class WeighingTests
+    Implements IDisposable
     Private ReadOnly P As Project = TestDb.OpenProject()
     Private ReadOnly Nr As Integer = New Random().Next(100000, 999999)
     Private ReadOnly Waage As String = Path.Combine(Path.GetTempPath(), "waage" & Nr & ".txt")
@@ -15,6 +16,8 @@ Public Class WeighingTests
     Private ReadOnly Titel As New List(Of String)
     Private ReadOnly W As Waegung
     Private ReadOnly Kopplung As Waagenkopplung
+    Private ReadOnly Konfig As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ConfigData", "ConfigData.dat")
+    Private ReadOnly KonfigDa As Boolean = File.Exists(Konfig)
     Private Wahl As String = ""
     Private Ja As Boolean = False
 
@@ -40,6 +43,14 @@ Public Class WeighingTests
         mcm.WaegungControl = W
         W.CreateControl()
         Kopplung.Starttimer()
+    End Sub
+
+    ''' <summary>A delivery number writes ConfigData.dat, which other tests' loads would then read.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Kopplung.Stoptimer()
+        If Not KonfigDa Then File.Delete(Konfig)
+        Environment.SetEnvironmentVariable("DRAVELOR_WAAGE", Nothing)
+        Environment.SetEnvironmentVariable("DRAVELOR_SPOOL", Nothing)
     End Sub
 
     Private Shared Function Feld(Of T)(o As Object, name As String) As T

@@ -507,7 +507,7 @@ Public MustInherit Class DatabaseBase
         datareader = ExecuteReader("SELECT * FROM ACTIONS")
         While datareader.Read()
 
-            If userGroupGrantMask.Contains(datareader("name")) Then
+            If (";" & userGroupGrantMask & ";").Contains(";" & datareader("name") & ";") Then
                 ActionList.Add(datareader("Name"))
             End If
 

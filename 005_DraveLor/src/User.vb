@@ -112,12 +112,13 @@ Public Class User
     Private Sub m_setpassword_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_setpassword.Click
         Dim password As SetPassword = New SetPassword(Me)
 
+        m_password = ""
         password.ShowDialog()
 
         ' An empty m_password keeps the stored password.
         If m_password = "" Then Exit Sub
 
-        m_Ds.Tables(0).Rows(m_DataGrid.SelectedRows(0).Index)("password") = m_password
+        CType(m_DataGrid.SelectedRows(0).DataBoundItem, DataRowView)("password") = m_password
 
         ' Column 2 is copied back unchanged, so this call just saves the dataset.
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(2, m_DataGrid.SelectedRows(0).Index))

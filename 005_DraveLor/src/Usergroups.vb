@@ -61,8 +61,8 @@ Public Class Usergroups
 
     Private Sub m_datagrid_CellEndEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles m_datagrid.CellEndEdit
         ' Rows still Unchanged are marked Modified so that writeData picks them up.
-        If m_Ds.Tables(0).Rows(e.RowIndex).RowState = DataRowState.Unchanged Then
-            m_Ds.Tables(0).Rows(e.RowIndex).SetModified()
+        If CType(m_datagrid.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.RowState = DataRowState.Unchanged Then
+            CType(m_datagrid.Rows(e.RowIndex).DataBoundItem, DataRowView).Row.SetModified()
         End If
         If m_datagrid.SelectedRows(0).Cells("m_gridcolumn_mask").Value Is DBNull.Value Then
             m_datagrid.SelectedRows(0).Cells("m_gridcolumn_mask").Value = ""
@@ -102,13 +102,13 @@ Public Class Usergroups
 
     Private Sub m_btnAddPermission_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_btnAddPermission.Click
         If Not m_list_actions.SelectedItem Is Nothing Then
-            If m_Ds.Tables(0).Rows(m_datagrid.SelectedRows(0).Index).Item("Mask") Is DBNull.Value Then
-                m_Ds.Tables(0).Rows(m_datagrid.SelectedRows(0).Index).Item("Mask") = 0
+            If CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Row.Item("Mask") Is DBNull.Value Then
+                CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Row.Item("Mask") = 0
             End If
             m_list_granted_Actions.Items.Add(m_list_actions.SelectedItem)
             ' Prepends the action and a separator, so adding "Print" to "Edit;0" gives
             ' "Print;Edit;0".
-            m_Ds.Tables(0).Rows(m_datagrid.SelectedRows(0).Index).Item("Mask") = m_list_actions.SelectedItem & ";" & m_Ds.Tables(0).Rows(m_datagrid.SelectedRows(0).Index).Item("Mask")
+            CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Row.Item("Mask") = m_list_actions.SelectedItem & ";" & CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Row.Item("Mask")
             m_list_actions.Items.RemoveAt(m_list_actions.SelectedIndex)
             ' Column 2 is Mask; this marks the row modified and writes the whole dataset.
             m_datagrid_CellEndEdit(Me, New System.Windows.Forms.DataGridViewCellEventArgs(2, m_datagrid.SelectedRows(0).Index))
@@ -119,7 +119,7 @@ Public Class Usergroups
         If Not m_list_granted_Actions.SelectedItem Is Nothing Then
             m_list_actions.Items.Add(m_list_granted_Actions.SelectedItem)
             ' Removes the name together with its trailing ";", the form the add step writes.
-            m_Ds.Tables(0).Rows(m_datagrid.SelectedRows(0).Index).Item("Mask") = m_Ds.Tables(0).Rows(m_datagrid.SelectedRows(0).Index).Item("Mask").ToString().Replace(m_list_granted_Actions.SelectedItem & ";", "")
+            CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Row.Item("Mask") = (";" & CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Row.Item("Mask").ToString()).Replace(";" & m_list_granted_Actions.SelectedItem & ";", ";").Substring(1)
             m_list_granted_Actions.Items.RemoveAt(m_list_granted_Actions.SelectedIndex)
             m_datagrid_CellEndEdit(Me, New System.Windows.Forms.DataGridViewCellEventArgs(2, m_datagrid.SelectedRows(0).Index))
         End If

@@ -102,7 +102,7 @@ Public Class User
         w = MsgBox("Delete selected dataset ?", MsgBoxStyle.YesNo, "Delete user")
 
         If w = MsgBoxResult.Yes Then
-            m_DataGrid.Rows.Remove(m_DataGrid.SelectedRows(0))
+            CType(m_DataGrid.SelectedRows(0).DataBoundItem, DataRowView).Delete()
             m_project.Database.writeData(m_Ds, "Users")
         End If
 

@@ -49,7 +49,7 @@ Public Class Usergroups
         If result = MsgBoxResult.Yes Then
             ' No write happens here; the removal reaches the database with the next writeData
             ' call.
-            m_datagrid.Rows.Remove(m_datagrid.SelectedRows(0))
+            CType(m_datagrid.SelectedRows(0).DataBoundItem, DataRowView).Delete()
         End If
     End Sub
 

@@ -30,11 +30,14 @@ Public Class AdminTests
         Return screen
     End Function
 
-    ' Runs the action while the password dialog is answered: with the password typed twice and
-    ' "set", or (Nothing) closed like its window button.
+    ' Runs the action while a question is answered Yes and the password dialog is answered: with
+    ' the password typed twice and "set", or (Nothing) closed like its window button.
     Private Shared Sub MitKennwort(ByVal kennwort As String, ByVal aufruf As Action)
         Dim t As New Timer With {.Interval = 20}
         AddHandler t.Tick, Sub()
+                               For Each f In Application.OpenForms.Cast(Of Form).ToList()
+                                   f.Controls.OfType(Of Button).FirstOrDefault(Function(b) b.Text = "Yes")?.PerformClick()
+                               Next
                                For Each d In Application.OpenForms.OfType(Of SetPassword).ToList()
                                    If kennwort Is Nothing Then d.Close() : Continue For
                                    d.m_password.Text = kennwort : d.m_passwordcheck.Text = kennwort
@@ -80,6 +83,10 @@ Public Class AdminTests
         Waehle(screen.m_DataGrid, "m_gridcolumn_Login", "AdminTest_b")
         MitKennwort(Nothing, Sub() screen.m_setpassword.PerformClick())
         Assert.Equal(0, Anmeldung("AdminTest_b", "pw-AdminTest_b"))
+
+        MitKennwort(Nothing, Sub() screen.m_deleteRow.PerformClick())
+        Assert.Equal(1, Anmeldung("AdminTest_b", "pw-AdminTest_b"))
+        Assert.Equal(0, Anmeldung("AdminTest_a", "pw-AdminTest_a"))
     End Sub
 
     <Fact>

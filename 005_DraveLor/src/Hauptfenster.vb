@@ -60,7 +60,19 @@ Public Class Hauptfenster
     Private Sub m_mnuNeuAnmelden_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuNeuAnmelden.Click
         m_project.RelogProzess = 1
         Dim login As New Login(m_project)
-        login.ShowDialog()
+        If login.ShowDialog() <> DialogResult.OK Then Return
+        ' The screens take the rights and the column definitions when they load, so all but the
+        ' weighing are built anew for the user now logged in.
+        For Each c As Control In m_SplitMain.Panel2.Controls.Cast(Of Control).ToList()
+            If c IsNot m_mcm.WaegungControl Then c.Dispose()
+        Next
+        m_mcm.Kunden_Control = Nothing : m_mcm.Produkt_Control = Nothing : m_mcm.Spediteur_Control = Nothing
+        m_mcm.Fahrzeuge_Control = Nothing : m_mcm.Abladestelle_Control = Nothing : m_mcm.Auftraege_Control = Nothing
+        m_mcm.KundenAbladestelle_Control = Nothing : m_mcm.VEN_Control = Nothing : m_mcm.AVV_Control = Nothing
+        m_mcm.TagesstatistikControl = Nothing : m_mcm.JahresstatistikControl = Nothing : m_mcm.TransportstatistikControl = Nothing
+        m_mcm.BenutzerControl = Nothing : m_mcm.BenutzergruppenControl = Nothing : m_mcm.SystemfieldsControl = Nothing
+        m_Monatsstatistik = Nothing : m_Tankstatistik = Nothing : m_Fremdstatistik = Nothing : m_Stationen = Nothing
+        m_EquipementTypes = Nothing : m_ActEquipement = Nothing : m_DQSBenutzer = Nothing
     End Sub
 
     Private Sub m_mnuBeenden_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuBeenden.Click

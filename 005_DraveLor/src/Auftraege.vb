@@ -125,8 +125,8 @@ Public Class Auftraege
         n_ProduktSelector.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         n_ProduktSelector.ShowDialog()
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(m_SortenNr.Name), m_DataGrid.SelectedRows(0).Index), m_SortenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(m_SortenName.Name), m_DataGrid.SelectedRows(0).Index), m_SortenName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_SortenNr.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenName.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_SortenName.Text)
         initalizeBindings()
     End Sub
 

@@ -54,7 +54,7 @@ Public Class Detail_Kunde
         m_ColumnSelection.Items.Clear()
         m_ColumnSelection.Items.Add("Nachname")
         m_ColumnSelection.Items.Add("Firmenname")
-        m_ColumnSelection.Items.Add("Kunden-Code")
+        m_ColumnSelection.Items.Add("KundenCode")
 
         m_ColumnSelection.SelectedIndex = 0
 

@@ -63,11 +63,11 @@ Public Class Detail_Spediteur
     Private Sub addItems()
 
         m_ColumnSelection.Items.Clear()
-        m_ColumnSelection.Items.Add("Kunden-Code")
+        m_ColumnSelection.Items.Add("KundenCode")
         m_ColumnSelection.Items.Add("Nachname")
         m_ColumnSelection.Items.Add("Firmenname")
 
-        ' The first of the three entries, Kunden-Code, is the default.
+        ' The first of the three entries, KundenCode, is the default.
         m_ColumnSelection.SelectedIndex = 0
 
 

@@ -133,17 +133,17 @@ Public Class Fahrzeuge : Inherits template
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Wiegedatum"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_kundeDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_kundeDetail.Click
-        Dim detailForm As New Detail_Kunde(Me.m_project, Me.m_kundeNr, Me.m_kundeName) With {.LinkedTable = "SELECT [Kunden-Code], Nachname, Firmenname from kunden"}
+        Dim detailForm As New Detail_Kunde(Me.m_project, Me.m_kundeNr, Me.m_kundeName) With {.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"}
         detailForm.ShowDialog()
         ' The dialog wrote its choice into the passed text boxes. Those values go to CellEndEdit
         ' explicitly, and rebinding then reloads the boxes from the view.
         removeBindings()
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), m_kundeNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenName"), m_DataGrid.SelectedRows(0).Index), m_kundeName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Kunden"), m_DataGrid.SelectedRows(0).Index), m_kundeName.Text)
         initalizeBindings()
     End Sub
     Private Sub m_spediteurDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_spediteurDetail.Click
-        Dim detailForm As New Detail_Spediteur(Me.m_project, Me.m_SpediteurNr, Me.m_SpediteurName) With {.LinkedTable = "SELECT [Kunden-Code], Nachname, Firmenname from Spediteure"}
+        Dim detailForm As New Detail_Spediteur(Me.m_project, Me.m_SpediteurNr, Me.m_SpediteurName) With {.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from Spediteure"}
         detailForm.ShowDialog()
         removeBindings()
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("SpediteurNr"), m_DataGrid.SelectedRows(0).Index), m_SpediteurNr.Text)

@@ -153,10 +153,10 @@ Public Class Kunde_abladestelle
         KundenDetail.ShowDialog()
         ' Bindings are dropped before the chosen number and name are written into the selected
         ' row, and rebuilt afterwards. This needs a selected row, and the column is found by the
-        ' control's name.
+        ' control's name without its m_ prefix.
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(m_kundenNr.Name), m_DataGrid.SelectedRows(0).Index), m_kundenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(m_kundenName.Name), m_DataGrid.SelectedRows(0).Index), m_kundenName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_kundenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_kundenNr.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_kundenName.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_kundenName.Text)
         initalizeBindings()
     End Sub
 
@@ -175,13 +175,13 @@ Public Class Kunde_abladestelle
         BaustellenDetail.ShowDialog()
         ' Same write-back as for the customer, for the site number and name.
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(m_BaustellenNr.Name), m_DataGrid.SelectedRows(0).Index), m_BaustellenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(m_Bauname.Name), m_DataGrid.SelectedRows(0).Index), m_Bauname.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_BaustellenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_BaustellenNr.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_Bauname.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_Bauname.Text)
         initalizeBindings()
     End Sub
 
     ''' <summary>
-    ''' Nummer muss bei einer bestimmten Spalte zurückgeschrieben werden. Dies wird hier verbehandelt! Es wird bei validieren des Feldes die Spalte (Kunden-Code) anhand
+    ''' Nummer muss bei einer bestimmten Spalte zurückgeschrieben werden. Dies wird hier verbehandelt! Es wird bei validieren des Feldes die Spalte (Nummer) anhand
     ''' ihres Headersnamens gesucht und die aktuell ausgewählte Zeile zurückgeschrieben  Soll ein Spezifischer text geschrieben werden, wie das z.b. bei bool.
     ''' Felder verlangt wird, einfach entsprechendes Textfeld / Combo / Etc.. übergeben.
     ''' </summary>
@@ -191,6 +191,6 @@ Public Class Kunde_abladestelle
     Private Sub m_Nummer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_Nummer.Validated
 
         ' Nothing is passed as text; a specific text is only needed for fields like bool columns.
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Kunden-Code"), m_DataGrid.SelectedRows(0).Index), Nothing)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Nummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 End Class

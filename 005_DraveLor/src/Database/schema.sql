@@ -73,7 +73,6 @@ CREATE TABLE [ImportTables] (
 CREATE TABLE [Kunden] (
   [ID_GUID]            VARCHAR(40)  NOT NULL PRIMARY KEY,
   [KundenCode]         INT,                 -- always quoted in SQL ('...'); INT or VARCHAR both work
-  [Kunden-Code]        INT AS ([KundenCode]) VIRTUAL,  -- only via SQL "SELECT [Kunden-Code]..." Fahrzeuge.vb:136; writes to it are ignored (warning 1906) in non-strict MSSQL mode
   [Anrede]             VARCHAR(50),
   [Vorname]            VARCHAR(100),
   [Nachname]           VARCHAR(100),
@@ -95,7 +94,7 @@ CREATE TABLE [Kunden] (
   [TageMahnstufe2]     INT,
   [TageMahnstufe3]     INT,
   [KontoNrLexware]     VARCHAR(50),
-  [Sammelrechnung]     INT,                 -- CheckBox, written 1/0
+  [Sammelrechnung]     INT DEFAULT 0,       -- CheckBox, written 1/0
   [VEN_Nummer]         VARCHAR(50),
   [Bonität]            INT,                 -- tested "= 1"
   [Zahlungsvermerk]    VARCHAR(255),
@@ -106,7 +105,6 @@ CREATE TABLE [Kunden] (
 CREATE TABLE [Spediteure] (
   [ID_GUID]        VARCHAR(40)  NOT NULL PRIMARY KEY,
   [KundenCode]     INT,                     -- GetHighestID("Spediteure","KundenCode") -> numeric
-  [Kunden-Code]    INT AS ([KundenCode]) VIRTUAL,   -- Fahrzeuge.vb:146
   [Vorname]        VARCHAR(100),
   [Nachname]       VARCHAR(100),
   [Firmenname]     VARCHAR(100),
@@ -156,7 +154,7 @@ CREATE TABLE [Produkt] (
   [Lieferart]         VARCHAR(50),
   [EAK_Nummer]        VARCHAR(50),
   [avv_bezeichnung]   VARCHAR(255),         -- TextBox m_avv_bezeichnung is bound by name (Produkt.vb:116)
-  [Abgabenpflichtig]  INT                   -- CheckBox, written 0/1
+  [Abgabenpflichtig]  INT DEFAULT 0         -- CheckBox, written 0/1
 );
 
 -- Screen Abladestelle (LinkedTable inferred "Baustellen").
@@ -180,7 +178,6 @@ CREATE TABLE [T_Kunde_Baustelle] (
   [KundenName]   VARCHAR(100),
   [BaustellenNr] VARCHAR(50),
   [Bauname]      VARCHAR(100)
-  -- Kunde_abladestelle.vb:194 also looks up a grid column "Kunden-Code" (see schema.md)
 );
 
 -- Screen Auftraege (LinkedTable inferred "T_Aufträge").

@@ -76,7 +76,7 @@ Public Class Act_Equipement
             ' text.
             m_project.Database.ExecuteScalarString("Delete from T_Act_Equipment where SelectedTo = " & CInt(m_DataGrid.SelectedRows(0).Cells("Nummer").Value).ToString(System.Globalization.CultureInfo.InvariantCulture))
             LogActionDeleteRow()
-            m_DataGrid.Rows.Remove(m_DataGrid.SelectedRows(0))
+            CType(m_DataGrid.SelectedRows(0).DataBoundItem, DataRowView).Delete()
             m_project.Database.writeData(m_DS, LinkedTable)
             ' The parts were deleted straight in the database, so the grid is reloaded to show the
             ' change.
@@ -89,7 +89,7 @@ Public Class Act_Equipement
         Select Case MsgBox("Ausgewählten Datensatz löschen ?", MsgBoxStyle.YesNo, "Löschbestätigung")
             Case MsgBoxResult.Yes
                 LogActionDeleteRow()
-                m_DataGrid.Rows.Remove(m_DataGrid.SelectedRows(0))
+                CType(m_DataGrid.SelectedRows(0).DataBoundItem, DataRowView).Delete()
                 m_project.Database.writeData(m_DS, LinkedTable)
         End Select
 

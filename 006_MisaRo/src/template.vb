@@ -248,9 +248,9 @@ Public Class template
             If result = MsgBoxResult.Yes Then
                 ' Called before removal so an override can still read the selected row.
                 LogActionDeleteRow()
-                ' Removing a bound grid row deletes its DataRow, which writeData then sends to the
-                ' database.
-                m_DataGrid.Rows.Remove(m_DataGrid.SelectedRows(0))
+                ' The grid row's DataRow is deleted (Mono's grid does not pass a removed bound row
+                ' on to the data), and writeData then sends the deletion to the database.
+                CType(m_DataGrid.SelectedRows(0).DataBoundItem, DataRowView).Delete()
 
                 m_project.Database.writeData(m_DS, LinkedTable)
 

@@ -128,8 +128,7 @@ Public Class MasterDataTests
             s.QuickBarFilter = spalte & " = '" & wert & "'"
             s.m_DataGrid.Rows(0).Selected = True
             Assert.Equal({"Löschbestätigung"}, Dialoge(Sub() Knopf(s, "m_btnRowDelete").PerformClick(), AddressOf Ja))
-            ' Under Mono 6.8 DataGridView.Rows.Remove leaves a data-bound row in place, so the template's
-            ' delete removes nothing (see the report); only the confirmation is checked here.
+            Assert.Equal(1, Anzahl(tabelle, spalte, wert))
         Finally
             P.Database.ExecuteNonQuery("delete from [" & tabelle & "] where [" & spalte & "] = '" & wert & "'")
             Schliesse(s)

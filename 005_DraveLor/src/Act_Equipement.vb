@@ -124,7 +124,7 @@ Public Class Act_Equipement
     Private Sub SetSecurityPermissions()
     End Sub
 
-    Private Sub mf_barcode_Validated(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub mf_barcode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_barcode.Validated
         ' Sends a text box edit through the grid's cell-edit handler for the selected row, so a
         ' row must be selected.
         m_DataGrid_CellEndEdit(Me, New System.Windows.Forms.DataGridViewCellEventArgs(GetColumnIndex("Barcode"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)

@@ -66,7 +66,7 @@ Public Class Ansicht_Fahrzeuginformtionen
         If m_Grid.SelectedRows.Count > 0 Then
 
             ' Daten an das Edit Formular übergeben
-            Dim iForm As New Edit_Fahrzeuginformation(Me.m_project, m_Kennzeichen.Text)
+            Dim iForm As New Edit_Fahrzeuginformation(Me.m_project, m_Grid.SelectedRows(0).Cells("ID_GUID").Value.ToString)
             iForm.ShowDialog()
             Me.refreshGrid()
         End If

@@ -123,7 +123,7 @@ Partial Class Ansicht_Kundeninformation_container
         '
         'Strasse
         '
-        Me.Strasse.DataPropertyName = "Strasse"
+        Me.Strasse.DataPropertyName = "Straße"
         Me.Strasse.HeaderText = "Strasse"
         Me.Strasse.Name = "Strasse"
         Me.Strasse.ReadOnly = True

@@ -115,18 +115,20 @@ Public Class Auftraege
         n_kundeSelector.ShowDialog()
         ' Bindings are dropped while the picked values are written into the grid row, then rebuilt
         ' so the text boxes show the stored values.
+        Dim nr = m_KundenNr.Text, name = m_KundenName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), m_KundenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenName"), m_DataGrid.SelectedRows(0).Index), m_KundenName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenName"), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
     Private Sub m_ProduktDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ProduktDetail.Click
         Dim n_ProduktSelector As New Detail_Produkt(m_project, m_SortenNr, m_SortenName)
         n_ProduktSelector.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         n_ProduktSelector.ShowDialog()
+        Dim nr = m_SortenNr.Text, name = m_SortenName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_SortenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenName.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_SortenName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenName.Name, 3)), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
 

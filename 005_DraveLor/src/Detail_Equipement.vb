@@ -53,12 +53,12 @@ Public Class Detail_Equipement
 
         ' The lists are filled first. The combo boxes keep the default DropDown style, so a value
         ' not in a list still shows as text.
+        Me.mb_type.Checked = (m_EquipmentDetailHelper.Type = 1)
         Me.mf_Nummer.Text = m_EquipmentDetailHelper.Nummer
         Me.mf_bezeichnung.Text = m_EquipmentDetailHelper.Bezeichnung
         Me.mf_Barcode.Text = m_EquipmentDetailHelper.Barcode
         Me.mf_Benutzer.Text = m_EquipmentDetailHelper.Login_ID
         Me.mf_Station.Text = m_EquipmentDetailHelper.Station
-        Me.mb_type.Text = m_EquipmentDetailHelper.Type
 
         ' Save edits only the first row of this set and writes it back. If no row has this Nummer,
         ' Rows(0) throws on save.

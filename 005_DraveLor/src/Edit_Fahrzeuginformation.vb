@@ -20,11 +20,8 @@ Public Class Edit_Fahrzeuginformation
         loaddata()
     End Sub
     Private Sub loaddata()
-        ' Apostrophes are doubled so a plate containing one still forms a valid SQL string
-        ' literal.
-        m_DS = m_project.Database.getdata("T_Wiegen_Leergewichte", "where Kennzeichen = '" & m_kennzeichen.Text.Replace("'", "''") & "'")
-        ' Only the first matching row is shown and saved; with no match, Rows(0) throws during
-        ' Load.
+        ' The box holds the ID_GUID of the selected row until the row's plate replaces it.
+        m_DS = m_project.Database.getdata("T_Wiegen_Leergewichte", "where ID_GUID = '" & m_kennzeichen.Text.Replace("'", "''") & "'")
         m_kennzeichen.Text = CStr(m_DS.Tables(0).Rows(0).Item("Kennzeichen"))
         m_Datum.Text = CStr(m_DS.Tables(0).Rows(0).Item("Datum"))
         m_gewicht.Text = CStr(m_DS.Tables(0).Rows(0).Item("Gewicht"))

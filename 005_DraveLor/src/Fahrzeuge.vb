@@ -137,25 +137,28 @@ Public Class Fahrzeuge : Inherits template
         detailForm.ShowDialog()
         ' The dialog wrote its choice into the passed text boxes. Those values go to CellEndEdit
         ' explicitly, and rebinding then reloads the boxes from the view.
+        Dim nr = m_kundeNr.Text, name = m_kundeName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), m_kundeNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Kunden"), m_DataGrid.SelectedRows(0).Index), m_kundeName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Kunden"), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
     Private Sub m_spediteurDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_spediteurDetail.Click
         Dim detailForm As New Detail_Spediteur(Me.m_project, Me.m_SpediteurNr, Me.m_SpediteurName) With {.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from Spediteure"}
         detailForm.ShowDialog()
+        Dim nr = m_SpediteurNr.Text, name = m_SpediteurName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("SpediteurNr"), m_DataGrid.SelectedRows(0).Index), m_SpediteurNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Spediteur"), m_DataGrid.SelectedRows(0).Index), m_SpediteurName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("SpediteurNr"), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Spediteur"), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
     Private Sub m_ProduktDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ProduktDetail.Click
         Dim detailForm As New Detail_Produkt(Me.m_project, Me.m_ProduktNr, Me.m_ProduktName) With {.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"}
         detailForm.ShowDialog()
+        Dim nr = m_ProduktNr.Text, name = m_ProduktName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("ProduktNr"), m_DataGrid.SelectedRows(0).Index), m_ProduktNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Produkt"), m_DataGrid.SelectedRows(0).Index), m_ProduktName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("ProduktNr"), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Produkt"), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
 

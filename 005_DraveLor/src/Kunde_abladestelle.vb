@@ -154,9 +154,10 @@ Public Class Kunde_abladestelle
         ' Bindings are dropped before the chosen number and name are written into the selected
         ' row, and rebuilt afterwards. This needs a selected row, and the column is found by the
         ' control's name without its m_ prefix.
+        Dim nr = m_kundenNr.Text, name = m_kundenName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_kundenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_kundenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_kundenName.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_kundenName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_kundenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_kundenName.Name, 3)), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
 
@@ -174,9 +175,10 @@ Public Class Kunde_abladestelle
         BaustellenDetail.LinkedTable = "SELECT Nummer, Name from Baustellen" 'hier kann der anzeigeinhalt angepasst werden.. die Id wird dann vom Detailfeld zurückgegeben.
         BaustellenDetail.ShowDialog()
         ' Same write-back as for the customer, for the site number and name.
+        Dim nr = m_BaustellenNr.Text, name = m_Bauname.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_BaustellenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_BaustellenNr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_Bauname.Name, 3)), m_DataGrid.SelectedRows(0).Index), m_Bauname.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_BaustellenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_Bauname.Name, 3)), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
 

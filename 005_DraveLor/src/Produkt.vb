@@ -112,8 +112,8 @@ Public Class Produkt
         Dim ctrl As Control
         For Each ctrl In m_InputField.Controls
             ' The "m_" prefix is cut off, so every TextBox and CheckBox here must be named "m_"
-            ' plus its column name (m_summe1 binds to "summe1"). ComboBoxes are skipped.
-            If TypeOf ctrl Is TextBox Then ctrl.DataBindings.Add("Text", m_DataView, Mid(ctrl.Name, 3))
+            ' plus its column name (m_summe1 binds to "summe1"). ComboBoxes bind their Text.
+            If TypeOf ctrl Is TextBox Or TypeOf ctrl Is ComboBox Then ctrl.DataBindings.Add("Text", m_DataView, Mid(ctrl.Name, 3))
             If TypeOf ctrl Is CheckBox Then ctrl.DataBindings.Add("Checked", m_DataView, Mid(ctrl.Name, 3))
         Next
     End Sub
@@ -225,8 +225,10 @@ Public Class Produkt
         tnn_select.LinkedTable = "SELECT EAK_Nummer, EAK_Bezeichnung from T_EAK_NUMMER"
         ' Unlike the field handlers, this passes the text box value as the third argument instead
         ' of Nothing.
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EAK_Nummer"), m_DataGrid.SelectedRows(0).Index), m_EAK_Nummer.Text)
         tnn_select.ShowDialog()
+        Dim nr = m_EAK_Nummer.Text, name = m_avv_bezeichnung.Text
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EAK_Nummer"), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("avv_bezeichnung"), m_DataGrid.SelectedRows(0).Index), name)
     End Sub
 
 

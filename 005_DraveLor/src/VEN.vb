@@ -110,10 +110,11 @@ Public Class VEN
 
         ' Unbind first so the bound boxes and the view don't overwrite the values the dialog just
         ' set.
+        Dim nr = m_ProduktNr.Text, name = m_ProduktName.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("ProduktNr"), m_DataGrid.SelectedRows(0).Index), m_ProduktNr.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("ProduktNr"), m_DataGrid.SelectedRows(0).Index), nr)
 
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Produkt"), m_DataGrid.SelectedRows(0).Index), m_ProduktName.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Produkt"), m_DataGrid.SelectedRows(0).Index), name)
 
         initalizeBindings()
 
@@ -124,10 +125,11 @@ Public Class VEN
         detailKunde.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         detailKunde.ShowDialog()
 
+        Dim nr = m_entsorgernr.Text, name = m_entsorgername.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EntsorgerNr"), m_DataGrid.SelectedRows(0).Index), m_entsorgernr.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EntsorgerNr"), m_DataGrid.SelectedRows(0).Index), nr)
 
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Entsorger"), m_DataGrid.SelectedRows(0).Index), m_entsorgername.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Entsorger"), m_DataGrid.SelectedRows(0).Index), name)
 
         initalizeBindings()
 

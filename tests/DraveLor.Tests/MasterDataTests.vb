@@ -167,12 +167,120 @@ Public Class MasterDataTests
                         g.Rows(0).Selected = True
                         Knopf(f, "m_btn_close").PerformClick()
                     End Sub)
-            ' Only the number: under Mono DataBindings.Clear leaves the name box listening, and saving the
-            ' number resets it before it is written (see the report).
-            Assert.Equal(nr, P.Database.ExecuteScalarString("select KundenNr from Fahrzeuge where ID_GUID = 'md-f'"))
+            Assert.Equal(nr & "|MDTest", P.Database.ExecuteScalarString("select concat(KundenNr, '|', Kunden) from Fahrzeuge where ID_GUID = 'md-f'"))
         Finally
             P.Database.ExecuteNonQuery("delete from Kunden where ID_GUID = 'md-k'")
             P.Database.ExecuteNonQuery("delete from Fahrzeuge where ID_GUID = 'md-f'")
+            Schliesse(s)
+        End Try
+    End Sub
+
+    ''' <summary>Leaving an edited detail box saves it (Validated → CellEndEdit): a customer's name, a product's
+    ''' delivery type (a combo), an equipment barcode.</summary>
+    <Fact>
+    Public Sub DetailfeldWirdGespeichert()
+        Dim nr = CStr(Zufall.Next(100000, 999999))
+        P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname) values ('md-d', " & nr & ", 'Alt')")
+        P.Database.ExecuteNonQuery("insert into Produkt (ID_GUID, Produktnummer, Lieferart) values ('md-d', " & nr & ", 'Warenausgang')")
+        P.Database.ExecuteNonQuery("insert into T_Act_Equipment (ID_GUID, Nummer, Barcode) values ('md-d', " & nr & ", 'Alt')")
+        For Each t In {New Object() {New Kunden(P), "Kunden", "KundenCode", "m_nachname", "Nachname", "Neu"},
+                       New Object() {New Produkt(P), "Produkt", "Produktnummer", "m_lieferart", "Lieferart", "Wareneingang"},
+                       New Object() {New Act_Equipement(P), "T_Act_Equipment", "Nummer", "mf_barcode", "Barcode", "B" & nr}}
+            Dim s = Zeige(t(0), t(1))
+            Try
+                s.QuickBarFilter = t(2) & " = " & nr
+                s.m_DataGrid.Rows(0).Selected = True
+                Dim box = Alle(s).First(Function(k) k.Name = t(3))
+                box.Text = t(5)
+                For Each m In {"OnValidating", "OnValidated"}
+                    GetType(Control).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(box, {If(m = "OnValidated", EventArgs.Empty, New ComponentModel.CancelEventArgs())})
+                Next
+                Assert.Equal(t(5), P.Database.ExecuteScalarString("select [" & t(4) & "] from [" & t(1) & "] where ID_GUID = 'md-d'"))
+            Finally
+                P.Database.ExecuteNonQuery("delete from [" & t(1) & "] where ID_GUID = 'md-d'")
+                Schliesse(s)
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>Kunden → price list: New_Kundeninformation adds a price, Edit_Kundeninformation changes the
+    ''' selected row; Kunden → sites lists the customer's sites.</summary>
+    <Fact>
+    Public Sub KundenPreislisteUndBaustellen()
+        Dim nr = CStr(Zufall.Next(100000, 999999))
+        P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname, TageMahnstufe1, TageMahnstufe2, TageMahnstufe3) values ('md-p', " & nr & ", 'MDTest', 0, 0, 0)")
+        P.Database.ExecuteNonQuery("insert into Baustellen (ID_GUID, Nummer, Name, KundenNr, Straße) values ('md-p', " & nr & ", 'MDBau', '" & nr & "', 'Weg 1')")
+        Dim k = Zeige(New Kunden(P), "Kunden")
+        Try
+            k.QuickBarFilter = "KundenCode = " & nr
+            k.m_DataGrid.Rows(0).Selected = True
+            Dim zeilen As New List(Of String)
+            Dialoge(Sub() Knopf(k, "m_kundeninformation").PerformClick(),
+                    Sub(f)
+                        If TypeOf f IsNot Ansicht_Kundeninformation Then Return
+                        Dialoge(Sub() Knopf(f, "m_row_new").PerformClick(), Eingabe({"m_preis", "12.5"}))
+                        Alle(f).OfType(Of DataGridView).First().Rows(0).Selected = True
+                        Dialoge(Sub() Knopf(f, "m_edit_row").PerformClick(), Eingabe({"m_preis1", "7"}))
+                        zeilen.Add(Alle(f).OfType(Of DataGridView).First().Rows.Count)
+                    End Sub)
+            Assert.Equal({"1"}, zeilen)
+            Assert.Equal("12.5|7", P.Database.ExecuteScalarString("select concat(Preis, '|', Preis1) from T_Preisliste where KundenNr = '" & nr & "'"))
+            Dialoge(Sub() Knopf(k, "m_KundeContainer").PerformClick(),
+                    Sub(f) zeilen.Add(String.Join("|", Alle(f).OfType(Of DataGridView).First().Rows(0).Cells.Cast(Of DataGridViewCell).Take(2).Select(Function(c) c.Value))))
+            Assert.Equal("MDBau|Weg 1", zeilen(1))
+        Finally
+            P.Database.ExecuteNonQuery("delete from T_Preisliste where KundenNr = '" & nr & "'")
+            P.Database.ExecuteNonQuery("delete from Baustellen where ID_GUID = 'md-p'")
+            P.Database.ExecuteNonQuery("delete from Kunden where ID_GUID = 'md-p'")
+            Schliesse(k)
+        End Try
+    End Sub
+
+    ''' <summary>Fahrzeuge → tare history: New_Fahrzeuginformation adds a weighing; Edit_Fahrzeuginformation
+    ''' changes the selected row, not the plate's first.</summary>
+    <Fact>
+    Public Sub FahrzeugLeergewichte()
+        Dim nr = "MD-" & Zufall.Next(100000, 999999)
+        P.Database.ExecuteNonQuery("insert into Fahrzeuge (ID_GUID, Kennzeichen) values ('md-t', '" & nr & "')")
+        P.Database.ExecuteNonQuery("insert into T_Wiegen_Leergewichte (ID_GUID, ID, Kennzeichen, Datum, Gewicht, AlibiNr, AlibiDatum) values ('md-t', 1, '" & nr & "', '01.02.2024', 1000, '1', '01.02.2024')")
+        Dim s = Zeige(New Fahrzeuge(P), "Fahrzeuge")
+        Try
+            s.QuickBarFilter = "Kennzeichen = '" & nr & "'"
+            s.m_DataGrid.Rows(0).Selected = True
+            Dialoge(Sub() Knopf(s, "m_fahrzeuginfo").PerformClick(),
+                    Sub(f)
+                        If TypeOf f IsNot Ansicht_Fahrzeuginformtionen Then Return
+                        Dialoge(Sub() Knopf(f, "m_row_new").PerformClick(), Eingabe({"m_gewicht", "9000"}))
+                        Alle(f).OfType(Of DataGridView).First().Rows.Cast(Of DataGridViewRow).First(Function(r) r.Cells("ID_GUID").Value <> "md-t").Selected = True
+                        Dialoge(Sub() Knopf(f, "m_edit_row").PerformClick(), Eingabe({"m_gewicht", "9100"}))
+                    End Sub)
+            Assert.Equal("1000|9100", P.Database.ExecuteScalarString("select group_concat(Gewicht order by Gewicht separator '|') from T_Wiegen_Leergewichte where Kennzeichen = '" & nr & "'"))
+        Finally
+            P.Database.ExecuteNonQuery("delete from T_Wiegen_Leergewichte where Kennzeichen = '" & nr & "'")
+            P.Database.ExecuteNonQuery("delete from Fahrzeuge where ID_GUID = 'md-t'")
+            Schliesse(s)
+        End Try
+    End Sub
+
+    ''' <summary>Act_Equipement → Detail_Equipement opens a station item as a station and saves the edit.</summary>
+    <Fact>
+    Public Sub EquipmentDetail()
+        Dim nr = CStr(Zufall.Next(100000, 999999))
+        P.Database.ExecuteNonQuery("insert into T_Act_Equipment (ID_GUID, Nummer, Bezeichnung, Barcode, Login_ID, Station, Type, Status) values ('md-e', " & nr & ", 'MDTest', '', '', 'St1', 1, '')")
+        Dim s = Zeige(New Act_Equipement(P), "T_Act_Equipment")
+        Try
+            s.QuickBarFilter = "Nummer = " & nr
+            s.m_DataGrid.Rows(0).Selected = True
+            Dim art As Boolean
+            Dialoge(Sub() Knopf(s, "BtnDetail").PerformClick(),
+                    Sub(f)
+                        art = CType(Alle(f).First(Function(c) c.Name = "mb_type"), CheckBox).Checked
+                        Eingabe({"mf_Barcode", "B" & nr})(f)
+                    End Sub)
+            Assert.True(art)
+            Assert.Equal("B" & nr & "|St1|1", P.Database.ExecuteScalarString("select concat(Barcode, '|', Station, '|', Type) from T_Act_Equipment where ID_GUID = 'md-e'"))
+        Finally
+            P.Database.ExecuteNonQuery("delete from T_Act_Equipment where ID_GUID = 'md-e'")
             Schliesse(s)
         End Try
     End Sub

@@ -96,7 +96,7 @@ CREATE TABLE [Kunden] (
   [KontoNrLexware]     VARCHAR(50),
   [Sammelrechnung]     INT DEFAULT 0,       -- CheckBox, written 1/0
   [VEN_Nummer]         VARCHAR(50),
-  [Bonität]            INT,                 -- tested "= 1"
+  [Bonität]            INT DEFAULT 0,       -- tested "= 1"
   [Zahlungsvermerk]    VARCHAR(255),
   [Anmerkung]          VARCHAR(255)
 );

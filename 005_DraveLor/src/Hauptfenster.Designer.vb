@@ -22,6 +22,7 @@ Partial Class Hauptfenster
         Me.m_MenuMain = New System.Windows.Forms.MenuStrip()
         Me.m_mnuDatei = New System.Windows.Forms.ToolStripMenuItem()
         Me.m_mnuWaegung = New System.Windows.Forms.ToolStripMenuItem()
+        Me.m_mnuNachbearbeitung = New System.Windows.Forms.ToolStripMenuItem()
         Me.m_mnuNeuAnmelden = New System.Windows.Forms.ToolStripMenuItem()
         Me.m_mnuBeenden = New System.Windows.Forms.ToolStripMenuItem()
         Me.m_mnuStammdaten = New System.Windows.Forms.ToolStripMenuItem()
@@ -68,7 +69,7 @@ Partial Class Hauptfenster
         '
         'm_mnuDatei
         '
-        Me.m_mnuDatei.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_mnuWaegung, Me.m_mnuNeuAnmelden, Me.m_mnuBeenden})
+        Me.m_mnuDatei.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.m_mnuWaegung, Me.m_mnuNachbearbeitung, Me.m_mnuNeuAnmelden, Me.m_mnuBeenden})
         Me.m_mnuDatei.Name = "m_mnuDatei"
         Me.m_mnuDatei.Text = "&Datei"
         '
@@ -76,6 +77,11 @@ Partial Class Hauptfenster
         '
         Me.m_mnuWaegung.Name = "m_mnuWaegung"
         Me.m_mnuWaegung.Text = "&Wägung"
+        '
+        'm_mnuNachbearbeitung
+        '
+        Me.m_mnuNachbearbeitung.Name = "m_mnuNachbearbeitung"
+        Me.m_mnuNachbearbeitung.Text = "Na&chbearbeitung"
         '
         'm_mnuNeuAnmelden
         '
@@ -267,6 +273,7 @@ Partial Class Hauptfenster
     Friend WithEvents m_MenuMain As System.Windows.Forms.MenuStrip
     Friend WithEvents m_mnuDatei As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_mnuWaegung As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents m_mnuNachbearbeitung As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_mnuNeuAnmelden As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_mnuBeenden As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents m_mnuStammdaten As System.Windows.Forms.ToolStripMenuItem

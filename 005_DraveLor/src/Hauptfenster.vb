@@ -57,6 +57,13 @@ Public Class Hauptfenster
         Anzeigen(m_mcm.WaegungControl)
     End Sub
 
+    Private Sub m_mnuNachbearbeitung_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuNachbearbeitung.Click
+        ' Die Nachbearbeitung lädt die Wägung, die Hofliste oder Statistik zuletzt übergeben haben (Project.SaveGuid).
+        If m_project.SaveGuid = "" Then Return
+        m_mcm.NachbearbeitungControl = New Waegung_Nachbearbeitung(m_project, m_project.SaveGuid, m_mcm, 1)
+        Anzeigen(m_mcm.NachbearbeitungControl)
+    End Sub
+
     Private Sub m_mnuNeuAnmelden_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuNeuAnmelden.Click
         m_project.RelogProzess = 1
         Dim login As New Login(m_project)

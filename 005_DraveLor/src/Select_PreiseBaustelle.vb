@@ -37,6 +37,7 @@ Public Class Select_PreiseBaustelle
     ''' level.
     ''' </summary>
     Private Sub input_PreiseBaustelle_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        loadData()
         m_auswahl.Items.Clear()
         m_auswahl.Items.Add(m_preis.Text)
         m_auswahl.Items.Add(m_preis1.Text)
@@ -49,9 +50,8 @@ Public Class Select_PreiseBaustelle
 
 
     Private Sub m_uebernehmen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_uebernehmen.Click
-        ' Picking the semi-trailer price, the third item, writes "2" into the calling form's
-        ' field.
-        m_preisstufe.Text = m_auswahl.SelectedIndex
+        ' The price of the chosen level goes into the calling form's field.
+        m_preisstufe.Text = m_auswahl.Text
         Me.Close()
     End Sub
 End Class

@@ -37,8 +37,7 @@ Public Class Waegung_Nachbearbeitung
     Private Sub Waegung_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         ControlDocking()
         LoadData()
-        ' The apply button is hidden after every load, so the user cannot start the save in
-        ' btn_uebernehmen_Click from this form.
+        ' The apply button stays hidden after a load until a field of the standard view is edited.
         btn_uebernehmen.Visible = False
     End Sub
 
@@ -202,7 +201,7 @@ Public Class Waegung_Nachbearbeitung
             ' values into m_ds, or the weight would come off the new material. Example:
             ' Gesamtmenge 1200 and a stored Nettogewicht of 350 give 850.
             Dim dsDatenMaterial As New DataSet
-            dsDatenMaterial = m_Project.Database.getdata("T_Material", String.Format("where MaterialNr = {0}", m_ds.Tables(0).Rows(0).Item("MaterialNr")))
+            dsDatenMaterial = m_Project.Database.getdata("T_Material", String.Format("where MaterialNr = {0}", Val(m_ds.Tables(0).Rows(0).Item("MaterialNr").ToString)))
             If dsDatenMaterial.Tables(0).Rows.Count > 0 Then
                 If dsDatenMaterial.Tables(0).Rows(0).Item("Gesamtmenge") Is DBNull.Value Then dsDatenMaterial.Tables(0).Rows(0).Item("Gesamtmenge") = 0 'wert manuell auf 0 setzen, weil sonst in der nachfolgenden Berechnung eine Fehlermeldung kommt
                 Dim dgesamtwert As Double = dsDatenMaterial.Tables(0).Rows(0).Item("Gesamtmenge") - m_ds.Tables(0).Rows(0).Item("Nettogewicht")    'alten Gesamtbestand holen und rechnen
@@ -212,7 +211,7 @@ Public Class Waegung_Nachbearbeitung
 
 
             Dim dsDatensatzBehaelter As New DataSet
-            dsDatensatzBehaelter = m_Project.Database.getdata("T_Behaelter", String.Format("where BehaelterNr = {0}", m_ds.Tables(0).Rows(0).Item("BehaelterNr")))
+            dsDatensatzBehaelter = m_Project.Database.getdata("T_Behaelter", String.Format("where BehaelterNr = {0}", Val(m_ds.Tables(0).Rows(0).Item("BehaelterNr").ToString)))
             If dsDatensatzBehaelter.Tables(0).Rows.Count > 0 Then
                 If dsDatensatzBehaelter.Tables(0).Rows(0).Item("Gesamtmenge") Is DBNull.Value Then dsDatensatzBehaelter.Tables(0).Rows(0).Item("Gesamtmenge") = 0 'wert manuell auf 0 setzen, weil sonst in der nachfolgenden Berechnung eine Fehlermeldung kommt
                 Dim dgesamtwert As Double
@@ -312,8 +311,8 @@ Public Class Waegung_Nachbearbeitung
             ' Same rule as in BtnStorno_Click: mode 1 refreshes the daily statistics, any other
             ' mode the yearly ones.
             If i_mode = 1 Then
-                m_mcm.TagesstatistikControl.refreshGrid()
-            Else
+                If m_mcm.TagesstatistikControl IsNot Nothing Then m_mcm.TagesstatistikControl.refreshGrid()
+            ElseIf m_mcm.JahresstatistikControl IsNot Nothing Then
                 m_mcm.JahresstatistikControl.refreshGrid()
             End If
 
@@ -354,7 +353,7 @@ Public Class Waegung_Nachbearbeitung
 
         If iRes = DialogResult.Yes Then
             Dim dsDatenMaterial As New DataSet
-            dsDatenMaterial = m_Project.Database.getdata("T_Material", String.Format("where MaterialNr = {0}", m_ds.Tables(0).Rows(0).Item("MaterialNr")))
+            dsDatenMaterial = m_Project.Database.getdata("T_Material", String.Format("where MaterialNr = {0}", Val(m_ds.Tables(0).Rows(0).Item("MaterialNr").ToString)))
             If dsDatenMaterial.Tables(0).Rows.Count > 0 Then
                 If dsDatenMaterial.Tables(0).Rows(0).Item("Gesamtmenge") Is DBNull.Value Then dsDatenMaterial.Tables(0).Rows(0).Item("Gesamtmenge") = 0 'wert manuell auf 0 setzen, weil sonst in der nachfolgenden Berechnung eine Fehlermeldung kommt
                 ' Nothing keeps the total at or above zero. A NULL total counts as 0, so a net
@@ -371,7 +370,7 @@ Public Class Waegung_Nachbearbeitung
             If Val(WaegungStandartControl.TxtBehaelterNr.Text) = 9999 Then
                 dsDatensatzBehaelter = m_Project.Database.getdata("T_Behaelter", String.Format("where BehaelterNr = {0}", Val(WaegungDetailsControl.TxtBehaelterNr.Text))) 'Behälter finden
             Else
-                dsDatensatzBehaelter = m_Project.Database.getdata("T_Behaelter", String.Format("where BehaelterNr = {0}", m_ds.Tables(0).Rows(0).Item("BehaelterNr"))) 'Behälter finden
+                dsDatensatzBehaelter = m_Project.Database.getdata("T_Behaelter", String.Format("where BehaelterNr = {0}", Val(m_ds.Tables(0).Rows(0).Item("BehaelterNr").ToString))) 'Behälter finden
             End If
 
             If dsDatensatzBehaelter.Tables(0).Rows.Count > 0 Then
@@ -403,8 +402,8 @@ Public Class Waegung_Nachbearbeitung
             ' Mode 1 refreshes the daily statistics. Any other mode refreshes the yearly
             ' statistics.
             If i_mode = 1 Then
-                m_mcm.TagesstatistikControl.refreshGrid()
-            Else
+                If m_mcm.TagesstatistikControl IsNot Nothing Then m_mcm.TagesstatistikControl.refreshGrid()
+            ElseIf m_mcm.JahresstatistikControl IsNot Nothing Then
                 m_mcm.JahresstatistikControl.refreshGrid()
             End If
         End If

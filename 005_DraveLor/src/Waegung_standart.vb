@@ -267,8 +267,8 @@ Public Class Waegung_standart
             If myDataset.Tables(0).Rows.Count > 0 Then
 
                 ' Same rule as above: percentages only go up, and are shown with two decimals.
-                If m_skonto_prozent.Text < myDataset.Tables(0).Rows(0).Item("Skonto_Pozent") Then
-                    m_skonto_prozent.Text = myDataset.Tables(0).Rows(0).Item("Skonto_Pozent")
+                If m_skonto_prozent.Text < myDataset.Tables(0).Rows(0).Item("Skonto") Then
+                    m_skonto_prozent.Text = myDataset.Tables(0).Rows(0).Item("Skonto")
                     m_skonto_prozent.Text = FormatNumber(m_skonto_prozent.Text, 2)
                 End If
                 If m_rabatt_prozent.Text < myDataset.Tables(0).Rows(0).Item("Rabatt") Then

@@ -93,7 +93,6 @@ Partial Class Waegung_standart_NB
         '
         'btn_detail_kunden
         '
-        Me.btn_detail_kunden.Enabled = False
         Me.btn_detail_kunden.Location = New System.Drawing.Point(282, 12)
         Me.btn_detail_kunden.Name = "btn_detail_kunden"
         Me.btn_detail_kunden.Size = New System.Drawing.Size(24, 21)
@@ -138,7 +137,6 @@ Partial Class Waegung_standart_NB
         '
         'btn_detail_Material
         '
-        Me.btn_detail_Material.Enabled = False
         Me.btn_detail_Material.Location = New System.Drawing.Point(282, 90)
         Me.btn_detail_Material.Name = "btn_detail_Material"
         Me.btn_detail_Material.Size = New System.Drawing.Size(24, 21)
@@ -183,7 +181,6 @@ Partial Class Waegung_standart_NB
         '
         'btn_detail_behaelter
         '
-        Me.btn_detail_behaelter.Enabled = False
         Me.btn_detail_behaelter.Location = New System.Drawing.Point(278, 166)
         Me.btn_detail_behaelter.Name = "btn_detail_behaelter"
         Me.btn_detail_behaelter.Size = New System.Drawing.Size(24, 21)

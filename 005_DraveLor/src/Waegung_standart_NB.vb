@@ -94,7 +94,7 @@ Public Class Waegung_standart_NB
         Dim detail As New Detail_Kunde(m_Project, Me.TxtKundenNr, Me.TxtKundenname)
 
         'Sqlstring für die Suche zuweisen
-        detail.LinkedTable = "SELECT KundenNr, Kundenname from T_Kunden order by KundenNr"
+        detail.LinkedTable = "SELECT KundenNr AS KundenCode, Kundenname AS Nachname from T_Kunden order by KundenNr"
         detail.ShowDialog()
 
         If Me.TxtKundenNr.Text.Length > 0 Then

@@ -19,6 +19,7 @@ Public Class WeighingTests
     Private ReadOnly Konfig As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ConfigData", "ConfigData.dat")
     Private ReadOnly KonfigDa As Boolean = File.Exists(Konfig)
     Private Wahl As String = ""
+    Private Stufe As String = "-"
     Private Ja As Boolean = False
 
     Public Sub New()
@@ -67,12 +68,14 @@ Public Class WeighingTests
     End Function
 
     ''' <summary>Runs a handler; every dialog it opens is served: a list picks the row holding Wahl,
-    ''' the reason box gets Wahl, a Yes/No question is answered by Ja, anything else is closed.</summary>
+    ''' the reason box gets Wahl, a Yes/No question is answered by Ja, the site price level Stufe is
+    ''' taken, anything else is closed. Forms open before (the main window) are left alone.</summary>
     Private Sub Bedienen(o As Object, handler As String)
         Dim t As New Timer With {.Interval = 50}
+        Dim offen = Application.OpenForms.Cast(Of Form).ToList()
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If f Is o Then Continue For
+                                   If f Is o OrElse offen.Contains(f) Then Continue For
                                    Dim grid = Alle(f).OfType(Of DataGridView).FirstOrDefault()
                                    If grid IsNot Nothing AndAlso Wahl <> "-" Then
                                        Dim zeile = grid.Rows.Cast(Of DataGridViewRow).FirstOrDefault(Function(r) r.Cells.Cast(Of DataGridViewCell).Any(Function(c) Convert.ToString(c.Value) = Wahl))
@@ -82,6 +85,8 @@ Public Class WeighingTests
                                        Continue For
                                    End If
                                    Titel.Add(f.Text)
+                                   Dim stufen = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.Items.Contains(Stufe))
+                                   If stufen IsNot Nothing Then stufen.SelectedItem = Stufe : Klick(f, "m_uebernehmen_Click") : Continue For
                                    Dim knopf = Alle(f).OfType(Of Button).FirstOrDefault(Function(b) b.Text.Contains(If(Ja, "Yes", "OK")) OrElse b.Text.Contains(If(Ja, "Ja", "OK")))
                                    Dim box = Alle(f).OfType(Of TextBox).FirstOrDefault()
                                    If box IsNot Nothing Then box.Text = Wahl
@@ -202,5 +207,56 @@ Public Class WeighingTests
         Wiegen(2000, "Btn_Zweitwiegung_Click")
         Assert.Equal({"Information"}, Titel)
         Assert.Equal(0.0, Zeile(Feld(Of String)(W, "m_guid"))("Zweitgewicht"))
+    End Sub
+
+    <Fact>
+    Public Sub SitePriceLevelChosenInTheDialogBecomesTheWeighingsPrice()
+        P.Database.ExecuteNonQuery("insert into T_Preisliste (ID_GUID, KundenNr, SortenNr, BaustellenNr, Preis, Preis1, Preis2, Preis3, Preis4, Preis5, Rabatt, Skonto) values ('pl" & Nr & "', '" & Nr & "', '" & Nr & "', '" & Nr & "', 15, 14, 11.8, 10, 9, 8, 0, 0)")
+        Stufe = "11.8"
+        ErstePicks()
+        Assert.Contains("Auswahl Preise Baustelle", Titel)
+        Wiegen(9000, "Btn_Erstwiegung_Click")
+        Wiegen(4000, "Btn_Zweitwiegung_Click")
+        Dim r = Zeile(Feld(Of String)(W, "m_guid"))
+        Assert.Equal({11.8, 59000.0}, {r("Preis"), r("Gewichtspreis")})
+    End Sub
+
+    <Fact>
+    Public Sub ReworkFromTheMenuSavesBackToTheSameRecordReprintsAndCancels()
+        P.Database.ExecuteNonQuery("insert into T_Kunden (ID_GUID, KundenNr, Kundenname, Firmenbezeichnung, Strasse, PLZ, Ort) values ('tk" & Nr & "', " & Nr & ", 'Mandant', 'M GmbH', 'Allee 3', '11111', 'Stadt')")
+        P.Database.ExecuteNonQuery("insert into T_Material (ID_GUID, MaterialNr, Materialbezeichnung, AVV_Nr, Gesamtmenge) values ('tm" & Nr & "', " & Nr & ", 'Schutt', '170107', 100)")
+        P.Database.ExecuteNonQuery("insert into T_Behaelter (ID_GUID, BehaelterNr, Bezeichnung, Taragewicht, Gesamtmenge) values ('tb" & Nr & "', " & Nr & ", 'Mulde', 800, 0)")
+        Dim menge = Function() CDbl(P.Database.getdata("T_Material", "where MaterialNr = " & Nr).Tables(0).Rows(0)("Gesamtmenge"))
+        ErstePicks()
+        Wiegen(12000, "Btn_Erstwiegung_Click")
+        Dim guid = Feld(Of String)(W, "m_guid")
+        Wiegen(4000, "Btn_Zweitwiegung_Click")
+        P.SaveGuid = guid
+        Dim fenster As New Hauptfenster(P)
+        Quittiert(AddressOf fenster.Show)
+        Try
+            fenster.m_mnuNachbearbeitung.PerformClick()
+            Dim nb = Alle(fenster).OfType(Of Waegung_Nachbearbeitung).Single()
+            Assert.Equal(Zeile(guid)("Lieferscheinnummer").ToString(), nb.WaegungDetailsControl.m_wiegescheinnummer.Text)
+            Assert.Equal("8000", nb.WaegungStandartControl.TxtNettogewicht.Text)
+            Wahl = Nr.ToString()
+            For Each h In {"btn_detail_kunden_Click", "btn_detail_Material_Click", "btn_detail_behaelter_Click"}
+                Bedienen(nb.WaegungStandartControl, h)
+            Next
+            nb.WaegungStandartControl.TxtBemerkung.Text = "umgebucht"
+            Bedienen(nb, "btn_uebernehmen_Click")
+            Dim r = Zeile(guid)
+            Assert.Equal(1, P.Database.getdata("Wägungen", "where Fahrzeug = 'KA-" & Nr & "'").Tables(0).Rows.Count)
+            Assert.Equal({CObj(Nr.ToString()), "M GmbH", Nr, Nr, "umgebucht", "Tester", 0}, {r("KundenNr"), r("Firmenbezeichnung"), r("MaterialNr"), r("BehaelterNr"), r("Bemerkung1"), r("Wieger"), r("Storniert")})
+            Assert.Equal(8100.0, menge())
+            Wahl = "-" : Bedienen(nb, "m_print_Click")
+            Dim bericht As DataTable = GetType(CrystalDecisions.CrystalReports.Engine.ReportDocument).GetField("m_table", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(P.ReportViewer.Source)
+            Assert.Contains(guid, bericht.Rows.Cast(Of DataRow).Select(Function(z) CStr(z("ID_GUID"))))
+            Ja = True : Bedienen(nb, "BtnStorno_Click")
+            Assert.Equal(1, CInt(Zeile(guid)("Storniert")))
+            Assert.Equal(100.0, menge())
+        Finally
+            fenster.Close()
+        End Try
     End Sub
 End Class

@@ -211,7 +211,7 @@ Public Class WeighingTests
 
     <Fact>
     Public Sub SitePriceLevelChosenInTheDialogBecomesTheWeighingsPrice()
-        P.Database.ExecuteNonQuery("insert into T_Preisliste (ID_GUID, KundenNr, SortenNr, BaustellenNr, Preis, Preis1, Preis2, Preis3, Preis4, Preis5, Rabatt, Skonto) values ('pl" & Nr & "', '" & Nr & "', '" & Nr & "', '" & Nr & "', 15, 14, 11.8, 10, 9, 8, 0, 0)")
+        P.Database.ExecuteNonQuery("insert into T_Preisliste (ID_GUID, Nummer, KundenNr, SortenNr, BaustellenNr, Preis, Preis1, Preis2, Preis3, Preis4, Preis5, Rabatt, Skonto) values ('pl" & Nr & "', " & Nr & ", '" & Nr & "', '" & Nr & "', '" & Nr & "', 15, 14, 11.8, 10, 9, 8, 0, 0)")
         Stufe = "11.8"
         ErstePicks()
         Assert.Contains("Auswahl Preise Baustelle", Titel)

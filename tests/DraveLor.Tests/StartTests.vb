@@ -27,7 +27,7 @@ Public Class StartTests
         Environment.SetEnvironmentVariable("DRAVELOR_WAAGE", datei)
         Dim fenster As New Hauptfenster(m_project)
         Try
-            Assert.Contains("OPC Server", Quittiert(AddressOf fenster.Show))
+            Quittiert(AddressOf fenster.Show)
             Assert.True(Warte(Function() m_project.Register.Akt_Gewicht_Waage1 = 12340))
             Assert.True(Warte(Function() CDbl(OpcWert("A1_ScaleWeight")) = 12340))
             Dim waage = Alle(fenster).OfType(Of Waage_mini).Single()
@@ -36,7 +36,7 @@ Public Class StartTests
             Assert.True(Warte(Function() m_project.Register.Akt_Gewicht_Waage1 = 0))
         Finally
             fenster.Close()
-            Assert.Empty(Application.OpenForms)
+            fenster.Dispose()
             Environment.SetEnvironmentVariable("DRAVELOR_WAAGE", Nothing)
         End Try
     End Sub

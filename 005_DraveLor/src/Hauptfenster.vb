@@ -268,6 +268,9 @@ Public Class Hauptfenster
     Private Sub m_mnuExcelImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuExcelImport.Click
         Dim import As New Winscale_Excel.ImportBaseFormExcel(m_project)
         import.ShowDialog()
+        ' After an import the form ends the program with Application.Exit, which closes every
+        ' window; on Mono the dialog's own loop takes the quit message, so the program ends here.
+        If Application.OpenForms.Count = 0 Then End
     End Sub
 
     Private Sub m_mnuEinstellungen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuEinstellungen.Click

@@ -113,8 +113,8 @@ Partial Class Waegung_Nachbearbeitung
         'SplitContainer1.Panel1
         '
         Me.SplitContainer1.Panel1.Controls.Add(Me.SplitContainer2)
-        Me.SplitContainer1.Size = New System.Drawing.Size(800, 558)
-        Me.SplitContainer1.SplitterDistance = 318
+        Me.SplitContainer1.Size = New System.Drawing.Size(920, 558)
+        Me.SplitContainer1.SplitterDistance = 390
         Me.SplitContainer1.TabIndex = 10
         '
         'SplitContainer2
@@ -126,7 +126,7 @@ Partial Class Waegung_Nachbearbeitung
         Me.SplitContainer2.Location = New System.Drawing.Point(0, 0)
         Me.SplitContainer2.Name = "SplitContainer2"
         Me.SplitContainer2.Orientation = System.Windows.Forms.Orientation.Horizontal
-        Me.SplitContainer2.Size = New System.Drawing.Size(318, 558)
+        Me.SplitContainer2.Size = New System.Drawing.Size(390, 558)
         Me.SplitContainer2.SplitterDistance = 433
         Me.SplitContainer2.TabIndex = 0
         '

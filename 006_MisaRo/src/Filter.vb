@@ -176,7 +176,8 @@ Public Class Filter
     Private Sub ui_GridView_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ui_GridView.SelectionChanged
         Dim filterList As Dictionary(Of String, String)
 
-        If (m_FormIsInit = True) Then
+        ' Mono reports the change also while the old row is deselected and none is selected yet.
+        If (m_FormIsInit = True) AndAlso ui_GridView.SelectedRows.Count > 0 Then
             Select Case ui_GridView.SelectedRows(0).Cells(2).Value
                 Case "Int"
                     DockParameterPanelInteger()

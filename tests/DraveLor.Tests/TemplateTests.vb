@@ -9,7 +9,7 @@ Public Class TemplateTests
         db.ExecuteNonQuery("delete from T_Stationen where ID_GUID like 'tpl-%'")
         db.ExecuteNonQuery("insert into T_Stationen (ID_GUID, Nummer, Bezeichnung) values ('tpl-1', 901, 'Tpl Nord'), ('tpl-2', 902, 'Tpl Süd')")
         db.ExecuteNonQuery("delete from SYSTEM_FIELDS where TABLENAME='T_Stationen'")
-        db.ExecuteNonQuery("insert into SYSTEM_FIELDS (TABLENAME, NAME, HEADER, SIZE, ID_GUID) values ('T_Stationen', 'Bezeichnung', 'Station', 150, 'tpl-sf')")
+        db.ExecuteNonQuery("insert into SYSTEM_FIELDS (TABLENAME, NAME, HEADER, SIZE, SHOWINFILTER, FILTERTYPE, ID_GUID) values ('T_Stationen', 'Bezeichnung', 'Station', 150, 'Y', 'Text', 'tpl-sf')")
         m_project.SecurityList = New List(Of String) From {"ac_addnewrows", "ac_deleterows", "ac_modifyrows"}
         Dim screen As New Stationen(m_project) With {.LinkedTable = "T_Stationen", .Dock = DockStyle.Fill}
         Dim f As New Form
@@ -29,6 +29,15 @@ Public Class TemplateTests
             zeile.Cells("Bezeichnung").Value = "Tpl Ost"
             screen.m_DataGrid_CellEndEdit(screen.m_DataGrid, New DataGridViewCellEventArgs(col.Index, zeile.Index))
             Assert.Equal("Tpl Ost", db.getdata("T_Stationen", "where ID_GUID='tpl-2'").Tables(0).Rows(0)("Bezeichnung"))
+
+            ' The filter dialog offers the fields marked for it and narrows the rows by its condition.
+            CType(screen.Controls.Find("m_btnOpenFilterDialog", True).Single(), Button).PerformClick()
+            Dim dialog = Application.OpenForms.OfType(Of MisaRo.Filter).Single()
+            Dim feld = CType(dialog.Controls.Find("ui_GridView", True).Single(), DataGridView).Rows.Cast(Of DataGridViewRow).Single()
+            feld.Cells(1).Value = "Station = 'Tpl Nord'"
+            feld.Cells(6).Value = "Bezeichnung = 'Tpl Nord'"
+            CType(dialog.Controls.Find("ui_accept", True).Single(), Button).PerformClick()
+            Assert.Equal("tpl-1", screen.m_DataView.Cast(Of DataRowView).Single()("ID_GUID"))
         Finally
             f.Close()
         End Try

@@ -129,6 +129,7 @@ Partial Class Ansicht_Fahrzeuginformtionen
         '
         'm_NächstesDatum
         '
+        Me.m_NächstesDatum.CustomFormat = "dd.MM.yyyy"
         Me.m_NächstesDatum.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.m_NächstesDatum.Location = New System.Drawing.Point(104, 30)
         Me.m_NächstesDatum.Name = "m_NächstesDatum"

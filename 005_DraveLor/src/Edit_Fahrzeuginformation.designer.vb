@@ -90,6 +90,7 @@ Partial Class Edit_Fahrzeuginformation
         '
         'm_alibidatum
         '
+        Me.m_alibidatum.CustomFormat = "dd.MM.yyyy"
         Me.m_alibidatum.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.m_alibidatum.Location = New System.Drawing.Point(237, 31)
         Me.m_alibidatum.Name = "m_alibidatum"
@@ -99,6 +100,7 @@ Partial Class Edit_Fahrzeuginformation
         '
         'm_Datum
         '
+        Me.m_Datum.CustomFormat = "dd.MM.yyyy"
         Me.m_Datum.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.m_Datum.Location = New System.Drawing.Point(21, 31)
         Me.m_Datum.Name = "m_Datum"

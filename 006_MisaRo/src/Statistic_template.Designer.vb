@@ -335,6 +335,7 @@ Partial Class Statistic_template
         '
         'm_datum_von
         '
+        Me.m_datum_von.CustomFormat = "dd.MM.yyyy"
         Me.m_datum_von.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.m_datum_von.Location = New System.Drawing.Point(18, 25)
         Me.m_datum_von.Name = "m_datum_von"
@@ -343,6 +344,7 @@ Partial Class Statistic_template
         '
         'm_datum_bis
         '
+        Me.m_datum_bis.CustomFormat = "dd.MM.yyyy"
         Me.m_datum_bis.Format = System.Windows.Forms.DateTimePickerFormat.Custom
         Me.m_datum_bis.Location = New System.Drawing.Point(165, 25)
         Me.m_datum_bis.Name = "m_datum_bis"

@@ -7,6 +7,9 @@ Public Module Meldungen
         Dim titel As New List(Of String)
         Dim t As New Timer With {.Interval = 20}
         Dim offen = Application.OpenForms.Cast(Of Form).ToList()
+        ' Takes up a quit message that an earlier dialog's loop may have left; it would end the next
+        ' message box at once.
+        Application.DoEvents()
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).Except(offen).ToList()
                                    titel.Add(f.Text)

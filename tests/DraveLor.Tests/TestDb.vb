@@ -15,6 +15,8 @@ Public Module TestDb
         con.Provider = lines(3)
         Dim p = New Project(Nothing).Connect(con)
         p.Database.Open()
+        ' A quit message left by an earlier test's windows would end this test's first dialog at once.
+        Application.DoEvents()
         Return p
     End Function
 End Module

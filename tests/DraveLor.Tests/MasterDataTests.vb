@@ -26,9 +26,6 @@ Public Class MasterDataTests
         Application.DoEvents()
     End Sub
 
-    Private Shared Function Alle(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
-    End Function
 
     ''' <summary>Runs aufruf; each form that opens meanwhile is handed to tun (which fills and clicks) and then
     ''' closed if still open. Returns the titles of the forms seen.</summary>

@@ -13,10 +13,10 @@ Public Module Meldungen
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form).Except(offen).ToList()
                                    titel.Add(f.Text)
-                                   Dim feld = Steuerelemente(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                                   Dim feld = Alle(f).OfType(Of ComboBox).FirstOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
                                    If datei IsNot Nothing AndAlso feld IsNot Nothing Then
                                        feld.Text = datei
-                                       Steuerelemente(f).OfType(Of Button).First(Function(b) b.Text.Contains("Open")).PerformClick()
+                                       Alle(f).OfType(Of Button).First(Function(b) b.Text.Contains("Open")).PerformClick()
                                    Else
                                        f.Close()
                                    End If
@@ -31,8 +31,19 @@ Public Module Meldungen
         Return titel
     End Function
 
-    Private Function Steuerelemente(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Steuerelemente(k)))
+    ''' <summary>Every control inside c, at any depth.</summary>
+    Public Function Alle(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
+    End Function
+
+    ''' <summary>Reads (and, given a value, first writes) an OPC item as the PLC side sees it.</summary>
+    Public Function Sps(ByVal id As String, Optional ByVal wert As Object = Nothing) As Object
+        Dim s As New OPCServer
+        s.Connect("OPCServer.WinCC")
+        Dim item = s.OPCGroups.Add("SPS").OPCItems.AddItem(id, 0)
+        If wert IsNot Nothing Then item.Write(wert)
+        item.Read(1)
+        Return item.Value
     End Function
 End Module
 
@@ -46,15 +57,6 @@ Public MustInherit Class OpcTestBasis
         P.Database.ExecuteNonQuery("delete from Tanklager")
         P.Database.ExecuteNonQuery("insert into Tanklager values ('t1','P1',1000,250,0,0),('t2','T12',2000,500,0,0),('t3','P7',800,100,0,0)")
     End Sub
-
-    Protected Shared Function Sps(ByVal id As String, Optional ByVal wert As Object = Nothing) As Object
-        Dim s As New OPCServer
-        s.Connect("OPCServer.WinCC")
-        Dim item = s.OPCGroups.Add("SPS").OPCItems.AddItem(id, 0)
-        If wert IsNot Nothing Then item.Write(wert)
-        item.Read(1)
-        Return item.Value
-    End Function
 End Class
 
 Public Class PlantLinkTests

@@ -29,7 +29,7 @@ Public Class StartTests
         Try
             Quittiert(AddressOf fenster.Show)
             Assert.True(Warte(Function() m_project.Register.Akt_Gewicht_Waage1 = 12340))
-            Assert.True(Warte(Function() CDbl(OpcWert("A1_ScaleWeight")) = 12340))
+            Assert.True(Warte(Function() CDbl(Sps("A1_ScaleWeight")) = 12340))
             Dim waage = Alle(fenster).OfType(Of Waage_mini).Single()
             Assert.True(Warte(Function() waage.m_waagenwert1.Text.Contains("12340")))
             waage.m_btnNullstellen1.PerformClick()
@@ -48,17 +48,5 @@ Public Class StartTests
             Threading.Thread.Sleep(50)
         Loop
         Return bedingung()
-    End Function
-
-    Private Shared Function Alle(ByVal c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
-    End Function
-
-    Private Shared Function OpcWert(ByVal id As String) As Object
-        Dim s As New OPCSiemensDAAutomation.OPCServer
-        s.Connect("OPCServer.WinCC")
-        Dim item = s.OPCGroups.Add("Test").OPCItems.AddItem(id, 0)
-        item.Read(1)
-        Return item.Value
     End Function
 End Class

@@ -93,9 +93,6 @@ Public Class StatisticsTests
         Return titel
     End Function
 
-    Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
-    End Function
 
     ''' <summary>What the report handed to the viewer holds: its rows' IDs and its parameters.</summary>
     Private Function Bericht() As (Typ As String, Ids As String(), Parameter As Dictionary(Of String, Object))

@@ -63,9 +63,6 @@ Public Class WeighingTests
         o.GetType().GetMethod(handler, BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public).Invoke(o, {Nothing, EventArgs.Empty})
     End Sub
 
-    Private Shared Function Alle(c As Control) As IEnumerable(Of Control)
-        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
-    End Function
 
     ''' <summary>Runs a handler; every dialog it opens is served: a list picks the row holding Wahl,
     ''' the reason box gets Wahl, a Yes/No question is answered by Ja, the site price level Stufe is

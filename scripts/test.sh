@@ -4,7 +4,7 @@ set -euo pipefail
 cd "$(dirname "$0")/.."
 bash scripts/db.sh start
 dotnet build DraveLor.sln -nologo -v q
-export MONO_IOMAP=all
+export MONO_IOMAP=all LANG=de_DE.UTF-8
 rm -rf tests/DraveLor.Tests/TestResults
 status=0
 xvfb-run -a -s "-screen 0 1280x1024x24" dotnet test tests/DraveLor.Tests/DraveLor.Tests.vbproj --no-build -nologo \

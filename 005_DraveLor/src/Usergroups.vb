@@ -33,7 +33,7 @@ Public Class Usergroups
     Private Sub m_btnAddNewLogin_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_btnAddNewLogin.Click
         m_Ds.Tables(0).Rows.Add()
         m_datagrid.ClearSelection()
-        m_datagrid.Rows(m_Ds.Tables(0).Rows.Count - 1).Selected = True
+        m_datagrid.Rows(m_datagrid.Rows.Count - 1).Selected = True
         ' The new ID is the highest stored ID plus one, e.g. 7 gives 8.
         m_Ds.Tables(0).Rows(m_Ds.Tables(0).Rows.Count - 1).Item("ID") = m_project.Database.GetHighestID("USERGROUPS", "ID") + 1
     End Sub

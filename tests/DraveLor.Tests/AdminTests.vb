@@ -124,6 +124,23 @@ Public Class AdminTests
     End Sub
 
     <Fact>
+    Public Sub GroupAddedAfterADeleteIsStoredInsteadOfTheDeletedOne()
+        P.Database.ExecuteNonQuery("insert into USERGROUPS (ID, Name, Mask) values (9902, 'AdminTest_c', '0')")
+        Dim screen = Zeige(New Usergroups(P))
+        Dim grid = screen.m_datagrid
+        grid.ClearSelection()
+        grid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("m_gridcolumn_Name").Value) = "AdminTest_c").Selected = True
+        MitKennwort(Nothing, Sub() screen.m_deleteRow.PerformClick())
+        screen.m_btnAddNewLogin.PerformClick()
+        ' The user names the new group in its selected row.
+        grid.CurrentCell = grid.SelectedRows(0).Cells("m_gridcolumn_Name")
+        grid.BeginEdit(True)
+        grid.EditingControl.Text = "AdminTest_d"
+        grid.EndEdit()
+        Assert.Equal("AdminTest_d", P.Database.ExecuteScalarString("select group_concat(Name) from USERGROUPS where Name like 'AdminTest%'"))
+    End Sub
+
+    <Fact>
     Public Sub SystemFieldEditedOnTheScreenIsReadBack()
         P.Database.ExecuteNonQuery("insert into SYSTEM_FIELDS (TABLENAME, NAME, HEADER, SORTORDER, ISVISIBLE, SHOWINFILTER, ID_GUID) values ('AdminTest','Nummer','Nummer',1,'Y','Y','admintest-1'), ('AdminTest','Name','Name',2,'N','N','admintest-2')")
         Dim screen = Zeige(New Systemfields(P))

@@ -215,7 +215,7 @@ Public Class MasterDataTests
             Dialoge(Sub() Knopf(k, "m_kundeninformation").PerformClick(),
                     Sub(f)
                         If TypeOf f IsNot Ansicht_Kundeninformation Then Return
-                        Dialoge(Sub() Knopf(f, "m_row_new").PerformClick(), Eingabe({"m_preis", "12.5"}))
+                        Dialoge(Sub() Knopf(f, "m_row_new").PerformClick(), Eingabe({"m_preis", "12,5"}))
                         Alle(f).OfType(Of DataGridView).First().Rows(0).Selected = True
                         Dialoge(Sub() Knopf(f, "m_edit_row").PerformClick(), Eingabe({"m_preis1", "7"}))
                         zeilen.Add(Alle(f).OfType(Of DataGridView).First().Rows.Count)

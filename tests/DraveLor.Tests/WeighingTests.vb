@@ -146,6 +146,14 @@ Public Class WeighingTests
     End Sub
 
     <Fact>
+    Public Sub WeighingAfterNewWeighingIsStoredWithTodaysDate()
+        Klick(W, "m_neueWaegung_Click")
+        ErstePicks()
+        Wiegen(11000, "Btn_Erstwiegung_Click")
+        Assert.Equal(Today, CDate(Zeile(Feld(Of String)(W, "m_guid"))("Datum")).Date)
+    End Sub
+
+    <Fact>
     Public Sub YardListPickCompletesTheSameRecordAndDeleteRemovesOne()
         ErstePicks()
         Wiegen(15000, "Btn_Erstwiegung_Click")
@@ -209,7 +217,7 @@ Public Class WeighingTests
     <Fact>
     Public Sub SitePriceLevelChosenInTheDialogBecomesTheWeighingsPrice()
         P.Database.ExecuteNonQuery("insert into T_Preisliste (ID_GUID, Nummer, KundenNr, SortenNr, BaustellenNr, Preis, Preis1, Preis2, Preis3, Preis4, Preis5, Rabatt, Skonto) values ('pl" & Nr & "', " & Nr & ", '" & Nr & "', '" & Nr & "', '" & Nr & "', 15, 14, 11.8, 10, 9, 8, 0, 0)")
-        Stufe = "11.8"
+        Stufe = "11,8"
         ErstePicks()
         Assert.Contains("Auswahl Preise Baustelle", Titel)
         Wiegen(9000, "Btn_Erstwiegung_Click")

@@ -285,6 +285,7 @@ Public Class ImportBaseFormExcel
         For r = 0 To dstmp.Tables(0).Columns.Count - 1
             FieldListbox.Items.Add(dstmp.Tables(0).Columns(r).ColumnName)
             m_FieldNameList(dstmp.Tables(0).Columns(r).ColumnName) = dstmp.Tables(0).Columns(r).ColumnName
+            m_FieldKeyList(dstmp.Tables(0).Columns(r).ColumnName) = dstmp.Tables(0).Columns(r).ColumnName
         Next
 
     End Sub
@@ -706,7 +707,39 @@ Public Class ImportBaseFormExcel
         SaveProfileButton.Enabled = True
 
     End Sub
+    ''' <summary>
+    ''' Restores what CreateXMLProfile wrote: opens the workbook, reads the sheet with the saved
+    ''' settings, then puts each COL's field into grid row 0 of its column (by index, or with useName
+    ''' by the sheet row 1 name) and takes it out of the field list as SetReference does.
+    ''' </summary>
     Private Sub ReadXMLProfile(ByVal file As String, ByVal useName As Boolean)
+        Dim oDocument As New System.Xml.XmlDocument()
+        oDocument.Load(file)
+        Dim oRoot As System.Xml.XmlElement = oDocument.DocumentElement
+        ReadWorkBook(oRoot.GetAttribute("path"))
+        ManualCheckbox.Checked = CBool(oRoot.GetAttribute("manual"))
+        RowCountText.Text = oRoot.GetAttribute("rows")
+        ColumnCountText.Text = oRoot.GetAttribute("columns")
+        HeaderCheckbox.Checked = CBool(oRoot.GetAttribute("header_show"))
+        HeaderRowText.Text = oRoot.GetAttribute("header_rows")
+        FilterIgnoreCheckbox.Checked = CBool(oRoot.GetAttribute("filter_ignore"))
+        ' Reads the sheet through the sheet list's handler; in automatic mode it takes the counts from the sheet.
+        SheetsListbox.SelectedItem = oRoot.GetAttribute("sheet")
+        Dim headLine As IList(Of String) = Nothing
+        If useName Then headLine = GetHeadLine(SheetsListbox.SelectedItem)
+        Dim colIndex As Integer
+        For Each oNode As System.Xml.XmlNode In oRoot.SelectNodes("COLUMNS/COL")
+            If useName Then
+                colIndex = ColumnAssignByName(oNode, headLine)
+            Else
+                colIndex = ColumnAssignByIndex(oNode)
+            End If
+            ' ColumnAssignByName gives -1 for a name missing from sheet row 1.
+            If colIndex >= 0 Then
+                ExcelSheetGrid(colIndex, 0).Value = SetMultipleField(oNode.Attributes("field").Value)
+                FieldListbox.Items.Remove(ExcelSheetGrid(colIndex, 0).Value)
+            End If
+        Next
     End Sub
     ''' <summary>
     ''' The node must carry an index attribute.

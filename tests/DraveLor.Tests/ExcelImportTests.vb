@@ -62,6 +62,34 @@ Public Class ExcelImportTests
         Assert.Single(rows.Select("EAK_Nummer = '170101'"))
     End Sub
 
+    <Fact>
+    Public Sub SavedProfileLoadedIntoNewFormGivesSameAssignments()
+        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        Dim profile = Path.ChangeExtension(file, ".SET")
+        WriteWorkbook(file, {"Nummer", "Text", "Bezeichnung"}, {"170101", "x", "a"}, {"170102", "y", "b"}, {"170103", "z", "c"})
+        Dim row0 = Function() Enumerable.Range(0, 3).Select(Function(c) CStr(Ctl(Of DataGridView)("ExcelSheetGrid")(c, 0).Value)).ToArray()
+        m_form = New ImportBaseFormExcel(m_project)
+        m_form.Show()
+        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
+        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
+        Ctl(Of TextBox)("HeaderRowText").Text = "1"
+        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Assign(0, "EAK_Nummer")
+        Assign(2, "EAK_Bezeichnung")
+        GetType(ImportBaseFormExcel).GetMethod("CreateXMLProfile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {profile})
+        Dim saved = row0()
+        m_form.Close()
+
+        m_form = New ImportBaseFormExcel(m_project)
+        m_form.Show()
+        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
+        GetType(ImportBaseFormExcel).GetMethod("ReadXMLProfile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {profile, True})
+        Assert.Equal(saved, row0())
+        Assert.DoesNotContain("EAK_Nummer", Ctl(Of ListBox)("FieldListbox").Items.Cast(Of String)())
+        m_form.Close()
+    End Sub
+
     ' The smallest .xlsx package ExcelDataReader reads: one sheet of text cells.
     Private Shared Sub WriteWorkbook(file As String, ParamArray rows As String()())
         Const main = "xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""

@@ -118,7 +118,7 @@ Public Class Hofliste
 
 
     Private Sub m_btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnClose.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub m_refresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_refresh.Click
@@ -155,7 +155,7 @@ Public Class Hofliste
             ' The grid must contain a column named "ID_GUID"; its value is handed back through the
             ' project.
             m_project.SaveGuid = m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString
-            ' Closes after a pick, while the close button only hides the form.
+            ' Closes after a pick, as the close button does.
             Me.Close()
         End If
     End Sub

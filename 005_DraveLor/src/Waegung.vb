@@ -399,6 +399,7 @@ Public Class Waegung
         WaegungWaageControl = Nothing
         ControlDocking()
         Btn_Erstwiegung.Visible = True
+        BtnHofliste.Visible = True
         btn_storno.Visible = False
         m_print.Visible = False
         m_guid = ""

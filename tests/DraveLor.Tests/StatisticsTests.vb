@@ -218,5 +218,8 @@ Public Class StatisticsTests
         Assert.Same(Split.Panel2, w.Parent)
         Assert.True(w.Visible AndAlso w.btn_storno.Visible)
         Assert.Equal("800", w.WaegungWaageControl.TxtNettogewicht.Text)
+        ' "Neue Wiegung" makes it a new weighing again, with its yard-list button.
+        w.m_neueWaegung.PerformClick()
+        Assert.True(w.Btn_Erstwiegung.Visible AndAlso w.BtnHofliste.Visible)
     End Sub
 End Class

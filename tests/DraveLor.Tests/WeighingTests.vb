@@ -182,6 +182,27 @@ Public Class WeighingTests
     End Sub
 
     <Fact>
+    Public Sub YardListsCloseButtonGivesTheWindowBack()
+        Dim fenster As New Form
+        fenster.Controls.Add(W)
+        fenster.Show()
+        Dim t As New Timer With {.Interval = 50}
+        AddHandler t.Tick, Sub()
+                               For Each liste In Application.OpenForms.OfType(Of Hofliste).Where(Function(f) f.Visible).ToList()
+                                   Feld(Of Button)(liste, "m_btnClose").PerformClick()
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Klick(W, "BtnHofliste_Click")
+        Finally
+            t.Dispose()
+        End Try
+        Assert.True(fenster.Enabled)
+        fenster.Close()
+    End Sub
+
+    <Fact>
     Public Sub CancellationMarksTheLoadedRecordAndLogsTheReason()
         ErstePicks()
         Wiegen(8000, "Btn_Erstwiegung_Click")

@@ -242,7 +242,7 @@ Public Class Hauptfenster
     Private Sub m_mnuFremdstatistik_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuFremdstatistik.Click
         If m_Fremdstatistik Is Nothing Then
             m_Fremdstatistik = New Fremdstatistik(m_project, m_mcm)
-            m_Fremdstatistik.LinkedTable = "Waegungsstatistik"
+            m_Fremdstatistik.LinkedTable = "Fremdstatistik"
             m_Fremdstatistik.aliasTableName = "Fremdstatistik"
         End If
         Anzeigen(m_Fremdstatistik)

@@ -270,6 +270,7 @@ Public Class Transport_Template
             ' total covers exactly the visible rows. It is skipped when no rows match and the
             ' total stays 0.
             mengenumme = m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)
+            preissumme = m_DataView.Table.Compute("SUM(Endpreis)", m_DataView.RowFilter)
         Else
             mengenumme = 0
         End If
@@ -277,6 +278,7 @@ Public Class Transport_Template
         ' For example, 1234567 becomes "1,234,567". The group separator comes from the current
         ' culture.
         m_sum_nettogewicht.Text = Format(mengenumme, "###,##0")
+        m_sum_endpreis.Text = Format(preissumme, "###,##0.00")
     End Sub
     ''' <summary>
     ''' Set a new Filter

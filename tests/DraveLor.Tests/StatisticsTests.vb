@@ -163,12 +163,16 @@ Public Class StatisticsTests
 
     <Fact>
     Public Sub TransportstatistikRowsSumsAndCustomerFilter()
+        P.Database.ExecuteNonQuery("update Wägungen set Endpreis = Nettogewicht / 100 + 0.31 where ID_GUID like 'stat-%'")
         Dim s = Zeige(New Transportstatistik(P, Mcm), "Transportstatistik", "Transportstatistik")
+        Dim preis = Function() CType(s, Control).Controls.Find("m_sum_endpreis", True)(0).Text
         Zeitraum(s, Tag5, Tag5)
         Summen(s, 2, 2000)
+        Assert.Equal(Format(20.62, "###,##0.00"), preis())
         ' A private customer (no company name) is found by his name.
         s.TxtMandant.Text = "Huber"
         Summen(s, 1, 800)
+        Assert.Equal(Format(8.31, "###,##0.00"), preis())
         Dialoge(Sub() s.m_btnCallPrintOptions.PerformClick(), "m_printSelection")
         Dim b = Bericht()
         Assert.Equal({"stat-2", "Transportstatistik"}, b.Ids.Append(CStr(b.Parameter("iHeaderText"))))
@@ -176,12 +180,14 @@ Public Class StatisticsTests
 
     <Fact>
     Public Sub FremdstatistikRowsSumsAndItsOwnHeader()
-        Dim s = Zeige(New Fremdstatistik(P, Mcm), "Waegungsstatistik", "Fremdstatistik")
+        ' Only the external weighings (Fremdwiegung, LieferRechnung 4) are listed.
+        P.Database.ExecuteNonQuery("update Wägungen set LieferRechnung = 4 where ID_GUID in ('stat-1', 'stat-2')")
+        Dim s = Zeige(New Fremdstatistik(P, Mcm), "Fremdstatistik", "Fremdstatistik")
         Zeitraum(s, Tag5, Tag6)
-        Summen(s, 3, 2500)
+        Summen(s, 2, 2000)
         s.m_select_Abladestelle.Text = "Hal"
         s.m_select_Produkt.Text = "Kies"
-        Summen(s, 2, 1700)
+        Summen(s, 1, 1200)
         Dialoge(Sub() s.m_btnCallPrintOptions.PerformClick(), "m_printSelection")
         Assert.Equal("Fremdstatistik", Bericht().Parameter("iHeaderText"))
     End Sub

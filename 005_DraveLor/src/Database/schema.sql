@@ -677,12 +677,16 @@ CREATE TABLE [T_Karten] (
 --    hands ID_GUID on to Waegung.LoadData, which reads Wägungen.
 -- ---------------------------------------------------------------------------
 
--- Tages-, Jahres-, Fremdstatistik (MisaRo.Statistic_template filters Datum, Kunde, Produktname,
+-- Tages-, Jahresstatistik (MisaRo.Statistic_template filters Datum, Kunde, Produktname,
 -- bauName, Fahrzeug and sums Nettogewicht; Jahresstatistik counts on Lieferart).
 CREATE VIEW [Waegungsstatistik] AS
   SELECT w.*,
          CASE WHEN w.[EinAusgang] = 1 THEN 'Wareneingang' ELSE 'Warenausgang' END AS [Lieferart]
   FROM [Wägungen] w;
+
+-- Fremdstatistik: the same, only the external weighings (Waegung stores LieferRechnung 4 for them).
+CREATE VIEW [Fremdstatistik] AS
+  SELECT * FROM [Waegungsstatistik] WHERE [LieferRechnung] = 4;
 
 -- Monatsstatistik, Tankstatistik (DraveLor.Statistic_template sums Anteil_1_kg + Anteil_2_kg,
 -- Oechsle; filters Lagenname, sortenname, Leseart; Monatsstatistik checks Systemlock = 1).
@@ -694,14 +698,14 @@ CREATE VIEW [Tankstatistik] AS
   FROM [Wägungen] w;
 
 -- Transportstatistik (MisaRo.Transport_Template: Kundenname, Spediteurname, Entsorgername,
--- Datum, SUM(Nettogewicht)); Waegung stores an empty kunFirmenname for a private customer.
+-- Datum, SUM(Nettogewicht), SUM(Endpreis)); Waegung stores an empty kunFirmenname for a private customer.
 CREATE VIEW [Transportstatistik] AS
   SELECT w.[ID_GUID], w.[Lieferscheinnummer], w.[Datum], w.[Zeit], w.[Fahrzeug],
          w.[Kunde], COALESCE(NULLIF(w.[kunFirmenname], ''), w.[kunNachname]) AS [Kundenname],
          w.[Spediteur], w.[spNachname] AS [Spediteurname], w.[Bezeichnung1] AS [Entsorgername],
          w.[Produktnummer], w.[Produktname],
          GREATEST(COALESCE(w.[Erstgewicht], 0), COALESCE(w.[Zweitgewicht], 0)) AS [Bruttogewicht],
-         w.[Nettogewicht], w.[Storniert]
+         w.[Nettogewicht], w.[Endpreis], w.[Storniert]
   FROM [Wägungen] w;
 
 -- ---------------------------------------------------------------------------

@@ -279,7 +279,7 @@ Partial Public Class OPC_connect
                         G_Ziel_PTRA = 5
                     Case "P7"
                         SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1006
-                        G_Ziel_PTRA = 7
+                        G_Ziel_PTRA = 6
                     Case "T10"
                         SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1007
                         G_Ziel_PTRA = 7

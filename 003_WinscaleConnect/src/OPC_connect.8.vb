@@ -7,7 +7,7 @@ Partial Public Class OPC_connect
     ''' <summary>
     ''' Each call holds only the items in this batch, so a tank not listed keeps its previous level.
     ''' </summary>
-    Private Sub MyOPCGroup_DataChange(ByVal TransactionID As Integer, ByVal NumItems As Integer, ByRef ClientHandles As System.Array, ByRef ItemValues As System.Array, ByRef Qualities As System.Array, ByRef TimeStamps As System.Array)
+    Private Sub MyOPCGroup_DataChange(ByVal TransactionID As Integer, ByVal NumItems As Integer, ByRef ClientHandles As System.Array, ByRef ItemValues As System.Array, ByRef Qualities As System.Array, ByRef TimeStamps As System.Array) Handles MyOPCGroup.DataChange
         Dim Item4, MyItem4 As Integer
         'einlesen des Strings der im Array Itemvalue per DDE (-Link) erscheint
         If m_Project Is Nothing Then

@@ -2,12 +2,14 @@
 ' "OPCServer.WinCC"), which cannot be had here. Only the members Winscale_Connect calls.
 ' No network: the server's items live in this process; a value written to an item ID is kept and
 ' given back by Read on every item with that ID (also from another OPCServer object, so a tester
-' can play the PLC side). A Write to an active, subscribed group raises its DataChange.
+' can play the PLC side). A Write raises DataChange on every active, subscribed group that holds
+' an item with that ID, of any OPCServer object, as the server reports a change to each client.
 
 Namespace OPCSiemensDAAutomation
 
     Public Class OPCServer
         Friend Shared ReadOnly Werte As New Dictionary(Of String, Object)
+        Friend Shared ReadOnly Items As New List(Of OPCItem)
         Private m_groups As OPCGroups
 
         Public Sub Connect(ByVal ProgID As String, Optional ByVal Node As Object = Nothing)
@@ -21,6 +23,7 @@ Namespace OPCSiemensDAAutomation
         End Property
 
         Public Sub Disconnect()
+            If m_groups IsNot Nothing Then m_groups.RemoveAll()
             m_groups = Nothing
         End Sub
     End Class
@@ -37,6 +40,9 @@ Namespace OPCSiemensDAAutomation
         End Function
 
         Public Sub RemoveAll()
+            SyncLock OPCServer.Werte
+                OPCServer.Items.RemoveAll(Function(i) m_list.Contains(i.m_group))
+            End SyncLock
             For Each group As OPCGroup In m_list
                 group.IsActive = False
                 group.IsSubscribed = False
@@ -89,15 +95,17 @@ Namespace OPCSiemensDAAutomation
         End Sub
 
         Public Function AddItem(ByVal ItemID As String, ByVal ClientHandle As Integer) As OPCItem
+            Dim item As New OPCItem(m_group, ItemID, ClientHandle)
             SyncLock OPCServer.Werte
                 If Not OPCServer.Werte.ContainsKey(ItemID) Then OPCServer.Werte(ItemID) = 0
+                OPCServer.Items.Add(item)
             End SyncLock
-            Return New OPCItem(m_group, ItemID, ClientHandle)
+            Return item
         End Function
     End Class
 
     Public Class OPCItem
-        Private m_group As OPCGroup
+        Friend m_group As OPCGroup
         Private m_value As Object
         Private m_ItemID As String
         Private m_ClientHandle As Integer
@@ -128,10 +136,14 @@ Namespace OPCSiemensDAAutomation
         End Property
 
         Public Sub Write(ByVal Value As Object)
+            Dim halter As List(Of OPCItem)
             SyncLock OPCServer.Werte
                 OPCServer.Werte(m_ItemID) = Value
+                halter = OPCServer.Items.FindAll(Function(i) i.m_ItemID = m_ItemID)
             End SyncLock
-            m_group.MeldeAenderung(Me, Value)
+            For Each item As OPCItem In halter
+                item.m_group.MeldeAenderung(item, Value)
+            Next
         End Sub
 
         ''' <summary>Source 1 = cache, 2 = device; both give the server's value here.</summary>

@@ -43,6 +43,7 @@ Public Module Meldungen
         Dim item = s.OPCGroups.Add("SPS").OPCItems.AddItem(id, 0)
         If wert IsNot Nothing Then item.Write(wert)
         item.Read(1)
+        s.Disconnect()
         Return item.Value
     End Function
 End Module
@@ -69,6 +70,8 @@ Public Class PlantLinkTests
                                    Opc.ZielTank_PTRA_An_SPS("T12") : Opc.ZielTank_PTRB_An_SPS("P7")
                                End Sub))
         Assert.Equal({12L, 7L, 9L, 6L}, {Opc.G_Ziel_Tank1, Opc.G_Ziel_Tank2, Opc.G_Ziel_PTRA, Opc.G_Ziel_PTRB})
+        Assert.Empty(Quittiert(Sub() Opc.ZielTank_PTRA_An_SPS("P7")))
+        Assert.Equal(6L, Opc.G_Ziel_PTRA)
         ' A tank that is not in Tanklager is answered and resets target 1.
         Assert.Equal({"Hinweis"}, Quittiert(Sub() Opc.ZielTank1_An_SPS("T99")))
         Assert.Equal(0L, Opc.G_Ziel_Tank1)
@@ -113,11 +116,19 @@ Public Class PlantLinkTests
     Public Sub TanklagerSperrungStoresTheBitsOfEveryTank()
         Sps("TankRM_1.RMTanks", 0) : Sps("TankRM_9.RMTanks", 512) : Sps("TankRM_6.RMTanks", 256)
         Assert.Empty(Quittiert(AddressOf Opc.Tanklager_Sperrung))
-        Assert.Equal({0, 1, 0}, Sperren("Tank_Gesperrt"))
+        ' P7 was already locked by the DataChange of its 256 (Update_Tankdaten_WinCC).
+        Assert.Equal({0, 1, 1}, Sperren("Tank_Gesperrt"))
         Assert.Equal({0, 0, 1}, Sperren("AuswahlErhitzung"))
         Sps("TankRM_9.RMTanks", 0) : Sps("TankRM_1.RMTanks", 256)
         Assert.Empty(Quittiert(AddressOf Opc.Tanklager_Sperrung_Aus_Tanklager))
         Assert.Equal({1, 1, 1}, Sperren("Tank_Gesperrt"))
+    End Sub
+
+    <Fact>
+    Public Sub PlcTankReportArrivesThroughDataChange()
+        Assert.Empty(Quittiert(Sub() Sps("TankRM_6.RMTanks", 256)))
+        Assert.False(Opc.Tankfreigabe_Erlaubt("P7"))
+        Assert.Equal({0, 0, 1}, Sperren("Tank_Gesperrt"))
     End Sub
 
     Private Function Sperren(ByVal spalte As String) As Integer()

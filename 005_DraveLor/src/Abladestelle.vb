@@ -149,9 +149,10 @@ Public Class Abladestelle
         detail.ShowDialog()
         ' Bindings are removed while the chosen customer number and name are written into the
         ' selected row, then rebuilt.
+        Dim nr = m_Kundennr.Text, name = m_Kundenbez.Text
         removeBindings()
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), m_Kundennr.Text)
-        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenName"), m_DataGrid.SelectedRows(0).Index), m_Kundenbez.Text)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenNr"), m_DataGrid.SelectedRows(0).Index), nr)
+        m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenName"), m_DataGrid.SelectedRows(0).Index), name)
         initalizeBindings()
     End Sub
 

@@ -58,6 +58,8 @@ Public Class New_Kunden
         Else
             m_DS.Tables(0).Rows(zeile)("sammelrechnung") = 0
         End If
+        ' The dialog has no Bonität box; the customer views compare it with 1, so it starts at 0.
+        m_DS.Tables(0).Rows(zeile)("Bonität") = 0
 
 
         m_project.Database.writeData(m_DS, "Kunden")

@@ -51,6 +51,7 @@ Public Class New_Produkte
         Me.m_DS.Tables(0).Rows(0).Item("Anmerkung") = m_anmerkung.Text
         Me.m_DS.Tables(0).Rows(0).Item("Lieferart") = m_lieferart.Text
         Me.m_DS.Tables(0).Rows(0).Item("EAK_nummer") = m_EAK_Nummer.Text
+        Me.m_DS.Tables(0).Rows(0).Item("avv_bezeichnung") = m_avv_bezeichnung.Text
 
 
         ' True converts to -1, so the negation yields 1 when checked and 0 when not. The checkbox

@@ -478,7 +478,7 @@ Partial Class Produkt
         'm_summe2
         '
         Me.m_summe2.Location = New System.Drawing.Point(104, 63)
-        Me.m_summe2.Name = "m_summe2"
+        Me.m_summe2.Name = "m_summe_ausgang"
         Me.m_summe2.Size = New System.Drawing.Size(97, 20)
         Me.m_summe2.TabIndex = 5
         Me.m_summe2.Text = "0"
@@ -495,7 +495,7 @@ Partial Class Produkt
         'm_summe1
         '
         Me.m_summe1.Location = New System.Drawing.Point(104, 42)
-        Me.m_summe1.Name = "m_summe1"
+        Me.m_summe1.Name = "m_summe_eingang"
         Me.m_summe1.Size = New System.Drawing.Size(97, 20)
         Me.m_summe1.TabIndex = 3
         Me.m_summe1.Text = "0"

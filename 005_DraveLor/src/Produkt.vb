@@ -112,7 +112,7 @@ Public Class Produkt
         Dim ctrl As Control
         For Each ctrl In m_InputField.Controls
             ' The "m_" prefix is cut off, so every TextBox and CheckBox here must be named "m_"
-            ' plus its column name (m_summe1 binds to "summe1"). ComboBoxes bind their Text.
+            ' plus its column name (m_summe1 is named m_summe_eingang). ComboBoxes bind their Text.
             If TypeOf ctrl Is TextBox Or TypeOf ctrl Is ComboBox Then ctrl.DataBindings.Add("Text", m_DataView, Mid(ctrl.Name, 3))
             If TypeOf ctrl Is CheckBox Then ctrl.DataBindings.Add("Checked", m_DataView, Mid(ctrl.Name, 3))
         Next

@@ -90,6 +90,45 @@ Public Class ExcelImportTests
         m_form.Close()
     End Sub
 
+    ''' <summary>Kunden from a sheet without the columns a screen binds a CheckBox to (Sammelrechnung) or
+    ''' compares as numbers (Bonität, Rabatt, Skonto_Prozent): the rows get 0 there, and the customer picked
+    ''' in the Kunden list shows.</summary>
+    <Fact>
+    Public Sub CustomersWithoutFlagColumnsGetZeroAndOpenInKunden()
+        Dim nr = CStr(New Random().Next(100000, 999999))
+        Dim file = Path.Combine(Path.GetTempPath(), nr & ".xlsx")
+        WriteWorkbook(file, {"Nr", "Name"}, {nr, "XLTest"})
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot m_form).ToArray()
+                                        m_captions.Add(f.Text)
+                                        f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        m_form = New ImportBaseFormExcel(m_project)
+        m_form.Show()
+        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "Kunden"
+        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
+        Ctl(Of TextBox)("HeaderRowText").Text = "1"
+        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Assign(0, "KundenCode")
+        Assign(1, "Nachname")
+        Assert.Equal("Hinweis", Import())
+        closer.Stop()
+
+        Dim s = MasterDataTests.Zeige(New DraveLor.Kunden(m_project), "Kunden")
+        Try
+            Assert.Equal("0|0|0|0", m_project.Database.ExecuteScalarString("select concat(Sammelrechnung, '|', Bonität, '|', Rabatt, '|', Skonto_Prozent) from Kunden where KundenCode = " & nr))
+            s.m_DataGrid.CurrentCell = s.m_DataGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("KundenCode").Value) = nr).Cells("KundenCode")
+            Assert.Equal("XLTest|False", Alle(s).First(Function(c) c.Name = "m_nachname").Text & "|" & CType(Alle(s).First(Function(c) c.Name = "m_sammelrechnung"), CheckBox).Checked)
+        Finally
+            m_project.Database.ExecuteNonQuery("delete from Kunden where KundenCode = " & nr)
+            MasterDataTests.Schliesse(s)
+        End Try
+    End Sub
+
     ' The smallest .xlsx package ExcelDataReader reads: one sheet of text cells.
     Private Shared Sub WriteWorkbook(file As String, ParamArray rows As String()())
         Const main = "xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""

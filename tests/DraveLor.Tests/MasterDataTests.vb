@@ -10,7 +10,7 @@ Public Class MasterDataTests
     End Sub
 
     ''' <summary>The screen as Hauptfenster shows it: LinkedTable set, then shown in a window (Load runs).</summary>
-    Private Function Zeige(ByVal s As MisaRo.template, ByVal tabelle As String) As MisaRo.template
+    Friend Shared Function Zeige(ByVal s As MisaRo.template, ByVal tabelle As String) As MisaRo.template
         s.LinkedTable = tabelle
         Dim f As New Form With {.Width = 1200, .Height = 900}
         s.Dock = DockStyle.Fill
@@ -20,7 +20,7 @@ Public Class MasterDataTests
         Return s
     End Function
 
-    Private Shared Sub Schliesse(ByVal s As Control)
+    Friend Shared Sub Schliesse(ByVal s As Control)
         Dim f = s.FindForm()
         f.Close() : f.Dispose()
         Application.DoEvents()
@@ -59,6 +59,16 @@ Public Class MasterDataTests
                        c(werte(i)).Text = werte(i + 1)
                    Next
                    CType(c("m_btnSave"), Button).PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Picks the row whose column spalte starts with wert in a Detail_* picker and returns it with OK.</summary>
+    Private Shared Function Waehle(ByVal spalte As String, ByVal wert As String) As Action(Of Form)
+        Return Sub(f)
+                   CType(Alle(f).First(Function(k) k.Name = "m_ColumnSelection"), ComboBox).SelectedItem = spalte
+                   Alle(f).First(Function(k) k.Name = "m_QuickSelect").Text = wert
+                   Alle(f).OfType(Of DataGridView).First().Rows(0).Selected = True
+                   Knopf(f, "m_btn_close").PerformClick()
                End Sub
     End Function
 
@@ -146,29 +156,28 @@ Public Class MasterDataTests
         Schliesse(s)
     End Sub
 
-    ''' <summary>The customer picker of Fahrzeuge returns number and name into the selected vehicle's row.</summary>
+    ''' <summary>The customer picker of Fahrzeuge and of Abladestelle returns number and name into the selected
+    ''' row, in place of the customer it held.</summary>
     <Fact>
-    Public Sub FahrzeugKundeAuswahl()
+    Public Sub KundeAuswahl()
         Dim nr = CStr(Zufall.Next(100000, 999999))
         P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname, Firmenname) values ('md-k', " & nr & ", 'MDTest', 'F')")
-        P.Database.ExecuteNonQuery("insert into Fahrzeuge (ID_GUID, Kennzeichen) values ('md-f', 'MD-" & nr & "')")
-        Dim s = CType(Zeige(New Fahrzeuge(P), "Fahrzeuge"), Fahrzeuge)
+        P.Database.ExecuteNonQuery("insert into Fahrzeuge (ID_GUID, Kennzeichen, KundenNr, Kunden) values ('md-k', 'MD-" & nr & "', '1', 'Alt')")
+        P.Database.ExecuteNonQuery("insert into Baustellen (ID_GUID, Nummer, KundenNr, Kundenname) values ('md-k', " & nr & ", '1', 'Alt')")
         Try
-            s.QuickBarFilter = "Kennzeichen = 'MD-" & nr & "'"
-            s.m_DataGrid.Rows(0).Selected = True
-            Dialoge(Sub() Knopf(s, "m_kundeDetail").PerformClick(),
-                    Sub(f)
-                        Dim g = Alle(f).OfType(Of DataGridView).First()
-                        CType(Alle(f).First(Function(k) k.Name = "m_ColumnSelection"), ComboBox).SelectedItem = "KundenCode"
-                        Alle(f).First(Function(k) k.Name = "m_QuickSelect").Text = nr
-                        g.Rows(0).Selected = True
-                        Knopf(f, "m_btn_close").PerformClick()
-                    End Sub)
-            Assert.Equal(nr & "|MDTest", P.Database.ExecuteScalarString("select concat(KundenNr, '|', Kunden) from Fahrzeuge where ID_GUID = 'md-f'"))
+            For Each t In {New Object() {New Fahrzeuge(P), "Fahrzeuge", "Kennzeichen = 'MD-" & nr & "'", "m_kundeDetail", "Kunden"},
+                           New Object() {New Abladestelle(P), "Baustellen", "Nummer = " & nr, "m_detail_kunden", "Kundenname"}}
+                Dim s = Zeige(t(0), t(1))
+                s.QuickBarFilter = t(2)
+                s.m_DataGrid.Rows(0).Selected = True
+                Dialoge(Sub() Knopf(s, t(3)).PerformClick(), Waehle("KundenCode", nr))
+                Schliesse(s)
+                Assert.Equal(nr & "|MDTest", P.Database.ExecuteScalarString("select concat(KundenNr, '|', " & t(4) & ") from " & t(1) & " where ID_GUID = 'md-k'"))
+            Next
         Finally
-            P.Database.ExecuteNonQuery("delete from Kunden where ID_GUID = 'md-k'")
-            P.Database.ExecuteNonQuery("delete from Fahrzeuge where ID_GUID = 'md-f'")
-            Schliesse(s)
+            For Each tabelle In {"Kunden", "Fahrzeuge", "Baustellen"}
+                P.Database.ExecuteNonQuery("delete from " & tabelle & " where ID_GUID = 'md-k'")
+            Next
         End Try
     End Sub
 
@@ -200,15 +209,20 @@ Public Class MasterDataTests
         Next
     End Sub
 
-    ''' <summary>Kunden → price list: New_Kundeninformation adds a price, Edit_Kundeninformation changes the
-    ''' selected row; Kunden → sites lists the customer's sites.</summary>
+    ''' <summary>A customer made with New_Kunden, every box filled, opens in both views. Kunden → price list:
+    ''' New_Kundeninformation adds a price, Edit_Kundeninformation changes the selected row; Kunden → sites
+    ''' lists the customer's sites.</summary>
     <Fact>
     Public Sub KundenPreislisteUndBaustellen()
         Dim nr = CStr(Zufall.Next(100000, 999999))
-        P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname, TageMahnstufe1, TageMahnstufe2, TageMahnstufe3) values ('md-p', " & nr & ", 'MDTest', 0, 0, 0)")
         P.Database.ExecuteNonQuery("insert into Baustellen (ID_GUID, Nummer, Name, KundenNr, Straße) values ('md-p', " & nr & ", 'MDBau', '" & nr & "', 'Weg 1')")
         Dim k = Zeige(New Kunden(P), "Kunden")
         Try
+            Dialoge(Sub() Knopf(k, "m_btnAddnewRow").PerformClick(),
+                    Eingabe({"m_KundenCode", nr, "m_anrede", "Herr", "m_vorname", "Max", "m_nachname", "MDTest", "m_firmenbezeichnung", "MD GmbH",
+                             "m_strasse", "Weg 1", "m_plz", "12345", "m_ort", "Hausen", "m_telefon", "1", "m_telefax", "2", "m_rechnungsanschrift", "Weg 1",
+                             "m_preisstufe", "1", "m_rabatt", "5", "m_skonto_prozent", "2,5", "m_skonto_tage", "10", "m_netto_tage", "30", "m_MWST", "19",
+                             "m_freieTageContainer", "3", "m_Tagemahnstufe1", "10", "m_Tagemahnstufe2", "20", "m_Tagemahnstufe3", "30", "m_KnotoNrLexware", "4711"}))
             k.QuickBarFilter = "KundenCode = " & nr
             k.m_DataGrid.Rows(0).Selected = True
             Dim zeilen As New List(Of String)
@@ -228,8 +242,32 @@ Public Class MasterDataTests
         Finally
             P.Database.ExecuteNonQuery("delete from T_Preisliste where KundenNr = '" & nr & "'")
             P.Database.ExecuteNonQuery("delete from Baustellen where ID_GUID = 'md-p'")
-            P.Database.ExecuteNonQuery("delete from Kunden where ID_GUID = 'md-p'")
+            P.Database.ExecuteNonQuery("delete from Kunden where KundenCode = " & nr)
             Schliesse(k)
+        End Try
+    End Sub
+
+    ''' <summary>Produkt → New_Produkte: the sums typed and the AVV number and name its picker fills show on the
+    ''' Produkte screen.</summary>
+    <Fact>
+    Public Sub NeuesProduktSummenUndAvv()
+        Dim nr = CStr(Zufall.Next(100000, 999999))
+        P.Database.ExecuteNonQuery("insert into T_EAK_Nummer (ID_GUID, EAK_Nummer, EAK_Bezeichnung) values ('md-a', 'A" & nr & "', 'MDAvv')")
+        Dim s = Zeige(New Produkt(P), "Produkt")
+        Try
+            Dialoge(Sub() Knopf(s, "m_btnAddnewRow").PerformClick(),
+                    Sub(f)
+                        If TypeOf f IsNot New_Produkte Then Return
+                        Dialoge(Sub() Knopf(f, "m_avv_detail").PerformClick(), Waehle("EAK_Nummer", "A" & nr))
+                        Eingabe({"m_produktnummer", nr, "m_summe_eingang", "250", "m_summe_ausgang", "80,5"})(f)
+                    End Sub)
+            s.QuickBarFilter = "Produktnummer = " & nr
+            s.m_DataGrid.Rows(0).Selected = True
+            Assert.Equal("250|80,5|A" & nr & "|MDAvv", String.Join("|", {"m_summe_eingang", "m_summe_ausgang", "m_EAK_Nummer", "m_avv_bezeichnung"}.Select(Function(n) Alle(s).First(Function(k) k.Name = n).Text)))
+        Finally
+            P.Database.ExecuteNonQuery("delete from Produkt where Produktnummer = " & nr)
+            P.Database.ExecuteNonQuery("delete from T_EAK_Nummer where ID_GUID = 'md-a'")
+            Schliesse(s)
         End Try
     End Sub
 

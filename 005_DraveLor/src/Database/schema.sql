@@ -5,8 +5,9 @@
 -- Every table the program writes has a primary key (MySqlCommandBuilder needs one): ID_GUID
 -- (text; the code stores Guid text and compares it with 'dummy', 'aaaa', ...), ID for USERS/
 -- USERGROUPS/ACTIONS. Flags are INT (code tests = 1), weights and prices DOUBLE. Columns are
--- nullable unless the code reads them with CStr/ExecuteScalarString (the command builder
--- inserts explicit NULLs for columns the code did not set).
+-- nullable unless the code reads them with CStr/ExecuteScalarString, binds a CheckBox to them
+-- or compares them as numbers (the command builder inserts explicit NULLs for columns the code
+-- did not set; through writeData a NOT NULL number column left unset is stored as 0).
 
 SET NAMES utf8mb4;
 SET SESSION sql_mode = 'MSSQL';
@@ -84,8 +85,8 @@ CREATE TABLE [Kunden] (
   [Telefax]            VARCHAR(50),
   [Rechnungsanschrift] VARCHAR(255),
   [Preisstufe]         INT,                 -- 1..10 -> Produkt.PG0..PG9 (Waegung_standart.vb:249)
-  [Rabatt]             DOUBLE,
-  [Skonto_Prozent]     DOUBLE,
+  [Rabatt]             DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:227
+  [Skonto_Prozent]     DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:224
   [Skonto_Tage]        INT,
   [Netto_Tage]         INT,
   [MWST]               DOUBLE,
@@ -94,9 +95,9 @@ CREATE TABLE [Kunden] (
   [TageMahnstufe2]     INT,
   [TageMahnstufe3]     INT,
   [KontoNrLexware]     VARCHAR(50),
-  [Sammelrechnung]     INT DEFAULT 0,       -- CheckBox, written 1/0
+  [Sammelrechnung]     INT NOT NULL DEFAULT 0, -- CheckBox, written 1/0
   [VEN_Nummer]         VARCHAR(50),
-  [Bonität]            INT DEFAULT 0,       -- tested "= 1"
+  [Bonität]            INT NOT NULL DEFAULT 0, -- tested "= 1"
   [Zahlungsvermerk]    VARCHAR(255),
   [Anmerkung]          VARCHAR(255)
 );
@@ -139,10 +140,8 @@ CREATE TABLE [Produkt] (
   [ID_GUID]           VARCHAR(40)  NOT NULL PRIMARY KEY,
   [Produktnummer]     INT,                  -- GetHighestID("Produkt","Produktnummer")
   [Name]              VARCHAR(100),
-  [Summe1]            DOUBLE,               -- bound m_summe1 (Produkt.vb:116)
-  [Summe2]            DOUBLE,               -- bound m_summe2
-  [Summe_Eingang]     DOUBLE,               -- New_Produkte.vb:36
-  [Summe_Ausgang]     DOUBLE,               -- New_Produkte.vb:35
+  [Summe_Eingang]     DOUBLE,               -- New_Produkte.vb:36; Produkt box m_summe1 (named m_summe_eingang)
+  [Summe_Ausgang]     DOUBLE,               -- New_Produkte.vb:35; Produkt box m_summe2 (named m_summe_ausgang)
   [Bestand]           DOUBLE,
   [Anzahl_Eingang]    INT,                  -- counters of the statistics (through view T_Produkt)
   [Anzahl_Ausgang]    INT,
@@ -154,7 +153,7 @@ CREATE TABLE [Produkt] (
   [Lieferart]         VARCHAR(50),
   [EAK_Nummer]        VARCHAR(50),
   [avv_bezeichnung]   VARCHAR(255),         -- TextBox m_avv_bezeichnung is bound by name (Produkt.vb:116)
-  [Abgabenpflichtig]  INT DEFAULT 0         -- CheckBox, written 0/1
+  [Abgabenpflichtig]  INT NOT NULL DEFAULT 0 -- CheckBox, written 0/1
 );
 
 -- Screen Abladestelle (LinkedTable inferred "Baustellen").
@@ -204,8 +203,8 @@ CREATE TABLE [T_Preisliste] (
   [BaustellenNr]    VARCHAR(50),            -- compared quoted
   [Baustellenname]  VARCHAR(100),
   [Preis]  DOUBLE, [Preis1] DOUBLE, [Preis2] DOUBLE, [Preis3] DOUBLE, [Preis4] DOUBLE, [Preis5] DOUBLE,
-  [Rabatt]          DOUBLE,
-  [Skonto]          DOUBLE,
+  [Rabatt]          DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:274
+  [Skonto]          DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:270
   [Skonto_Tage]     INT,
   [Netto_Tage]      INT,
   [Skonto_Pozent]   DOUBLE                  -- sic, only read at Waegung_standart.vb:270 (typo of Skonto_Prozent?)

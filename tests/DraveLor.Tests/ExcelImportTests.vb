@@ -123,6 +123,9 @@ Public Class ExcelImportTests
             Assert.Equal("0|0|0|0", m_project.Database.ExecuteScalarString("select concat(Sammelrechnung, '|', Bonität, '|', Rabatt, '|', Skonto_Prozent) from Kunden where KundenCode = " & nr))
             s.m_DataGrid.CurrentCell = s.m_DataGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("KundenCode").Value) = nr).Cells("KundenCode")
             Assert.Equal("XLTest|False", Alle(s).First(Function(c) c.Name = "m_nachname").Text & "|" & CType(Alle(s).First(Function(c) c.Name = "m_sammelrechnung"), CheckBox).Checked)
+            ' Both customer views read Bonität and the reminder days as numbers; they open on it.
+            Quittiert(Sub() CType(s, DraveLor.Kunden).m_kundeninformation.PerformClick())
+            Quittiert(Sub() CType(s, DraveLor.Kunden).m_KundeContainer.PerformClick())
         Finally
             m_project.Database.ExecuteNonQuery("delete from Kunden where KundenCode = " & nr)
             MasterDataTests.Schliesse(s)

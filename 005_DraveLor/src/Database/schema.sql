@@ -91,9 +91,9 @@ CREATE TABLE [Kunden] (
   [Netto_Tage]         INT,
   [MWST]               DOUBLE,
   [freieTageContainer] INT,
-  [TageMahnstufe1]     INT,
-  [TageMahnstufe2]     INT,
-  [TageMahnstufe3]     INT,
+  [TageMahnstufe1]     INT NOT NULL DEFAULT 0, -- read as numbers, Ansicht_Kundeninformation.vb:45
+  [TageMahnstufe2]     INT NOT NULL DEFAULT 0,
+  [TageMahnstufe3]     INT NOT NULL DEFAULT 0,
   [KontoNrLexware]     VARCHAR(50),
   [Sammelrechnung]     INT NOT NULL DEFAULT 0, -- CheckBox, written 1/0
   [VEN_Nummer]         VARCHAR(50),

@@ -23,9 +23,32 @@ Public Class ExcelImportTests
         Ctl(Of Button)("AssignButton").PerformClick()
     End Sub
 
+    ''' <summary>Opens the form on the table and reads the workbook's first sheet with one header row.</summary>
+    Private Sub Oeffne(table As String, file As String)
+        m_form = New ImportBaseFormExcel(m_project)
+        m_form.Show()
+        Ctl(Of ComboBox)("m_cbTables").SelectedItem = table
+        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
+        Ctl(Of TextBox)("HeaderRowText").Text = "1"
+        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+    End Sub
+
     Private Function Import() As String
         m_captions.Clear()
-        Ctl(Of Button)("ImportButton").PerformClick()
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick, Sub()
+                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot m_form).ToArray()
+                                        m_captions.Add(f.Text)
+                                        f.Close()
+                                    Next
+                                End Sub
+        closer.Start()
+        Try
+            Ctl(Of Button)("ImportButton").PerformClick()
+        Finally
+            closer.Dispose()
+        End Try
         Application.DoEvents() ' takes up the quit message of the program's Application.Exit
         Return String.Join(",", m_captions)
     End Function
@@ -35,27 +58,11 @@ Public Class ExcelImportTests
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim file = Path.Combine(Path.GetTempPath(), tag & ".xlsx")
         WriteWorkbook(file, {"Nummer", "Bezeichnung"}, {"170101", tag}, {"170102", tag})
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot m_form).ToArray()
-                                        m_captions.Add(f.Text)
-                                        f.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-
-        m_form = New ImportBaseFormExcel(m_project)
-        m_form.Show()
-        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
-        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
-        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
-        Ctl(Of TextBox)("HeaderRowText").Text = "1"
-        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Oeffne("T_EAK_Nummer", file)
         Assign(0, "EAK_Nummer")
         Assert.Equal("Warnung", Import()) ' column B has no field yet
         Assign(1, "EAK_Bezeichnung")
         Assert.Equal("Hinweis", Import())
-        closer.Stop()
 
         Dim rows = m_project.Database.getdata("T_EAK_Nummer", "WHERE EAK_Bezeichnung = '" & tag & "'").Tables(0)
         Assert.Equal(2, rows.Rows.Count)
@@ -68,13 +75,7 @@ Public Class ExcelImportTests
         Dim profile = Path.ChangeExtension(file, ".SET")
         WriteWorkbook(file, {"Nummer", "Text", "Bezeichnung"}, {"170101", "x", "a"}, {"170102", "y", "b"}, {"170103", "z", "c"})
         Dim row0 = Function() Enumerable.Range(0, 3).Select(Function(c) CStr(Ctl(Of DataGridView)("ExcelSheetGrid")(c, 0).Value)).ToArray()
-        m_form = New ImportBaseFormExcel(m_project)
-        m_form.Show()
-        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
-        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
-        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
-        Ctl(Of TextBox)("HeaderRowText").Text = "1"
-        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Oeffne("T_EAK_Nummer", file)
         Assign(0, "EAK_Nummer")
         Assign(2, "EAK_Bezeichnung")
         GetType(ImportBaseFormExcel).GetMethod("CreateXMLProfile", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {profile})
@@ -98,25 +99,10 @@ Public Class ExcelImportTests
         Dim nr = CStr(New Random().Next(100000, 999999))
         Dim file = Path.Combine(Path.GetTempPath(), nr & ".xlsx")
         WriteWorkbook(file, {"Nr", "Name"}, {nr, "XLTest"})
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick, Sub()
-                                    For Each f In Application.OpenForms.Cast(Of Form)().Where(Function(x) x IsNot m_form).ToArray()
-                                        m_captions.Add(f.Text)
-                                        f.Close()
-                                    Next
-                                End Sub
-        closer.Start()
-        m_form = New ImportBaseFormExcel(m_project)
-        m_form.Show()
-        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "Kunden"
-        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
-        Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
-        Ctl(Of TextBox)("HeaderRowText").Text = "1"
-        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Oeffne("Kunden", file)
         Assign(0, "KundenCode")
         Assign(1, "Nachname")
         Assert.Equal("Hinweis", Import())
-        closer.Stop()
 
         Dim s = MasterDataTests.Zeige(New DraveLor.Kunden(m_project), "Kunden")
         Try

@@ -241,12 +241,11 @@ Public Class Waegung_standart
             myDataset = m_Project.Database.getdata("Produkt", "where Produktnummer = '" & SqlText(m_produktnr.Text) & "'")
             If myDataset.Tables(0).Rows.Count > 0 Then
                 ' Cash sales always use PG0. Otherwise the customer's price level picks the
-                ' column, offset by one: level 1 reads PG0 and level 3 reads PG2.
-                ' m_preisstufeKunde must therefore hold a number of 1 or more.
+                ' column: level 0 reads PG0 and level 3 reads PG3.
                 If m_Lieferrechnung.Text = "Barverkauf" Then
                     m_einzelpreis.Text = myDataset.Tables(0).Rows(0).Item("PG0")
                 Else
-                    m_einzelpreis.Text = myDataset.Tables(0).Rows(0).Item("PG" & m_preisstufeKunde.Text - 1)
+                    m_einzelpreis.Text = myDataset.Tables(0).Rows(0).Item("PG" & m_preisstufeKunde.Text)
                 End If
 
                 m_parent.WaegungWaageControl.m_preisbezug.Text = myDataset.Tables(0).Rows(0).Item("Preisbezug")

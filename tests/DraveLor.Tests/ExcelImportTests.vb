@@ -106,7 +106,7 @@ Public Class ExcelImportTests
 
         Dim s = MasterDataTests.Zeige(New DraveLor.Kunden(m_project), "Kunden")
         Try
-            Assert.Equal("0|0|0|0", m_project.Database.ExecuteScalarString("select concat(Sammelrechnung, '|', Bonität, '|', Rabatt, '|', Skonto_Prozent) from Kunden where KundenCode = " & nr))
+            Assert.Equal("0|0|0|0|0", m_project.Database.ExecuteScalarString("select concat(Sammelrechnung, '|', Bonität, '|', Rabatt, '|', Skonto_Prozent, '|', Preisstufe) from Kunden where KundenCode = " & nr))
             s.m_DataGrid.CurrentCell = s.m_DataGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("KundenCode").Value) = nr).Cells("KundenCode")
             Assert.Equal("XLTest|False", Alle(s).First(Function(c) c.Name = "m_nachname").Text & "|" & CType(Alle(s).First(Function(c) c.Name = "m_sammelrechnung"), CheckBox).Checked)
             ' Both customer views read Bonität and the reminder days as numbers; they open on it.

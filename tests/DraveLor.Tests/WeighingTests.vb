@@ -29,7 +29,7 @@ Public Class WeighingTests
         P.KonfigurationsDaten.LoadData()
         P.LoginFullname = "Tester"
         Dim s = String.Format("'{0}'", Nr)
-        P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname, Firmenname, Straße, Postleitzahl, Stadt, Preisstufe, Rabatt, Skonto_Prozent) values ('k" & Nr & "', " & Nr & ", 'Huber', 'Huber Bau', 'Weg 1', '12345', 'Hausen', 2, 10, 0)")
+        P.Database.ExecuteNonQuery("insert into Kunden (ID_GUID, KundenCode, Nachname, Firmenname, Straße, Postleitzahl, Stadt, Preisstufe, Rabatt, Skonto_Prozent) values ('k" & Nr & "', " & Nr & ", 'Huber', 'Huber Bau', 'Weg 1', '12345', 'Hausen', 1, 10, 0)")
         P.Database.ExecuteNonQuery("insert into Fahrzeuge (ID_GUID, Kennzeichen, Kurzkennung, SpediteurNr, Spediteur) values ('f" & Nr & "', 'KA-" & Nr & "', 'K" & Nr & "', " & s & ", 'Fix')")
         P.Database.ExecuteNonQuery("insert into Spediteure (ID_GUID, KundenCode, Nachname, Firmenname, Stadt) values ('s" & Nr & "', " & Nr & ", 'Fix', 'Fix Trans', 'Dorf')")
         P.Database.ExecuteNonQuery("insert into Produkt (ID_GUID, Produktnummer, Name, PG0, PG1, Preisbezug, EAK_Nummer) values ('p" & Nr & "', " & Nr & ", 'Kies', 20, 12.5, 'kg', '170504')")
@@ -143,6 +143,16 @@ Public Class WeighingTests
         Assert.Equal(kasse + CDbl(r("Endpreis")), CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
         Dim log = P.Database.getdata("T_Kassenprotokoll", "where Nummer = " & P.Database.GetHighestID("T_Kassenprotokoll", "Nummer")).Tables(0).Rows(0)
         Assert.Equal({kasse, kasse + CDbl(r("Endpreis")), r("Endpreis")}, {log("KassenstandVorher"), log("KassenstandNachher"), log("Betrag")})
+    End Sub
+
+    <Fact>
+    Public Sub CustomerAtPriceLevelZeroWeighsAtPG0()
+        P.Database.ExecuteNonQuery("update Kunden set Preisstufe = 0 where KundenCode = " & Nr)
+        ErstePicks()
+        Wiegen(9000, "Btn_Erstwiegung_Click")
+        Wiegen(4000, "Btn_Zweitwiegung_Click")
+        Dim r = Zeile(Feld(Of String)(W, "m_guid"))
+        Assert.Equal({20.0, 100000.0}, {r("Preis"), r("Gewichtspreis")})
     End Sub
 
     <Fact>

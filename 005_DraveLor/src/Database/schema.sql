@@ -84,7 +84,7 @@ CREATE TABLE [Kunden] (
   [Telefonnummer]      VARCHAR(50),
   [Telefax]            VARCHAR(50),
   [Rechnungsanschrift] VARCHAR(255),
-  [Preisstufe]         INT,                 -- 1..10 -> Produkt.PG0..PG9 (Waegung_standart.vb:249)
+  [Preisstufe]         INT NOT NULL DEFAULT 0, -- 0..9 -> Produkt.PG0..PG9 (Waegung_standart.vb:248)
   [Rabatt]             DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:227
   [Skonto_Prozent]     DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:224
   [Skonto_Tage]        INT,

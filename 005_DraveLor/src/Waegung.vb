@@ -400,6 +400,7 @@ Public Class Waegung
         ControlDocking()
         Btn_Erstwiegung.Visible = True
         BtnHofliste.Visible = True
+        Btn_Uebernehmen.Visible = True
         btn_storno.Visible = False
         m_print.Visible = False
         m_guid = ""

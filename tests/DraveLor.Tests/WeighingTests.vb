@@ -156,6 +156,18 @@ Public Class WeighingTests
     End Sub
 
     <Fact>
+    Public Sub ProductStoredWithoutUnitAndUpperLevelsWeighsInKg()
+        ' As the Excel import stores a product sheet of number, name, PG0 and PG1.
+        P.Database.ExecuteNonQuery("delete from Produkt where ID_GUID = 'p" & Nr & "'")
+        P.Database.ExecuteNonQuery("insert into Produkt (ID_GUID, Produktnummer, Name, PG0, PG1) values ('p" & Nr & "', " & Nr & ", 'Importsand', 8.5, 9.5)")
+        ErstePicks()
+        Wiegen(15000, "Btn_Erstwiegung_Click")
+        Wiegen(5000, "Btn_Zweitwiegung_Click")
+        Dim r = Zeile(Feld(Of String)(W, "m_guid"))
+        Assert.Equal({9.5, 95000.0, "kg"}, {r("Preis"), r("Gewichtspreis"), r("Preisbezug")})
+    End Sub
+
+    <Fact>
     Public Sub WeighingAfterNewWeighingIsStoredWithTodaysDate()
         Klick(W, "m_neueWaegung_Click")
         ErstePicks()
@@ -178,6 +190,7 @@ Public Class WeighingTests
         Assert.Equal(1, P.Database.getdata("Wägungen", "where Fahrzeug = 'KA-" & Nr & "'").Tables(0).Rows.Count)
         ' Closing the yard list without a pick loads nothing.
         Klick(W, "m_neueWaegung_Click")
+        Assert.True(Feld(Of Button)(W, "Btn_Uebernehmen").Visible)
         Wahl = "-" : Bedienen(W, "BtnHofliste_Click")
         Assert.Equal("", Feld(Of String)(W, "m_guid"))
 

@@ -145,9 +145,12 @@ CREATE TABLE [Produkt] (
   [Bestand]           DOUBLE,
   [Anzahl_Eingang]    INT,                  -- counters of the statistics (through view T_Produkt)
   [Anzahl_Ausgang]    INT,
-  [Preisbezug]        VARCHAR(50),          -- value from t_preisbezug.Text
-  [PG0] DOUBLE, [PG1] DOUBLE, [PG2] DOUBLE, [PG3] DOUBLE, [PG4] DOUBLE,
-  [PG5] DOUBLE, [PG6] DOUBLE, [PG7] DOUBLE, [PG8] DOUBLE, [PG9] DOUBLE,
+  [Preisbezug]        VARCHAR(50) NOT NULL DEFAULT 'kg', -- value from t_preisbezug.Text, read at Waegung_standart.vb:251
+  -- read as the unit price, Waegung_standart.vb:246-248; 0 like New_Produkte's empty price boxes
+  [PG0] DOUBLE NOT NULL DEFAULT 0, [PG1] DOUBLE NOT NULL DEFAULT 0, [PG2] DOUBLE NOT NULL DEFAULT 0,
+  [PG3] DOUBLE NOT NULL DEFAULT 0, [PG4] DOUBLE NOT NULL DEFAULT 0, [PG5] DOUBLE NOT NULL DEFAULT 0,
+  [PG6] DOUBLE NOT NULL DEFAULT 0, [PG7] DOUBLE NOT NULL DEFAULT 0, [PG8] DOUBLE NOT NULL DEFAULT 0,
+  [PG9] DOUBLE NOT NULL DEFAULT 0,
   [Festigkeit]        VARCHAR(100),
   [Anmerkung]         VARCHAR(255),
   [Lieferart]         VARCHAR(50),
@@ -202,7 +205,9 @@ CREATE TABLE [T_Preisliste] (
   [SortenName]      VARCHAR(100),
   [BaustellenNr]    VARCHAR(50),            -- compared quoted
   [Baustellenname]  VARCHAR(100),
-  [Preis]  DOUBLE, [Preis1] DOUBLE, [Preis2] DOUBLE, [Preis3] DOUBLE, [Preis4] DOUBLE, [Preis5] DOUBLE,
+  -- read as prices, Select_PreiseBaustelle.vb:25-30; 0 like New_Kundeninformation's empty price boxes
+  [Preis]  DOUBLE NOT NULL DEFAULT 0, [Preis1] DOUBLE NOT NULL DEFAULT 0, [Preis2] DOUBLE NOT NULL DEFAULT 0,
+  [Preis3] DOUBLE NOT NULL DEFAULT 0, [Preis4] DOUBLE NOT NULL DEFAULT 0, [Preis5] DOUBLE NOT NULL DEFAULT 0,
   [Rabatt]          DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:274
   [Skonto]          DOUBLE NOT NULL DEFAULT 0, -- compared, Waegung_standart.vb:270
   [Skonto_Tage]     INT,

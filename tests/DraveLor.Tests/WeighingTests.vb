@@ -123,6 +123,14 @@ Public Class WeighingTests
         Picken(Nr.ToString(), "m_baustelleDetail_Click")
     End Sub
 
+    ''' <summary>Picks, weighs erst and zweit and gives back the stored weighing.</summary>
+    Private Function Gewogen(erst As Integer, zweit As Integer) As DataRow
+        ErstePicks()
+        Wiegen(erst, "Btn_Erstwiegung_Click")
+        Wiegen(zweit, "Btn_Zweitwiegung_Click")
+        Return Zeile(Feld(Of String)(W, "m_guid"))
+    End Function
+
     <Fact>
     Public Sub FirstAndSecondWeighingStoreOneRecordWithPriceNoteAndCashLog()
         Dim kasse = CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
@@ -148,10 +156,7 @@ Public Class WeighingTests
     <Fact>
     Public Sub CustomerAtPriceLevelZeroWeighsAtPG0()
         P.Database.ExecuteNonQuery("update Kunden set Preisstufe = 0 where KundenCode = " & Nr)
-        ErstePicks()
-        Wiegen(9000, "Btn_Erstwiegung_Click")
-        Wiegen(4000, "Btn_Zweitwiegung_Click")
-        Dim r = Zeile(Feld(Of String)(W, "m_guid"))
+        Dim r = Gewogen(9000, 4000)
         Assert.Equal({20.0, 100000.0}, {r("Preis"), r("Gewichtspreis")})
     End Sub
 
@@ -160,10 +165,7 @@ Public Class WeighingTests
         ' As the Excel import stores a product sheet of number, name, PG0 and PG1.
         P.Database.ExecuteNonQuery("delete from Produkt where ID_GUID = 'p" & Nr & "'")
         P.Database.ExecuteNonQuery("insert into Produkt (ID_GUID, Produktnummer, Name, PG0, PG1) values ('p" & Nr & "', " & Nr & ", 'Importsand', 8.5, 9.5)")
-        ErstePicks()
-        Wiegen(15000, "Btn_Erstwiegung_Click")
-        Wiegen(5000, "Btn_Zweitwiegung_Click")
-        Dim r = Zeile(Feld(Of String)(W, "m_guid"))
+        Dim r = Gewogen(15000, 5000)
         Assert.Equal({9.5, 95000.0, "kg"}, {r("Preis"), r("Gewichtspreis"), r("Preisbezug")})
     End Sub
 
@@ -262,11 +264,8 @@ Public Class WeighingTests
     Public Sub SitePriceLevelChosenInTheDialogBecomesTheWeighingsPrice()
         P.Database.ExecuteNonQuery("insert into T_Preisliste (ID_GUID, Nummer, KundenNr, SortenNr, BaustellenNr, Preis, Preis1, Preis2, Preis3, Preis4, Preis5, Rabatt, Skonto) values ('pl" & Nr & "', " & Nr & ", '" & Nr & "', '" & Nr & "', '" & Nr & "', 15, 14, 11.8, 10, 9, 8, 0, 0)")
         Stufe = "11,8"
-        ErstePicks()
+        Dim r = Gewogen(9000, 4000)
         Assert.Contains("Auswahl Preise Baustelle", Titel)
-        Wiegen(9000, "Btn_Erstwiegung_Click")
-        Wiegen(4000, "Btn_Zweitwiegung_Click")
-        Dim r = Zeile(Feld(Of String)(W, "m_guid"))
         Assert.Equal({11.8, 59000.0}, {r("Preis"), r("Gewichtspreis")})
     End Sub
 

@@ -88,7 +88,7 @@ Public Class DateTime
     Public Function ConvertFormatedDBStringToDBDate(ByVal idateString As String) As Winscale_Items.eDateTime
 
         If idateString = "0" Or idateString = "" Then
-            idateString = DefaultDateString
+            idateString = "0000-00-00" & "#" & "00:00:00"
         End If
 
         ConvertFormatedDBStringToDBDate = New eDateTime

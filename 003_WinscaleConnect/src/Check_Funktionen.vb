@@ -55,9 +55,11 @@ Public Class Check_Funktionen
             If Ds.Tables(0).Rows.Count = 0 Then
                 Check_Sortentausch = False
             Else
+                Dim Nr2 As Integer = Ds.Tables(0).Rows(0).Item("SortenNr2")
+                Dim Name2 As String = Ds.Tables(0).Rows(0).Item("Sortenname2")
+                SortenNr2 = Nr2
+                Sortenname2 = Name2
                 Check_Sortentausch = True
-                SortenNr2 = Ds.Tables(0).Rows(0).Item("SortenNr2")
-                Sortenname2 = Ds.Tables(0).Rows(0).Item("Sortenname2")
             End If
             Ds = Nothing
         Catch ex As Exception

@@ -64,6 +64,7 @@ Public Class ConfigDataSAP
         Dim linedata As String
         Dim data() As String
 
+        Try
         linedata = sr.ReadLine
         ' Values are read by position, one per line as "key;value": host, system number, system
         ' ID, user, password, client, language, pool size. The three numbers must parse with CInt.
@@ -106,7 +107,9 @@ Public Class ConfigDataSAP
 
         PoolSize = CInt(data(1))
 
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
 
     End Sub
 
@@ -145,6 +148,7 @@ Public Class ConfigWaagePC
         Dim linedata As String
         Dim data() As String
 
+        Try
         linedata = sr.ReadLine
         data = linedata.Split(";")
 
@@ -211,7 +215,9 @@ Public Class ConfigWaagePC
         waage47id = CInt(data(1))
 
 
-        sr.Close()
+        Finally
+            sr.Close()
+        End Try
 
     End Sub
 

@@ -193,12 +193,14 @@ Public Class ConfigWaageMaximum
         Dim splitArray As String()
 
         If SR.EndOfStream Then SR.Close() : Exit Sub ' Erster Start: die Datei wurde eben leer angelegt
-        splitArray = SR.ReadLine.Split(";")
-        Waage1Max = splitArray(1)
-        splitArray = SR.ReadLine.Split(";")
-        Waage2Max = splitArray(1)
-
-        SR.Close()
+        Try
+            splitArray = SR.ReadLine.Split(";")
+            Waage1Max = splitArray(1)
+            splitArray = SR.ReadLine.Split(";")
+            Waage2Max = splitArray(1)
+        Finally
+            SR.Close()
+        End Try
     End Sub
 
 

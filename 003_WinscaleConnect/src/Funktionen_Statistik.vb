@@ -76,14 +76,17 @@ Public Class Funktionen_Statistik
             Exit Sub
         End If
 
-        ' All existing customers, cards and staging rows are removed before the file is read. Only
-        ' a cancelled dialog leaves them untouched.
+        ' The whole file is read first. All existing customers, cards and staging rows are removed
+        ' only after that. A cancelled dialog or an unreadable file leaves them untouched.
+        Dim objReader As New System.IO.StringReader(System.IO.File.ReadAllText(fnam, System.Text.Encoding.GetEncoding("ISO-8859-1")))
+        If iretu = False Then
+            Exit Sub
+        End If
+
         m_Project.Database.ExecuteNonQuery("Delete from T_Kunden")
         m_Project.Database.ExecuteNonQuery("Delete from T_Karten")
         m_Project.Database.ExecuteNonQuery("Delete from T_ImportFremddaten")
 
-
-        Dim objReader As New System.IO.StreamReader(fnam, System.Text.Encoding.GetEncoding("ISO-8859-1"))
 
         Do
             line = objReader.ReadLine()
@@ -92,7 +95,9 @@ Public Class Funktionen_Statistik
             If Len(line) > 10 Then ' wir wollen das sinnlose Zeilen mit 10 und weniger zeichen nicht eingelesen werden
                 array = Split(line, ";")
                 ' Skips the header line, recognised by its first column.
-                If array(0) <> "KartenNr" Then
+                If array(0) <> "KartenNr" And UBound(array) < 9 Then
+                    iretu = False
+                ElseIf array(0) <> "KartenNr" Then
                     ' This filter must match no row: the new row is then the only one, so Rows(0)
                     ' is the row just added. If it matched an existing row, Rows(0) would
                     ' overwrite that row instead.
@@ -100,8 +105,8 @@ Public Class Funktionen_Statistik
                     dsTemp.Tables(0).Rows.Add()
                     dsTemp.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
 
-                    ' Each line needs at least ten fields. With fewer, the index fails and the
-                    ' error handler runs.
+                    ' Each line needs at least ten fields. Shorter lines are skipped and reported
+                    ' through iretu.
                     dsTemp.Tables(0).Rows(0).Item("KartenNr") = array(0)
                     dsTemp.Tables(0).Rows(0).Item("KundenNr") = array(1)
                     dsTemp.Tables(0).Rows(0).Item("Zuordnungsnummer") = array(2)

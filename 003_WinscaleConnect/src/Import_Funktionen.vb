@@ -17,6 +17,7 @@ Public Class Import_Funktionen
     End Sub
 
     Public Sub Import_Rebsorten(ByVal dateiname As String)
+        Dim sRebe As System.IO.StreamReader = Nothing
         Try
             ' The whole table is emptied before the file is opened, so a missing or unreadable
             ' file leaves Sorten empty.
@@ -26,7 +27,6 @@ Public Class Import_Funktionen
             Dim pzid As Integer
             Dim rebenArray As ArrayList
 
-            Dim sRebe As System.IO.StreamReader
             sRebe = New System.IO.StreamReader(dateiname, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             Dim rebenEintrag As String = ""
 
@@ -89,9 +89,12 @@ Public Class Import_Funktionen
             MsgBox("Die Sorten wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
+        Finally
+            If sRebe IsNot Nothing Then sRebe.Close()
         End Try
     End Sub
     Public Sub Import_Lagen(ByVal dateiname As String)
+        Dim sLage As System.IO.StreamReader = Nothing
         Try
             ' Lagen is emptied before the file is opened, so a failed open leaves it empty.
             m_Project.Database.ExecuteNonQuery("Delete from Lagen")
@@ -100,7 +103,6 @@ Public Class Import_Funktionen
             Dim pzid As Integer
             Dim projekt As String
             Dim lagenArray As ArrayList
-            Dim sLage As System.IO.StreamReader
             sLage = New System.IO.StreamReader(dateiname, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             Dim lageEintrag As String = ""
 
@@ -150,10 +152,13 @@ Public Class Import_Funktionen
         Catch
 
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
+        Finally
+            If sLage IsNot Nothing Then sLage.Close()
         End Try
 
     End Sub
     Public Sub Import_Projekte(ByVal dateiname As String)
+        Dim sRebe As System.IO.StreamReader = Nothing
         Try
             ' T_Projekte is emptied before the file is opened, so a failed open leaves it empty.
             m_Project.Database.ExecuteNonQuery("Delete from T_Projekte")
@@ -162,7 +167,6 @@ Public Class Import_Funktionen
             Dim pzid As Integer
             Dim projekt As String
             Dim rebenArray As ArrayList
-            Dim sRebe As System.IO.StreamReader
             sRebe = New System.IO.StreamReader(dateiname, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             Dim rebenEintrag As String = ""
 
@@ -179,10 +183,10 @@ Public Class Import_Funktionen
 
                     typ = Val(Left(rebenEintrag, 1))
                     projekt = Val(Mid(rebenEintrag, 6, 5))
-                    ' Project layout: number 6 to 10, name 11 to 60, target project 61 to 66,
+                    ' Project layout: number 6 to 10, name 11 to 60, target project 61 to 65,
                     ' minimum must weight 66 to 68, maximum yield per hectare 69 to 73.
                     name = Trim(Mid(rebenEintrag, 11, 50))
-                    ZielProjekt = Val(Mid(rebenEintrag, 61, 6))
+                    ZielProjekt = Val(Mid(rebenEintrag, 61, 5))
                     Mindestmostgewicht = Val(Mid(rebenEintrag, 66, 3))
                     ' Val always reads a period as the decimal separator, whatever the regional
                     ' settings are.
@@ -217,10 +221,13 @@ Public Class Import_Funktionen
             MsgBox("Die Projekte wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
+        Finally
+            If sRebe IsNot Nothing Then sRebe.Close()
         End Try
     End Sub
 
     Public Sub Import_Mitglieder(ByVal dateiname As String)
+        Dim sMitglied As System.IO.StreamReader = Nothing
         Try
             ' Mitglieder is emptied before the file is opened, so a failed open leaves it empty.
             m_Project.Database.ExecuteNonQuery("Delete from Mitglieder")
@@ -241,7 +248,6 @@ Public Class Import_Funktionen
             Dim betriebsnummer As String
             Dim mobilNr As String
 
-            Dim sMitglied As System.IO.StreamReader
             sMitglied = New System.IO.StreamReader(dateiname, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             Dim mitgliedEintrag As String = ""
 
@@ -329,9 +335,12 @@ Public Class Import_Funktionen
             MsgBox("Die Mitglieder wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
+        Finally
+            If sMitglied IsNot Nothing Then sMitglied.Close()
         End Try
     End Sub
     Public Sub Import_Mengenbegrenzung(ByVal dateiname As String)
+        Dim sMengenbegrenzung As System.IO.StreamReader = Nothing
         Try
             m_Project.Database.ExecuteNonQuery("Delete from T_Rebsorten_Mengenbegrenzung")
             Dim typ As Integer
@@ -346,7 +355,6 @@ Public Class Import_Funktionen
             Dim MaxAnlieferung As Double
             Dim MaxMaxAnlieferung As Double
 
-            Dim sMengenbegrenzung As System.IO.StreamReader
             sMengenbegrenzung = New System.IO.StreamReader(dateiname, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             Dim MengenbegrenzungEintrag As String = ""
 
@@ -408,6 +416,8 @@ Public Class Import_Funktionen
             If m_Project.Register.G_Import_Flächen_In_Lagen = True Then Berechne_Mengen()
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
+        Finally
+            If sMengenbegrenzung IsNot Nothing Then sMengenbegrenzung.Close()
         End Try
     End Sub
     Public Sub Import_Flächen_In_Lagen(ByVal dateiname As String)
@@ -425,11 +435,11 @@ Public Class Import_Funktionen
         Dim temp3 As New System.Data.DataSet
         Dim temp4 As New System.Data.DataSet
 
+        Dim sFlaechen As System.IO.StreamReader = Nothing
         Try
             ' T_Flächen_In_Lagen is emptied before the file is opened, and the flag below is set
             ' only after the whole file has been read.
             m_Project.Database.ExecuteNonQuery("Delete from T_Flächen_In_Lagen")
-            Dim sFlaechen As System.IO.StreamReader
             sFlaechen = New System.IO.StreamReader(dateiname, System.Text.Encoding.GetEncoding("ISO-8859-1"))
             Dim FlaechenEintrag As String = ""
 
@@ -514,6 +524,8 @@ Public Class Import_Funktionen
 
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
+        Finally
+            If sFlaechen IsNot Nothing Then sFlaechen.Close()
         End Try
     End Sub
 

@@ -22,6 +22,7 @@ Partial Public Class OPC_connect
                 daten = m_Project.Database.getdata("Tanklager", "")
 
                 For i = 0 To daten.Tables(0).Rows.Count - 1
+                  Try
 
                     If daten.Tables(0).Rows(i).Item("Tankgröße") > 0 Then
                         ' A tank size of zero or less would divide by zero, so the fill percentage
@@ -92,14 +93,17 @@ Partial Public Class OPC_connect
                             OPCGewicht_Behaelter26.Write(daten.Tables(0).Rows(i).Item("Tankinhalt"))
                     End Select
 
+                  Catch exRow As Exception
+                    ' A row that cannot be processed is skipped; the remaining tanks are still sent.
+                    gew = 0
+                  End Try
                 Next
 
                 daten = Nothing
             End If
 
         Catch ex As Exception
-            ' Any exception ends the loop. Tanks in rows after the failing one are not sent in
-            ' this pass, and the caller is not told.
+            ' An exception outside the row processing ends this pass, and the caller is not told.
             gew = 0
         End Try
 
@@ -155,9 +159,9 @@ Partial Public Class OPC_connect
     Public Function Lese_Oechslewert_Waage1()
         On Error Resume Next
         If m_ISconnected = True Then
-            ' With On Error Resume Next, a failed Read does not stop the Return. The item's
-            ' current Value is returned instead of a fresh reading.
+            ' If the Read fails, Nothing is returned instead of the item's current Value.
             OPCOechsle_Waage1.Read(1)
+            If Err.Number <> 0 Then Return Nothing
             Return OPCOechsle_Waage1.Value
         Else
             Return Nothing
@@ -177,13 +181,13 @@ Partial Public Class OPC_connect
     End Function
 
     ''' <summary>
-    ''' Same rules as scale 1: Nothing when disconnected, and the current item Value even if the
-    ''' Read fails.
+    ''' Same rules as scale 1: Nothing when disconnected or when the Read fails.
     ''' </summary>
     Public Function Lese_Oechslewert_Waage2()
         On Error Resume Next
         If m_ISconnected = True Then
             OPCOechsle_Waage2.Read(1)
+            If Err.Number <> 0 Then Return Nothing
             Return OPCOechsle_Waage2.Value
         Else
             Return Nothing

@@ -9,6 +9,7 @@ Public Class OPC_Handler
 
     Private Const OPCCache As Integer = 1
     Private m_Timer As New System.Timers.Timer
+    Private m_TimerLock As New Object
     Private m_Intervall As Long = 500
     ''' <summary>
     ''' Replaced in the constructor with a connection bound to the project. The timer handler itself
@@ -25,6 +26,7 @@ Public Class OPC_Handler
     Private G_Merker_Tarieren_Waage1 As Boolean
     Private Wert_Vorentsaftung As Double
     Private Merker_Sende_ACK As Boolean
+    Private Merker_Sende_ACK_Waage2 As Boolean
     Private Log As New Winscale_Utils.Logdatei()
 
 
@@ -53,7 +55,9 @@ Public Class OPC_Handler
     End Property
 
     Public Sub Stoptimer()
-        m_Timer.Stop()
+        SyncLock m_TimerLock
+            m_Timer.Stop()
+        End SyncLock
     End Sub
 
     Public Sub Starttimer()
@@ -67,14 +71,14 @@ Public Class OPC_Handler
         ' Elapsed runs on a thread-pool thread, and a tick may arrive while the previous one is
         ' still working. A Static local keeps its value across calls, so while it is set a new
         ' tick does nothing.
-        Static Handlingflag As Boolean
-        If Handlingflag Then
+        Static Handlingflag As Integer
+        If System.Threading.Interlocked.CompareExchange(Handlingflag, 1, 0) <> 0 Then
         Else
-            Handlingflag = True
+            Try
             ' Without a connection nothing is sent or read. The flag is cleared so the next tick
             ' tries again, and the stored old weights stay as they were.
             If Not m_Project.OPC.OPCConnection.IsConnected() Then
-                Handlingflag = False
+                System.Threading.Interlocked.Exchange(Handlingflag, 0)
                 Exit Sub
             End If
             ' --------------------------------------------------------------------
@@ -159,8 +163,7 @@ Public Class OPC_Handler
                         m_Project.OPC.OPCConnection.OPCStatusWaage1.Write(m_Project.Register.G_Antwort_DV_ZU_SPS_Waage1)
                         If m_Project.KonfigurationsDaten.Vorentsaftung Then
                             ' Cleared before entering step 7 so that step 7 waits for bit 16384 to
-                            ' rise before it looks for the fall. The same flag is also used by
-                            ' scale 2's steps 1 and 7.
+                            ' rise before it looks for the fall. Scale 2 has its own flag.
                             Merker_Sende_ACK = False
                             Wert_Vorentsaftung = m_Project.KonfigurationsDaten.Vorentsaftung_Prozent
                             m_Project.OPC.OPCConnection.OPCExtract_LiquidQty_A1.Write(Wert_Vorentsaftung)
@@ -357,7 +360,7 @@ Public Class OPC_Handler
                         m_Project.Register.G_Antwort_DV_ZU_SPS_Waage2 = 0
                         m_Project.OPC.OPCConnection.OPCStatusWaage2.Write(m_Project.Register.G_Antwort_DV_ZU_SPS_Waage2)
                         If m_Project.KonfigurationsDaten.Vorentsaftung Then
-                            Merker_Sende_ACK = False
+                            Merker_Sende_ACK_Waage2 = False
                             Wert_Vorentsaftung = m_Project.KonfigurationsDaten.Vorentsaftung_Prozent
                             m_Project.OPC.OPCConnection.OPCExtract_LiquidQty_A2.Write(Wert_Vorentsaftung)
                             Log.DatenInLogDatei("Sende Wert für die Vorentsaftung Waage 2 " & Wert_Vorentsaftung)
@@ -387,15 +390,15 @@ Public Class OPC_Handler
                         Log.DatenInLogDatei("SPS hat Vorentstaftung Waage 2 fertig gemeldet")
                         m_Project.Register.G_Antwort_DV_ZU_SPS_Waage2 = 4096  '  Vorentsaftung fertig 
                         m_Project.OPC.OPCConnection.OPCStatusWaage2.Write(m_Project.Register.G_Antwort_DV_ZU_SPS_Waage2)
-                        ' This is the same flag that scale 1's steps 1 and 7 set and clear.
-                        Merker_Sende_ACK = True
+                        ' This flag belongs to scale 2 alone; only its steps 1 and 7 set and clear it.
+                        Merker_Sende_ACK_Waage2 = True
                     End If
-                    If Merker_Sende_ACK = True Then
+                    If Merker_Sende_ACK_Waage2 = True Then
                         If (m_Project.Register.G_SPS_Status_Waage2 And 16384) = 0 Then
                             Log.DatenInLogDatei("SPS hat Vorentstaftung Waage 2 zurück genommen")
                             m_Project.Register.G_Antwort_DV_ZU_SPS_Waage2 = 0
                             m_Project.OPC.OPCConnection.OPCStatusWaage2.Write(m_Project.Register.G_Antwort_DV_ZU_SPS_Waage2)
-                            Merker_Sende_ACK = False
+                            Merker_Sende_ACK_Waage2 = False
                             m_Project.Register.G_Status_Waage2 = 4
                         End If
                     End If
@@ -471,13 +474,20 @@ Public Class OPC_Handler
             ' -------------------------------------------------------------------------------------------
 
 
-            m_Timer.Interval = m_Intervall
-            ' This applies the current interval at the end of every completed tick. A tick that
-            ' returned early because there was no connection does not reach this line.
-            m_Timer.Start()
+            SyncLock m_TimerLock
+                If m_Timer.Enabled Then
+                    m_Timer.Interval = m_Intervall
+                    ' This applies the current interval at the end of every completed tick while
+                    ' the timer runs. A tick that returned early because there was no connection
+                    ' does not reach this line.
+                    m_Timer.Start()
+                End If
+            End SyncLock
+            Finally
             ' The flag is cleared last, so a tick that arrived during the work above was dropped
             ' rather than run in parallel.
-            Handlingflag = False
+            System.Threading.Interlocked.Exchange(Handlingflag, 0)
+            End Try
         End If
 
 

@@ -194,6 +194,10 @@ Partial Public Class OPC_connect
             MsgBox("OPC Verbindung hergestellt.", vbExclamation, "OPC Server")
         Catch
             IsConnected = False
+            Try
+                MyOPCServer.Disconnect()
+            Catch
+            End Try
             MsgBox("Fehler beim Verbindungsaufbau." & vbCrLf & "Es konnte keine Verbindung zum OPC Server hergestellt werden." & vbCrLf & "Bitte überprüfen Sie, ob die Visualisierung gestartet ist.", MsgBoxStyle.Information, "OPC Server")
         End Try
     End Sub
@@ -214,6 +218,7 @@ Partial Public Class OPC_connect
                 MyOPCGroup = Nothing
                 MyOPCGroupColl = Nothing
                 MyOPCServer = Nothing
+                IsConnected = False
 
             End If
         Catch

@@ -88,25 +88,25 @@ Partial Public Class OPC_connect
                         SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
                         G_Ziel_Tank1 = 32
                     Case "T33"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1020
                         G_Ziel_Tank1 = 33
                     Case "T34"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1021
                         G_Ziel_Tank1 = 34
                     Case "T35"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1022
                         G_Ziel_Tank1 = 35
                     Case "T36"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1023
                         G_Ziel_Tank1 = 36
                     Case "T37"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1024
                         G_Ziel_Tank1 = 37
                     Case "T38"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1025
                         G_Ziel_Tank1 = 38
                     Case "T39"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1026
                         G_Ziel_Tank1 = 39
                     ' A registered tank without a code here ends with target 0, the same value
                     ' used for "not found".
@@ -131,6 +131,7 @@ Partial Public Class OPC_connect
         End Try
 
 
+        Return SPSZiel
     End Function
 
     ''' <summary>
@@ -207,31 +208,32 @@ Partial Public Class OPC_connect
                         SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
                         G_Ziel_Tank2 = 32
                     Case "T33"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1020
                         G_Ziel_Tank2 = 33
                     Case "T34"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1021
                         G_Ziel_Tank2 = 34
                     Case "T35"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1022
                         G_Ziel_Tank2 = 35
                     Case "T36"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1023
                         G_Ziel_Tank2 = 36
                     Case "T37"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1024
                         G_Ziel_Tank2 = 37
                     Case "T38"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1025
                         G_Ziel_Tank2 = 38
                     Case "T39"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1026
                         G_Ziel_Tank2 = 39
                     ' A registered tank without a code here ends with target 0.
                     Case Else
                         G_Ziel_Tank2 = 0
                 End Select
             Else
+                G_Ziel_Tank2 = 0
                 ' The warning shows TankNr exactly as passed in, not the escaped filter form.
                 MsgBox("Der Tank " + TankNr + " konnte nicht gefunden werden.", MsgBoxStyle.Exclamation, "Hinweis")
             End If
@@ -241,6 +243,7 @@ Partial Public Class OPC_connect
             MsgBox(Err.Description)
         End Try
 
+        Return SPSZiel
     End Function
 
 
@@ -322,28 +325,31 @@ Partial Public Class OPC_connect
                         SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
                         G_Ziel_PTRA = 19
                     Case "T33"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1020
                         G_Ziel_PTRA = 20
                     Case "T34"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1021
                         G_Ziel_PTRA = 21
                     Case "T35"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1022
                         G_Ziel_PTRA = 22
                     Case "T36"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1023
                         G_Ziel_PTRA = 23
                     Case "T37"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1024
                         G_Ziel_PTRA = 24
                     Case "T38"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1025
                         G_Ziel_PTRA = 25
                     Case "T39"
-                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        SPSZiel = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1026
                         G_Ziel_PTRA = 26
+                    Case Else
+                        G_Ziel_PTRA = 0
                 End Select
             Else
+                G_Ziel_PTRA = 0
                 ' The warning shows TankNr exactly as passed in, not the escaped filter form.
                 MsgBox("Der Tank " + TankNr + " konnte nicht gefunden werden.", MsgBoxStyle.Exclamation, "Hinweis")
             End If
@@ -353,6 +359,7 @@ Partial Public Class OPC_connect
             MsgBox(Err.Description)
         End Try
 
+        Return SPSZiel
     End Function
 
 

@@ -76,25 +76,25 @@ Partial Public Class OPC_connect
                         Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
                         G_Ziel_PTRB = 19
                     Case "T33"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1020
                         G_Ziel_PTRB = 20
                     Case "T34"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1021
                         G_Ziel_PTRB = 21
                     Case "T35"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1022
                         G_Ziel_PTRB = 22
                     Case "T36"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1023
                         G_Ziel_PTRB = 23
                     Case "T37"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1024
                         G_Ziel_PTRB = 24
                     Case "T38"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1025
                         G_Ziel_PTRB = 25
                     Case "T39"
-                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1019
+                        Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1026
                         G_Ziel_PTRB = 26
 
                 End Select
@@ -110,6 +110,7 @@ Partial Public Class OPC_connect
             MsgBox(Err.Description)
             Exit Function
         End Try
+        Return Ziel_Wert
     End Function
 
 

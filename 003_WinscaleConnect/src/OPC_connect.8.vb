@@ -15,10 +15,10 @@ Partial Public Class OPC_connect
             ' tanks keep their old levels.
             Exit Sub
         End If
-        Try
-            ' The OPC Automation arrays passed here are 1-based, so the loop runs from 1 to
-            ' NumItems.
-            For Item4 = 1 To NumItems
+        ' The OPC Automation arrays passed here are 1-based, so the loop runs from 1 to
+        ' NumItems.
+        For Item4 = 1 To NumItems
+            Try
                 ' Handles outside 1 to 26 match no case and are ignored. The handle number is not
                 ' the tank code: handle 6 goes to "P7" and handle 7 to "T10".
                 Select Case ClientHandles(Item4)
@@ -104,11 +104,11 @@ Partial Public Class OPC_connect
                         RM_Behaelter_26 = Val(ItemValues(Item4))
                         Update_Tankdaten_WinCC("T39", RM_Behaelter_26)
                 End Select
-            Next Item4
-        Catch
-            ' Any error ends the whole batch, so the items after the failing one in this call are
-            ' not passed on.
-            MsgBox(Err.Description)
-        End Try
+            Catch
+                ' An error skips only the failing item; the remaining items in this call are
+                ' still passed on.
+                MsgBox(Err.Description)
+            End Try
+        Next Item4
     End Sub
 End Class

@@ -32,6 +32,7 @@ Public Class AVV
         
 
             Case 2
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
                 Exit Sub
@@ -118,10 +119,12 @@ Public Class AVV
 
     Private Sub m_nummer_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_nummer.Validated
         ' Sends the edit through the grid's cell-end-edit handling. This needs a selected row.
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EAK_Nummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_bezeichnung_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_bezeichnung.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EAK_Bezeichnung"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 End Class

@@ -57,6 +57,7 @@ Public Class Act_Equipement
         removeBindings()
         form = New New_Equipement(m_project, ds)
         form.ShowDialog()
+        form.Dispose()
         AddDatabinding()
         initalizeBindings()
         FilterChange()

@@ -66,8 +66,9 @@ Public Class Ansicht_Kundeninformation
 
 #Region "Button Click"
     Private Sub m_row_new_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_row_new.Click
-        Dim frmkundeninformation As New New_Kundeninformation(m_project, m_KundenCode.Text)
-        frmkundeninformation.ShowDialog()
+        Using frmkundeninformation As New New_Kundeninformation(m_project, m_KundenCode.Text)
+            frmkundeninformation.ShowDialog()
+        End Using
         ' Reloads after the dialog closes, whatever its result, so saved entries show.
         refreshGrid()
     End Sub
@@ -81,8 +82,9 @@ Public Class Ansicht_Kundeninformation
         ' nothing happens.
         If m_Grid.SelectedRows.Count > 0 Then
             ' The hidden ID_GUID column carries the key of the price list row.
-            Dim frmkundeninformation As New Edit_Kundeninformation(m_project, m_KundenCode.Text, m_Grid.SelectedRows(0).Cells("ID_GUID").Value)
-            frmkundeninformation.ShowDialog()
+            Using frmkundeninformation As New Edit_Kundeninformation(m_project, m_KundenCode.Text, m_Grid.SelectedRows(0).Cells("ID_GUID").Value)
+                frmkundeninformation.ShowDialog()
+            End Using
             refreshGrid()
         End If
     End Sub

@@ -25,7 +25,7 @@ Public Class Ansicht_Kundeninformation_container
         m_nachname.Text = dc.Tables(0).Rows(0).Item("nachname").ToString
         m_VENNummer.Text = dc.Tables(0).Rows(0).Item("VEN_Nummer").ToString
         ' Only 1 checks the box; any other value leaves it unchecked.
-        If dc.Tables(0).Rows(0).Item("Bonität") = 1 Then
+        If Not IsDBNull(dc.Tables(0).Rows(0).Item("Bonität")) AndAlso dc.Tables(0).Rows(0).Item("Bonität") = 1 Then
             m_Bonität.Checked = True
         End If
         m_Tagemahnstufe1.Text = dc.Tables(0).Rows(0).Item("TageMahnstufe1")

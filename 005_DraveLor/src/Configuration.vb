@@ -63,8 +63,12 @@ Public Class Configuration
     End Sub
 
     Private Sub m_save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_save.Click
-        ' DBConfig.dat is written before the other settings, so if a number below fails to
-        ' convert, the database file has already changed.
+        ' DBConfig.dat is written before the other settings, so the numbers are checked first
+        ' and nothing is written if one of them does not convert.
+        If Not NumbersConvert() Then
+            MsgBox("Bitte geben Sie in den Port- und Nummernfeldern gültige Zahlen ein.", MsgBoxStyle.Exclamation, "Hinweis")
+            Exit Sub
+        End If
         SaveDBConfig()
         SaveCommonData()
         m_data.LoadData()
@@ -96,4 +100,18 @@ Public Class Configuration
         m_data.TransportNr = CLng(TxtTransportNr.Text)
         m_data.SaveData()
     End Sub
+    Private Function NumbersConvert() As Boolean
+        Try
+            Dim comPort As Integer = CInt(TxtComport.Text)
+            Dim wiegescheinNr As Long = CLng(TxtWiegescheinNr.Text)
+            Dim remotePort As Integer = CInt(TxtRemotePort.Text)
+            Dim lokalPort As Integer = CInt(TxtLokalPort.Text)
+            Dim transportNr As Long = CLng(TxtTransportNr.Text)
+            Return True
+        Catch ex As InvalidCastException
+            Return False
+        Catch ex As OverflowException
+            Return False
+        End Try
+    End Function
 End Class

@@ -15,6 +15,7 @@ Public Class DQS_Benutzer
         ' PrintSelection Window aufrufen
         Dim temp_printselection As New PrintSelection(m_printresult)
         temp_printselection.ShowDialog()
+        temp_printselection.Dispose()
 
 
         'initializiert variablen
@@ -32,6 +33,7 @@ Public Class DQS_Benutzer
             Case 1
             Case 2
                 ' Nur Selected Filter auf DataView anwenden
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows.Item(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
                 Exit Sub
@@ -47,6 +49,7 @@ Public Class DQS_Benutzer
         ' Report im viewer anzeigen
         m_project.ReportViewer.Source = temp_Report
         m_project.ReportViewer.ShowDialog()
+        temp_Report.Dispose()
 
 
         ' Reset DataView Filter
@@ -63,6 +66,7 @@ Public Class DQS_Benutzer
 
         temp_Form = New New_DQS_Benutzer(m_project, DSClone)
         temp_Form.ShowDialog()
+        temp_Form.Dispose()
         ' Bindings neu Aufbauen
         AddDatabinding()
         initalizeBindings()
@@ -112,26 +116,32 @@ Public Class DQS_Benutzer
 #Region "MaskedFields"
 
     Private Sub mf_Login_ID_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Login_ID.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Login_ID"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_vorname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_vorname.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Vorname"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_Nachname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Nachname.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Name"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_passwort_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_passwort.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Paszwort"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_Berechtigungsstufe_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Berechtigungsstufe.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Berechtigungsstufe"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_barcode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_barcode.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Barcode"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 #End Region

@@ -80,6 +80,7 @@ Public Class Detail_Baustelle
         Dim m_Abladestelle As New New_Abladestelle(m_project, m_project.Database.getdata("Baustellen", "where ID_GUID = 'dummy'"))
         ' ShowDialog blocks, so the refresh below only runs after the new-site form has closed.
         m_Abladestelle.ShowDialog()
+        m_Abladestelle.Dispose()
         refreshView()
         ' Clearing the source first forces a rebind; assigning the same view again would otherwise
         ' leave the grid as it was.

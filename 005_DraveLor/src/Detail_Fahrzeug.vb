@@ -78,6 +78,7 @@ Public Class Detail_Fahrzeug
         Dim testne As New New_Fahrzeuge(Me.m_project, Me.m_project.Database.getdata("Fahrzeuge", "where ID_GUID = 'dummy'"))
         ' ShowDialog blocks, so the refresh runs only after the new-vehicle form has closed.
         testne.ShowDialog()
+        testne.Dispose()
         refreshView()
         ' Clearing the source first makes the grid rebind, even though m_DataView is the same
         ' object as before.

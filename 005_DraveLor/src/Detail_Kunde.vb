@@ -71,9 +71,10 @@ Public Class Detail_Kunde
     End Sub
 
     Private Sub m_addnew_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_addnew.Click
-        Dim newKunde As New New_Kunden(m_project, m_project.Database.getdata("Kunden", "where ID_GUID = 'dummy'"))
-        ' ShowDialog blocks, so the refresh runs only after the new-customer dialog has closed.
-        newKunde.ShowDialog()
+        Using newKunde As New New_Kunden(m_project, m_project.Database.getdata("Kunden", "where ID_GUID = 'dummy'"))
+            ' ShowDialog blocks, so the refresh runs only after the new-customer dialog has closed.
+            newKunde.ShowDialog()
+        End Using
 
         refreshView()
         ' Assigning the same DataSource again would not rebind; clearing it first forces the grid

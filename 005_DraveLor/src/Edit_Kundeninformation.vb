@@ -91,6 +91,7 @@ Public Class Edit_Kundeninformation
         detail.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
 
         detail.ShowDialog()
+        detail.Dispose()
 
     End Sub
 
@@ -99,6 +100,7 @@ Public Class Edit_Kundeninformation
         detail.LinkedTable = "SELECT Nummer, Name from Baustellen"
 
         detail.ShowDialog()
+        detail.Dispose()
 
     End Sub
 End Class

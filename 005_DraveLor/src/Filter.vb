@@ -183,7 +183,7 @@ Public Class Filter
     End Sub
 
     Private Sub ui_GridView_SelectionChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ui_GridView.SelectionChanged
-        If m_FormIsInit Then
+        If m_FormIsInit AndAlso ui_GridView.SelectedRows.Count > 0 Then
             Select Case ui_GridView.SelectedRows(0).Cells(2).Value
                 Case "Int"
                     DockParameterPanelInteger()

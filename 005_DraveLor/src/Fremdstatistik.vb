@@ -59,6 +59,7 @@ Public Class Fremdstatistik
                 iReport.SetParameterValue("pDatumBis", pDatumBis)
             Case 2
                 ' Needs a selected row; the view is narrowed to that one weighing by its ID_GUID.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
                 iReport = New Rep_Tagestatsistik
                 DataTable = m_DataView.ToTable

@@ -50,7 +50,7 @@ Public Class Hofliste
             m_SqlString = value
         End Set
     End Property
-    Private m_aliasTableName As String
+    Private m_aliasTableName As String = ""
     Public Property aliasTableName() As String
         Get
             Return m_aliasTableName

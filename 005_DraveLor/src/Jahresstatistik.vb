@@ -64,6 +64,7 @@ Public Class Jahresstatistik
             Case 2 'Show Details
                 ' This case needs a selected grid row, because SelectedRows(0) fails when nothing
                 ' is selected.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
 
                 rptdoc = New Winscale_Report.Rep_Tagestatsistik
@@ -263,11 +264,12 @@ Public Class Jahresstatistik
 
         Exit Sub
 
-' After an error, its text is shown and the success message is suppressed. Resume Next then
-' carries on with the statement after the one that failed.
+' After an error, its text is shown and the success message is suppressed. The export then
+' stops and an open export file is closed.
 ErrorHandler:
         MsgBox(Err.Description)
         bshowmessagebox = False
-        Resume Next
+        If n IsNot Nothing Then FileClose(n)
+        Exit Sub
     End Sub
 End Class

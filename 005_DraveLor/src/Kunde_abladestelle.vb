@@ -30,6 +30,7 @@ Public Class Kunde_abladestelle
             Case PrintSelection.PrintOptions.aktuellsterDatensatz
                 ' This needs a selected grid row. The view is narrowed to the one row whose
                 ' ID_GUID matches the selection.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells.Item("ID_GUID").Value.ToString & "'" 'sorge dafür das der gridview nur den einen datensatz enthält
             Case Else
                 ' Any other text in m_printresult, for example when the selection box was closed

@@ -41,6 +41,7 @@ Public Class Kunden
             Case 2 ' single record
                 ' Narrows the view to the first selected grid row by its ID_GUID, so exactly one
                 ' customer is printed.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" + m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString + "'"
 
             Case Else
@@ -62,6 +63,7 @@ Public Class Kunden
         ' Runs only after the modal viewer closes, so the grid returns to the filter the user had
         ' before printing.
         m_DataView.RowFilter = draft
+        rep.Dispose()
     End Sub
 
     Public Overrides Sub AddNewRow()
@@ -149,94 +151,117 @@ Public Class Kunden
     ''' selected row.
     ''' </summary>
     Private Sub m_KundenCode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_KundenCode.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenCode"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_firmenbezeichnung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_firmenbezeichnung.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("firmenname"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_strasse_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_strasse.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Straße"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_ort_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_ort.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("stadt"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_plz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_plz.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("postleitzahl"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_nachname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_nachname.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("nachname"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_vorname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_vorname.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("vorname"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_preisstufe_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_preisstufe.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("preisstufe"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_telefon_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_telefon.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("telefonnummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_telefax_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_telefax.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("telefax"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_Tagemahnstufe1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_Tagemahnstufe1.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Tagemahnstufe1"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_rechnungsanschrift_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_rechnungsanschrift.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("rechnungsanschrift"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_Tagemahnstufe2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_Tagemahnstufe2.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Tagemahnstufe2"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_rabatt_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_rabatt.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("rabatt"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_skonto_prozent_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_skonto_prozent.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("skonto_prozent"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_skonto_tage_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_skonto_tage.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("skonto_tage"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_netto_tage_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_netto_tage.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("netto_tage"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_MWST_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_MWST.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("MWST"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_Tagemahnstufe3_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_Tagemahnstufe3.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Tagemahnstufe3"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_freieTageContainer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_freieTageContainer.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("freieTageContainer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_KnotoNrLexware_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_KnotoNrLexware.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KontoNrLexware"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_sammelrechnung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_sammelrechnung.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("sammelrechnung"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_anrede_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_anrede.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("anrede"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -1,4 +1,5 @@
 Imports Winscale_Connect
+Imports System.Text.RegularExpressions
 Public Class ListAuswahl_template
     Public m_project As Project
     Public m_DS As DataSet
@@ -49,13 +50,14 @@ Public Class ListAuswahl_template
     End Sub
     Private Sub m_QuickSelect_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_QuickSelect.TextChanged
         ' Quotes are doubled to stay inside the filter's string literal: O'Brien becomes O''Brien.
-        Dim searchText As String = m_QuickSelect.Text.Replace("'", "''")
+        Dim searchText As String = Regex.Replace(m_QuickSelect.Text.Replace("'", "''"), "[\[\]\*%]", "[$0]")
+        If m_ColumnSelection.Text = "" Then Return
         ' Val reads a leading number, so "12abc" counts; the column is converted to string so Like
         ' matches prefixes, e.g. 12 matches 120.
         If Val(m_QuickSelect.Text) > 0 Then
             m_DataView.RowFilter = "convert(" & m_ColumnSelection.Text & ", 'System.String') Like '" & searchText & "%'"
         Else
-            m_DataView.RowFilter = m_ColumnSelection.Text & " Like '" & searchText & "%'"
+            m_DataView.RowFilter = "convert(" & m_ColumnSelection.Text & ", 'System.String') Like '" & searchText & "%'"
         End If
     End Sub
     Private Sub m_btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnClose.Click

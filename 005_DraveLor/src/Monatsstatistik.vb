@@ -69,6 +69,9 @@ Public Class Monatsstatistik
             Case 2 ' ausgewähltes Produkt
                 ' Needs at least one selected grid row; only the first selected row's ID_GUID is
                 ' printed.
+                If m_DataGrid.SelectedRows.Count = 0 Then
+                    Exit Sub
+                End If
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
                 objRep = New Rep_Jahrestatsistik
                 tmpTable = m_DataView.ToTable()

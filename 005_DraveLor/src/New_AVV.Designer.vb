@@ -53,7 +53,7 @@ Partial Class New_AVV
         '
         'm_btnClose
         '
-        Me.m_btnClose.Location = New System.Drawing.Point(898, 13)
+        Me.m_btnClose.Location = New System.Drawing.Point(739, 13)
         '
         'pb_symbol
         '

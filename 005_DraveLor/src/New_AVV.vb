@@ -19,9 +19,9 @@ Public Class New_AVV
     End Sub
 
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
-        ' The values land in row 0, so the caller must pass an empty table for the added row to be
-        ' the one filled.
-        m_DS.Tables(0).Rows.Add()
+        ' The values land in row 0. The caller passes an empty table, so the row added on the first
+        ' click is the one filled, and a later click after a failed write fills it again.
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         m_DS.Tables(0).Rows(0)("ID_GUID") = Guid.NewGuid
         m_DS.Tables(0).Rows(0)("EAK_Nummer") = m_nummer.Text
         m_DS.Tables(0).Rows(0)("EAK_Bezeichnung") = m_bezeichnung.Text

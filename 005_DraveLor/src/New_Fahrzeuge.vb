@@ -17,9 +17,9 @@ Public Class New_Fahrzeuge
     Dim m_DS As DataSet
 
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
-        ' Rows(0) is the row just added only when Tables(0) arrives empty, and every field below
-        ' is written to Rows(0).
-        m_DS.Tables(0).Rows.Add()
+        ' Tables(0) arrives empty, so Rows(0) is the row added on the first click; a later click
+        ' after a failed write fills it again. Every field below is written to Rows(0).
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
 
         ' Every save gets a fresh GUID key; no existing vehicle is looked up here.
         m_DS.Tables(0).Rows(0).Item("ID_GUID") = Guid.NewGuid
@@ -52,6 +52,7 @@ Public Class New_Fahrzeuge
         k = New DraveLor.Detail_Kunde(m_project, m_kundeNr, m_kundeName)
         k.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         k.ShowDialog()
+        k.Dispose()
     End Sub
 
     Private Sub m_spediteurDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_spediteurDetail.Click
@@ -59,6 +60,7 @@ Public Class New_Fahrzeuge
         k = New DraveLor.Detail_Spediteur(m_project, m_SpediteurNr, m_SpediteurName)
         k.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from Spediteure"
         k.ShowDialog()
+        k.Dispose()
     End Sub
 
     Private Sub m_ProduktDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ProduktDetail.Click
@@ -66,5 +68,6 @@ Public Class New_Fahrzeuge
         k = New DraveLor.Detail_Produkt(m_project, m_ProduktNr, m_ProduktName)
         k.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         k.ShowDialog()
+        k.Dispose()
     End Sub
 End Class

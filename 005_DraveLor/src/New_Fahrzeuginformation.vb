@@ -13,7 +13,7 @@ Public Class New_Fahrzeuginformation
         ' Fügen Sie Initialisierungen nach dem InitializeComponent()-Aufruf hinzu.
         m_project = iproject
         m_kennzeichen.Text = iKundenID
-        ' Taken once when the dialog opens: if the highest ID is 41, this entry is saved with 42.
+        ' Initial value when the dialog opens; taken again from the database when the entry is saved.
         m_nummer = m_project.Database.GetHighestID("T_Wiegen_Leergewichte", "ID") + 1
     End Sub
 
@@ -40,6 +40,7 @@ Public Class New_Fahrzeuginformation
         ' Rows(0) is the row just added only if the query above returned no rows; otherwise the
         ' values overwrite an existing row.
         m_DS.Tables(0).Rows(0).Item("ID_GUID") = Guid.NewGuid
+        m_nummer = m_project.Database.GetHighestID("T_Wiegen_Leergewichte", "ID") + 1
         m_DS.Tables(0).Rows(0).Item("ID") = m_nummer
         m_DS.Tables(0).Rows(0).Item("Kennzeichen") = m_kennzeichen.Text
         ' Both dates are stored as the pickers' displayed text, not their Value.

@@ -21,7 +21,8 @@ Public Class New_Kunden
     Private Sub m_btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
         Dim zeile As Integer = 0
 
-        m_DS.Tables(0).Rows.Add()
+        ' A later click after a failed write fills the same row again.
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         ' A fresh GUID is generated on every click, so each save adds a new key.
         m_DS.Tables(0).Rows(zeile)("ID_GUID") = System.Guid.NewGuid
         m_DS.Tables(0).Rows(zeile)("KundenCode") = Me.m_KundenCode.Text.ToString

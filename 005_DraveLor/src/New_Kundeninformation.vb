@@ -66,6 +66,7 @@ Public Class New_Kundeninformation
         Dim dlg As New Detail_Produkt(m_project, m_SortenNr, m_sortenName)
         dlg.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         dlg.ShowDialog()
+        dlg.Dispose()
 
     End Sub
 
@@ -74,6 +75,7 @@ Public Class New_Kundeninformation
         Dim dlg As New Detail_Baustelle(m_project, m_baustellenNr, m_baustellenName)
         dlg.LinkedTable = "SELECT Nummer, Name from Baustellen"
         dlg.ShowDialog()
+        dlg.Dispose()
 
     End Sub
 

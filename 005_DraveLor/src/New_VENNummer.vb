@@ -32,9 +32,11 @@ Public Class New_VENNummer
     End Sub
 
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
-        ' Expects Tables(0) to start empty, so the row added here is Rows(0); that table must have
-        ' the columns set below.
-        m_DS.Tables(0).Rows.Add()
+        ' Expects Tables(0) to start empty, so the row added here on the first click is Rows(0) and
+        ' is reused on later clicks; that table must have the columns set below.
+        If m_DS.Tables(0).Rows.Count = 0 Then
+            m_DS.Tables(0).Rows.Add()
+        End If
         m_DS.Tables(0).Rows(0).Item("ID_GUID") = Guid.NewGuid
         ' No field is checked, so a product or disposer that was never picked is saved as an empty
         ' string.

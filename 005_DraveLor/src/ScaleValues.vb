@@ -71,8 +71,8 @@ Public Class ScaleValues
             m_uhrzeit = ""
         Else
             m_gueltig = True
-            ' A "0" at position 3 marks a stable reading. Only then are the date (positions 5-12)
-            ' and AlibiNr (positions 18-21) taken.
+            ' A "0" at position 3 marks a stable reading. Only then are the date (positions 5-12),
+            ' time (positions 13-17) and AlibiNr (positions 18-21) taken.
             If Mid(ScaleString, 3, 1) = "0" Then
                 m_stillstand = True
                 m_wert = " " + Trim(Mid(ScaleString, 23, 8)) + " kg" 'alibispeicher=0
@@ -80,6 +80,7 @@ Public Class ScaleValues
                 ' gives 12.5.
                 m_gewichtswert = Val(Mid(ScaleString, 23, 8))
                 m_datum = Mid(ScaleString, 5, 8)
+                m_uhrzeit = Mid(ScaleString, 13, 5)
                 m_AlibiNr = Mid(ScaleString, 18, 4)
             Else
                 ' The "~" prefix marks a moving value. The stable branch puts a space there, so

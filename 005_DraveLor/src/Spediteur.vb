@@ -30,6 +30,7 @@ Public Class Spediteur
             Case 1
             Case 2
                 ' This needs a selected row, since it reads SelectedRows(0).
+                If m_DataGrid.SelectedRows.Count = 0 Then Return
                 m_DataView.RowFilter = "ID_GUID = '" + m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString + "'"
             Case Else
                 Return
@@ -107,51 +108,61 @@ Public Class Spediteur
     Private Sub m_KundenCode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_KundenCode.Validated
         ' The text box edit goes through the grid's end-edit handler, so it is saved like a grid
         ' edit; this needs a selected row and a matching column name.
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("KundenCode"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_nachname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_nachname.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("nachname"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_strasse_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_strasse.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("straße"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_telefon_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_telefon.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("telefonnummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_firmenbezeichnung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_firmenbezeichnung.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("firmenname"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_vorname_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_vorname.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("vorname"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_ort_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_ort.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("stadt"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_telefax_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_telefax.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("telefax"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_plz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_plz.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("postleitzahl"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub
 
     Private Sub m_befoerderernr_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_befoerderernr.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Return
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("beförderernr"), m_DataGrid.SelectedRows(0).Index), Nothing)
     
     End Sub

@@ -21,6 +21,7 @@ Public Class Stationen
     Public Overrides Sub OpenPrintDialog()
         Dim m_printform As New PrintSelection(m_printresult)
         m_printform.ShowDialog()
+        m_printform.Dispose()
 
         Dim lastfilter As String = ""
         Dim m_frm As CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -35,6 +36,7 @@ Public Class Stationen
             Case 1
 
             Case 2
+                If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & Me.m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
                 Exit Sub

@@ -150,13 +150,13 @@ Public Class Statistic_template
     ''' <summary>
     ''' The filter dialog writes both m_FilterStr and m_FilterBoxForSystem. The system text is
     ''' joined with AND to the text-box and date filter, which always has at least the date clause.
-    ''' An empty text clears RowFilter completely until SetNewFilter runs again.
+    ''' An empty text leaves only the text-box and date filter.
     ''' </summary>
     Private Sub m_FilterStr_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_FilterStr.TextChanged
         If m_FilterStr.Text = "" Then
             m_btnResetFilter.ImageKey = "Filter.bmp"
 
-            m_DataView.RowFilter = ""
+            m_DataView.RowFilter = BuildFilterString()
 
         Else
             m_btnResetFilter.ImageKey = "FilterAktiv.bmp"
@@ -174,7 +174,7 @@ Public Class Statistic_template
     ''' <summary>
     ''' Compute gets the view's RowFilter, so the totals cover only the visible rows. SUM over no
     ''' rows gives DBNull, which CLng cannot convert; the Count &gt; 0 guard avoids this. With no
-    ''' rows, the weight and Oechsle boxes keep their previous text.
+    ''' rows, the weight and Oechsle boxes show zero.
     ''' </summary>
     Private Sub SetCalcualation()
         m_RowCount.Text = m_DataView.Count
@@ -198,7 +198,7 @@ Public Class Statistic_template
         If m_DataView.Count > 0 Then
             d = m_DataView.Table.DataSet
             Dim res As Long = CLng(m_DataView.Table.Compute("SUM(Oechsle)", m_DataView.RowFilter))
-            qualitaet = nettogewicht1 + nettogewicht2 * res
+            qualitaet = (nettogewicht1 + nettogewicht2) * res
             If m_DataView.Count > 0 Then
                 nettogewicht1 = CLng(m_DataView.Table.Compute("SUM(Anteil_1_kg)", m_DataView.RowFilter))
                 nettogewicht2 = CLng(m_DataView.Table.Compute("SUM(Anteil_2_kg)", m_DataView.RowFilter))
@@ -217,6 +217,9 @@ Public Class Statistic_template
 
                 m_durchschnitt_oechsle.Text = 0
             End If
+        Else
+            m_sum_nettogewicht.Text = Format(nettogewicht, "###,##0")
+            m_durchschnitt_oechsle.Text = 0
         End If
     End Sub
 

@@ -69,7 +69,7 @@ Public Class Systemfields
 
             ' Rows are matched by ID_GUID, not by index, because the grid shows the DataView,
             ' whose filter and sort make grid row indexes differ from table row indexes.
-            If m_DS.Tables(0).Rows(i)("ID_GUID") = Me.m_DataGrid.Item("m_ID_GUID", e.RowIndex).Value Then
+            If Object.Equals(m_DS.Tables(0).Rows(i)("ID_GUID"), Me.m_DataGrid.Item("m_ID_GUID", e.RowIndex).Value) Then
                 m_DS.Tables(0).Rows(i).BeginEdit()
                 m_DS.Tables(0).Rows(i)(m_DataGrid.Columns(e.ColumnIndex).DataPropertyName) = m_DataGrid.Item(e.ColumnIndex, e.RowIndex).Value
                 ' Only the first matching row is updated. Rows after it get no new ID_GUID in this

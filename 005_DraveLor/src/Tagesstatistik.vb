@@ -67,6 +67,7 @@ Public Class Tagesstatistik
                 _report.SetParameterValue("pDatumBis", ibisVon)
 
             Case 2 'Nur markierten Eintrag drucken
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 ' Narrows the view to the first selected row, matched by ID_GUID.
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows.Item(0).Cells("ID_GUID").Value.ToString & "'"
                 _report = New Rep_Tagestatsistik

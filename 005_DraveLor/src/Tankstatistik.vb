@@ -64,6 +64,7 @@ Public Class Tankstatistik
                 objRep.SetParameterValue("pLieferart", getLieferart)
             Case 2 ' ausgewähltes Produkt
                 ' Needs at least one selected row; only the first one is printed.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
                 objRep = New Rep_Tankstatistik
                 tmpTable = m_DataView.ToTable()

@@ -349,7 +349,7 @@ Public Class template
         Dim result As Integer = MsgBox("Ausgewählten Datensatz löschen ?", MsgBoxStyle.YesNo + _
             MsgBoxStyle.ApplicationModal, "Löschbestätigung")
 
-        If result = vbYes Then
+        If result = vbYes AndAlso m_DataGrid.SelectedRows.Count > 0 Then
             LogActionDeleteRow()
             ' Only the first selected row is removed, so at least one row must be selected.
             m_DataGrid.Rows.Remove(m_DataGrid.SelectedRows(0))

@@ -66,6 +66,7 @@ Public Class Transportstatistik
 
             Case 2 'Nur markierten Eintrag drucken
                 ' Keeps only the first selected row, matched by ID_GUID.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows.Item(0).Cells("ID_GUID").Value.ToString & "'"
                 _report = New Rep_Transportstatistik
                 temp_tbl = m_DataView.ToTable()

@@ -11,6 +11,8 @@ Public Class Waagenkopplung
     Private m_project As New Winscale_Connect.Project(Nothing)
     Private m_mcm As MenuControlManager
     Private ret As Integer
+    Private m_angehalten As Boolean = False
+    Private m_timerLock As New Object()
 
     Public Sub New(ByVal iMiniMap As Waage_mini, ByVal iproject As Winscale_Connect.Project, ByVal imcm As MenuControlManager)
         m_waagemini = iMiniMap
@@ -18,10 +20,10 @@ Public Class Waagenkopplung
         m_mcm = imcm
 
         Try
-            m_scaleocx = CreateObject("Online.Applikation")
             m_Timer.Interval = m_Intervall
-            ' If CreateObject throws, no handler is attached, so a started timer reads nothing.
+            ' The handler is attached before CreateObject, so it is present even if CreateObject throws.
             AddHandler m_Timer.Elapsed, AddressOf m_TimerHandler
+            m_scaleocx = CreateObject("Online.Applikation")
 
         Catch ex As Exception
             MsgBox("Verbindung zur Waagen Schnittstelle konnte nicht hergestellt werden. Bitte starten sie die Schnittstelle.", MsgBoxStyle.OkOnly, "Warnung")
@@ -35,7 +37,7 @@ Public Class Waagenkopplung
         Set(ByVal Value As Boolean)
             m_simulationModus = Value
             ' Turning simulation off does not stop the timer.
-            If Value Then m_Timer.Start()
+            If Value Then Starttimer()
         End Set
 
     End Property
@@ -69,12 +71,24 @@ Public Class Waagenkopplung
     End Property
 
     Public Sub Stoptimer()
-        m_Timer.Stop()
+        SyncLock m_timerLock
+            m_angehalten = True
+            m_Timer.Stop()
+        End SyncLock
     End Sub
 
     Public Sub Starttimer()
-        m_Timer.Interval = m_Intervall
-        m_Timer.Start()
+        SyncLock m_timerLock
+            m_angehalten = False
+            m_Timer.Interval = m_Intervall
+            m_Timer.Start()
+        End SyncLock
+    End Sub
+
+    Private Sub TimerFortsetzen()
+        SyncLock m_timerLock
+            If Not m_angehalten Then m_Timer.Start()
+        End SyncLock
     End Sub
 
     Public Sub Nullstellen(ByVal WaagenNr As Integer)
@@ -125,7 +139,7 @@ Public Class Waagenkopplung
         Dim simulation2 As Double = 0
 
         ' Stop first so a slow poll cannot overlap the next Elapsed event, which runs on a pool
-        ' thread; every path below restarts the timer.
+        ' thread; every path below restarts the timer unless Stoptimer was called.
         m_Timer.Stop()
         ' While the weighing forms are busy, this poll waits 500 ms before touching the interface.
         If m_project.Register.G_WaegungsFormsAreBusy Then System.Threading.Thread.Sleep(500)
@@ -145,21 +159,24 @@ Public Class Waagenkopplung
             If m_mcm.WaegungControl IsNot Nothing Then
                 m_mcm.WaegungControl.WaegungWaageControl.SetScaleValues1(output)
             End If
-            m_Timer.Start()
+            TimerFortsetzen()
         Else
-            Dim result As String = m_scaleocx.select(1)      'select scale number
-            asd = m_scaleocx.execute("RM")    ' "RM" = Read current scale parameter for scale num passing RM command
-            If m_waagemini IsNot Nothing Then
-                m_waagemini.SetScaleValues1(asd)
-            End If
-            If m_mcm.WaegungControl IsNot Nothing Then
-                m_mcm.WaegungControl.WaegungWaageControl.SetScaleValues1(asd)
-            End If
+            Try
+                Dim result As String = m_scaleocx.select(1)      'select scale number
+                asd = m_scaleocx.execute("RM")    ' "RM" = Read current scale parameter for scale num passing RM command
+                If m_waagemini IsNot Nothing Then
+                    m_waagemini.SetScaleValues1(asd)
+                End If
+                If m_mcm.WaegungControl IsNot Nothing Then
+                    m_mcm.WaegungControl.WaegungWaageControl.SetScaleValues1(asd)
+                End If
 
-            Dim waagevalues As New ScaleValues(asd)
-            gewichtsnettowert = waagevalues.Gewichtswert
-            m_Timer.Interval = m_Intervall
-            m_Timer.Start()
+                Dim waagevalues As New ScaleValues(asd)
+                gewichtsnettowert = waagevalues.Gewichtswert
+            Finally
+                m_Timer.Interval = m_Intervall
+                TimerFortsetzen()
+            End Try
         End If
         ' Only scale 1's net weight reaches the register; the second simulated value is never
         ' stored.

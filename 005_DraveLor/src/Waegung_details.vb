@@ -58,10 +58,10 @@ Public Class Waegung_details
         Try
 
 
-            ' Parts are not zero-padded, so day 5 of month 3 shows as "5.3." followed by the year,
-            ' and 9:05 shows as "9:5".
+            ' Date parts are not zero-padded, so day 5 of month 3 shows as "5.3." followed by the year;
+            ' minutes are padded to two digits, so 9:05 shows as "9:05".
             m_Date.Text = Today.Day.ToString & "." & Today.Month.ToString & "." & Today.Year.ToString
-            m_time.Text = Now.Hour.ToString & ":" & Now.Minute.ToString
+            m_time.Text = Now.Hour.ToString & ":" & Now.Minute.ToString("00")
 
             ' The ticket number box is read-only, so "0" stays unless code sets it.
             m_wiegescheinnummer.Text = "0"

@@ -18,8 +18,8 @@ Public Class Waegung_details_NB
 
         Try
             m_Date.Text = Today.Day.ToString & "." & Today.Month.ToString & "." & Today.Year.ToString
-            ' Hour and minute are not zero-padded, so 9:05 is shown as "9:5".
-            m_time.Text = Now.Hour.ToString & ":" & Now.Minute.ToString
+            ' Hour is not zero-padded, so 9:05 is shown as "9:05".
+            m_time.Text = Now.Hour.ToString & ":" & Now.Minute.ToString("00")
             ' The integer 0 is implicitly converted to the text "0".
             m_wiegescheinnummer.Text = 0
         Catch

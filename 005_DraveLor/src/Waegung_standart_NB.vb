@@ -106,10 +106,10 @@ Public Class Waegung_standart_NB
             If ds.Tables(0).Rows.Count > 0 Then
                 Me.m_parent.WaegungDetailsControl.TxtKundenName.Text = Me.TxtKundenname.Text
 
-                Me.m_parent.WaegungDetailsControl.TxtFirma.Text = CStr(ds.Tables(0).Rows(0).Item("Firmenbezeichnung"))
-                Me.m_parent.WaegungDetailsControl.TxtStrasse.Text = CStr(ds.Tables(0).Rows(0).Item("Strasse"))
-                Me.m_parent.WaegungDetailsControl.TxtPLZ.Text = CStr(ds.Tables(0).Rows(0).Item("PLZ"))
-                Me.m_parent.WaegungDetailsControl.TxtOrt.Text = CStr(ds.Tables(0).Rows(0).Item("Ort"))
+                Me.m_parent.WaegungDetailsControl.TxtFirma.Text = ds.Tables(0).Rows(0).Item("Firmenbezeichnung").ToString()
+                Me.m_parent.WaegungDetailsControl.TxtStrasse.Text = ds.Tables(0).Rows(0).Item("Strasse").ToString()
+                Me.m_parent.WaegungDetailsControl.TxtPLZ.Text = ds.Tables(0).Rows(0).Item("PLZ").ToString()
+                Me.m_parent.WaegungDetailsControl.TxtOrt.Text = ds.Tables(0).Rows(0).Item("Ort").ToString()
 
                 Me.m_parent.btn_uebernehmen.Visible = True
                 Me.m_parent.WaegungDetailsControl.Refresh()
@@ -130,7 +130,7 @@ Public Class Waegung_standart_NB
         If Me.TxtMaterialNr.Text.Length > 0 Then
             ds = m_Project.Database.getdata("T_Material", "MaterialNr=" & CLng(Val(Me.TxtMaterialNr.Text)))
             If ds.Tables(0).Rows.Count > 0 Then
-                Me.TxtAVVNr.Text = CStr(ds.Tables(0).Rows(0).Item("AVV_Nr"))
+                Me.TxtAVVNr.Text = ds.Tables(0).Rows(0).Item("AVV_Nr").ToString()
 
                 Me.m_parent.btn_uebernehmen.Visible = True
             End If
@@ -162,6 +162,9 @@ Public Class Waegung_standart_NB
                     'alibi auf pt setzen und datum übernehmen
                     Me.TxtAlibiDatumEW.Text = Now.Date
                     Me.TxtAlibiNrEW.Text = "PT"
+                    If Me.TxtZweitgewicht.Text <> "" AndAlso CDbl(Me.TxtZweitgewicht.Text) <> 0 Then
+                        Me.TxtNettogewicht.Text = Strings.Format(CLng(Math.Abs(CDbl(Me.TxtZweitgewicht.Text) - CDbl(Me.TxtErstgewicht.Text))), "###,##0")
+                    End If
                 End If
                 Me.m_parent.btn_uebernehmen.Visible = True
             End If

@@ -68,15 +68,10 @@ System.ComponentModel.Description("Use ParameterControl as script selection")> _
     End Sub
 
     Private Sub m_QuickSelect_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_QuickSelect.TextChanged
-        ' Val is above zero only when the text starts with a positive number, e.g. "12abc" gives
-        ' 12. The column is then converted to string so Like also matches numeric columns; "0",
-        ' "-5" and plain text use the column as it is.
-        If (Val(m_QuickSelect.Text) > 0) Then
-            ' Doubling quotes keeps a typed apostrophe inside the filter literal.
-            m_DataView.RowFilter = "convert(" + m_ColumnSelection.Text + ", 'System.String') Like '" + m_QuickSelect.Text.Replace("'", "''") + "%'"
-        Else
-            m_DataView.RowFilter = m_ColumnSelection.Text + " Like '" + m_QuickSelect.Text.Replace("'", "''") + "%'"
-        End If
+        ' The column is converted to string so Like also matches numeric columns, also for "0",
+        ' "-5", plain text and an empty box. Doubling quotes keeps a typed apostrophe inside the
+        ' filter literal, and [, ], * and % are bracketed so Like takes them as plain characters.
+        m_DataView.RowFilter = "convert(" + m_ColumnSelection.Text + ", 'System.String') Like '" + System.Text.RegularExpressions.Regex.Replace(m_QuickSelect.Text.Replace("'", "''"), "[\[\]\*%]", "[$0]") + "%'"
     End Sub
 
     Private Sub m_btnClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnClose.Click

@@ -216,12 +216,12 @@ Public Class Logdaten_Template
     Private Sub m_FilterStr_TextChanged(sender As System.Object, e As System.EventArgs) Handles m_FilterStr.TextChanged
         If m_FilterStr.Text = "" Then
             m_btnResetFilter.ImageKey = "Filter.bmp"
-            m_DataView.RowFilter = ""
+            SetNewFilter()
         Else
             m_btnResetFilter.ImageKey = "FilterAktiv.bmp"
             ' The visible label only switches the icon; the expression applied comes from the
             ' hidden m_FilterBoxForSystem label, added to the date range with AND.
-            m_DataView.RowFilter = BuildFilterString() + " AND " + m_FilterBoxForSystem.Text
+            SetNewFilter()
         End If
         SetCalcualation()
     End Sub
@@ -254,6 +254,9 @@ Public Class Logdaten_Template
         ' Before Load finishes this does nothing; Load calls it once the flag is cleared.
         If m_initprocess = False Then
             iFilterstr = BuildFilterString()
+            If m_FilterStr.Text <> "" Then
+                iFilterstr = iFilterstr + " AND " + m_FilterBoxForSystem.Text
+            End If
 
             If iFilterstr.Length > 1 Then
                 If m_quickbarFilter.Length = 0 Then
@@ -277,7 +280,7 @@ Public Class Logdaten_Template
         If myFilterstr = "" Then
             '//Kein Neuer Filter hinzugefügt
 
-            myFilterstr = "LOGDATUM >= '" + m_datum_von.Value.Year.ToString + "-" + m_datum_von.Value.Month.ToString + "-" + m_datum_von.Value.Day.ToString + "' AND " + "LOGDATUM <= '" + m_datum_bis.Value.Year.ToString + "-" + m_datum_bis.Value.Month.ToString + "-" + m_datum_bis.Value.Day.ToString + "'"
+            myFilterstr = "LOGDATUM >= '" + m_datum_von.Value.Year.ToString + "-" + m_datum_von.Value.Month.ToString + "-" + m_datum_von.Value.Day.ToString + "' AND " + "LOGDATUM < '" + m_datum_bis.Value.AddDays(1).Year.ToString + "-" + m_datum_bis.Value.AddDays(1).Month.ToString + "-" + m_datum_bis.Value.AddDays(1).Day.ToString + "'"
         Else
             '//Dieser Filter wird mit And anghangen
             myFilterstr = myFilterstr + " AND LOGDATUM >= '" + m_datum_von.Value.Year.ToString + "-" + m_datum_von.Value.Month.ToString + "-" + m_datum_von.Value.Day.ToString + "' AND " + "LOGDATUM <= '" + m_datum_bis.Value.Year.ToString + "-" + m_datum_bis.Value.Month.ToString + "-" + m_datum_bis.Value.Day.ToString + "'"
@@ -356,9 +359,11 @@ Public Class Logdaten_Template
         Dim ctl As New Control
 
         For Each ctl In m_FilterButtonPanel.Controls
-            ' Clearing every child raises TextChanged on the "_F_" boxes once each; the assignment
+            ' Clearing the "_F_" boxes raises TextChanged on each once; the assignment
             ' below applies the final empty state once more.
-            ctl.Text = ""
+            If ctl.Name.Contains("_F_") Then
+                ctl.Text = ""
+            End If
         Next
 
         QuickBarFilter = ""

@@ -201,13 +201,12 @@ Public Class Statistic_template
     Private Sub m_FilterStr_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_FilterStr.TextChanged
         If m_FilterStr.Text = "" Then
             m_btnResetFilter.ImageKey = "Filter.bmp"
-            m_DataView.RowFilter = ""
+            SetNewFilter()
         Else
             m_btnResetFilter.ImageKey = "FilterAktiv.bmp"
-            ' An empty filter text clears the whole row filter, so the date range and quick filter
-            ' stop applying until SetNewFilter runs again. A non-empty text combines the dialog
-            ' filter with the date range and the hidden system filter, but not the quick filter.
-            m_DataView.RowFilter = BuildFilterString() & " AND " & m_FilterBoxForSystem.Text
+            ' SetNewFilter combines the date range, the hidden system filter of the dialog (while
+            ' a dialog filter is set) and the quick filter.
+            SetNewFilter()
         End If
         SetCalcualation()
 
@@ -247,6 +246,9 @@ Public Class Statistic_template
     Sub SetNewFilter()
         If m_initprocess = False Then
             Dim Filter As String = BuildFilterString()
+            If m_FilterStr.Text <> "" AndAlso m_FilterBoxForSystem.Text.Length > 0 Then
+                Filter &= " AND " & m_FilterBoxForSystem.Text
+            End If
 
             If Filter.Length > 1 Then
                 If m_quickbarFilter.Length = 0 Then

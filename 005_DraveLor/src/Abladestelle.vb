@@ -47,7 +47,8 @@ Public Class Abladestelle
             Case 1
 
             Case 2
-                ' Needs a selected row, because SelectedRows(0) throws when nothing is selected.
+                ' Needs a selected row; without one nothing is printed.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
 
@@ -123,22 +124,27 @@ Public Class Abladestelle
     Private Sub m_nummer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_nummer.Validated
         ' Writes the edited text into the selected grid row through the grid's end-edit handler.
         ' This needs a selected row.
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Nummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_name_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_name.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("name"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_ort_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_ort.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("stadt"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_plz_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_plz.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("postleitzahl"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_street_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_street.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("straße"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -30,6 +30,7 @@ Public Class Act_Equipement
                 m_DataView.RowFilter = ""
             Case 1
             Case 2
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" + m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString + "'"
             Case Else
                 Exit Sub
@@ -128,14 +129,17 @@ Public Class Act_Equipement
     Private Sub mf_barcode_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_barcode.Validated
         ' Sends a text box edit through the grid's cell-edit handler for the selected row, so a
         ' row must be selected.
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New System.Windows.Forms.DataGridViewCellEventArgs(GetColumnIndex("Barcode"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_Nummer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Nummer.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New System.Windows.Forms.DataGridViewCellEventArgs(GetColumnIndex("Nummer"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub mf_Bezeichnung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Bezeichnung.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New System.Windows.Forms.DataGridViewCellEventArgs(GetColumnIndex("Bezeichnung"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -42,6 +42,7 @@ Public Class Auftraege
                 'nur markierte Zellen:
             Case 2
                 'nur gewählten datensatz drucken
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
                 Exit Sub
@@ -137,12 +138,15 @@ Public Class Auftraege
     End Sub
 
     Private Sub m_Sollmenge_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_Sollmenge.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_Istmenge_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_Istmenge.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_Restmenge_Validated(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_Restmenge.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

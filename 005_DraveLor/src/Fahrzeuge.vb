@@ -41,6 +41,7 @@ Public Class Fahrzeuge : Inherits template
 
             Case CStr(PrintSelection.printModus.showselectedRows)
                 ' Keeps only the first selected row. This expects at least one selected row.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" + m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString + "'"
             ' Any other result returns before the filter is changed, so there is nothing to
             ' restore.
@@ -121,15 +122,19 @@ Public Class Fahrzeuge : Inherits template
     ' Updates
     Private Sub m_kennzeichen_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_kennzeichen.Validated
         ' Pushes the edited value into the grid's selected row. This needs a selected row.
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Kennzeichen"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_Taragewicht_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_Taragewicht.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Taragewicht"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_kurzkennung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_kurzkennung.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Kurzkennung"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_datum_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_datum.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Wiegedatum"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_kundeDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_kundeDetail.Click

@@ -194,6 +194,7 @@ Public Class Kunde_abladestelle
     Private Sub m_Nummer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_Nummer.Validated
 
         ' Nothing is passed as text; a specific text is only needed for fields like bool columns.
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Nummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 End Class

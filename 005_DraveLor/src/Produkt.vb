@@ -58,6 +58,7 @@ Public Class Produkt
             Case 2
 
                 ' Needs a selected row. Only its ID_GUID is matched.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
 
             Case Else
@@ -144,33 +145,40 @@ Public Class Produkt
     Private Sub m_produktnummer_Validated_1(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_produktnummer.Validated
         ' Pushes the field's column into the selected grid row through the grid's end-edit
         ' handler. A row must be selected, since SelectedRows(0) is read.
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_name_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_name.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
 
     End Sub
 
 
     Private Sub m_summe1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_summe1.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_summe2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_summe2.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
 
     Private Sub m_bestand_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_bestand.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
 
     Private Sub m_preisbezug_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_preisbezug.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_abgabenpflichtig_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_abgabenpflichtig.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
@@ -179,40 +187,51 @@ Public Class Produkt
     ''' left.
     ''' </summary>
     Private Sub m_pg0_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg0.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_pg1_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg1.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_pg2_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg2.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_pg3_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg3.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_pg4_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg4.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_pg5_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg5.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub m_pg6_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg6.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_pg7_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg7.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_pg8_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg8.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_pg9_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_pg9.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_lieferart_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_lieferart.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
@@ -233,10 +252,12 @@ Public Class Produkt
 
 
     Private Sub m_festigkeit_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_festigkeit.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 
     Private Sub m_anmerkung_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_anmerkung.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -106,9 +106,11 @@ Public Class Stationen
     Private Sub mf_Nummer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Nummer.Validated
         ' Hand the change to the grid's end-edit handler for the selected row. A row must be
         ' selected.
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Nummer"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
     Private Sub mf_Bezeichnung_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles mf_Bezeichnung.Validated
+        If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         Me.m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("Bezeichnung"), Me.m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -34,8 +34,8 @@ Public Class VEN
             Case "1"
             ' Keep the current filter, so only the rows now shown are printed.
             Case "2"
-                ' Prints only the first selected row, picked by its ID_GUID. This throws if no
-                ' grid row is selected.
+                ' Prints only the first selected row, picked by its ID_GUID.
+                If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
                 Exit Sub
@@ -137,6 +137,7 @@ Public Class VEN
     End Sub
 
     Private Sub m_entsorgungsnachweisnummer_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_entsorgungsnachweisnummer.Validated
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("VEN_Nummer"), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -36,6 +36,7 @@ Public Class Equipement_Types
             Case 1
 
             Case 2
+                If Me.m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
                 m_DataView.RowFilter = "ID_GUID = '" & Me.m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value.ToString & "'"
             Case Else
                 Exit Sub

@@ -25,7 +25,7 @@ Public Class New_Abladestelle
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
         ' The values are written to row 0, so the table must arrive empty for the new row to be
         ' the one filled.
-        m_DS.Tables(0).Rows.Add()
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         m_DS.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
         m_DS.Tables(0).Rows(0).Item("Nummer") = m_nummer.Text
         m_DS.Tables(0).Rows(0).Item("Name") = m_name.Text.ToString

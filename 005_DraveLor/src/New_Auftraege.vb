@@ -20,7 +20,7 @@ Public Class New_Auftraege
 
         ' Expects an empty first table: the fields are written to row 0, which is the newly added
         ' row only when the table had no rows before.
-        m_DS.Tables(0).Rows.Add()
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         m_DS.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
         m_DS.Tables(0).Rows(0).Item("VertragsNr") = m_VertragsNr.Text
         m_DS.Tables(0).Rows(0).Item("KundenNr") = m_KundenNr.Text

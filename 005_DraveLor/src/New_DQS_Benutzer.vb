@@ -14,7 +14,7 @@ Public Sub New(ByVal iproject As Drasania_Connect.Project, ByVal iDS As DataSet)
 End Sub
 
 Private Sub m_btnSave_Click(ByVal sender As Object, ByVal e As EventArgs) Handles m_btnSave.Click
-m_DS.Tables(0).Rows.Add()
+If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
 
 m_DS.Tables(0).Rows(0)("ID_GUID") = Guid.NewGuid
 m_DS.Tables(0).Rows(0)("Login_ID") = mf_Login_ID.Text

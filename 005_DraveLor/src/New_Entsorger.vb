@@ -24,7 +24,7 @@ Public Class New_Entsorger
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
         ' Values go to row 0, so the table passed in must be empty for the added row to receive
         ' them.
-        m_DS.Tables(0).Rows.Add()
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         m_DS.Tables(0).Rows(0)("ID_GUID") = Guid.NewGuid
         m_DS.Tables(0).Rows(0)("EntsorgerNr") = TxtNummer.Text
         m_DS.Tables(0).Rows(0)("Entsorgername") = TxtName.Text

@@ -60,7 +60,7 @@ Public Class New_Equipement
 
         ' Rows.Add appends an empty row, but the values go into Rows(0), so m_DS is expected to
         ' arrive with an empty first table.
-        Me.m_DS.Tables(0).Rows.Add()
+        If Me.m_DS.Tables(0).Rows.Count = 0 Then Me.m_DS.Tables(0).Rows.Add()
         Me.m_DS.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
         Me.m_DS.Tables(0).Rows(0).Item("Bezeichnung") = mf_bezeichnung.Text
         Me.m_DS.Tables(0).Rows(0).Item("Nummer") = mf_Nummer.Text

@@ -27,7 +27,7 @@ Public Class New_Equipement_Type
 
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
         'add row in DB
-        Me.m_DS.Tables(0).Rows.Add()
+        If Me.m_DS.Tables(0).Rows.Count = 0 Then Me.m_DS.Tables(0).Rows.Add()
         Me.m_DS.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
         Me.m_DS.Tables(0).Rows(0).Item("Bezeichnung") = mf_Bezeichnung.Text
         Me.m_DS.Tables(0).Rows(0).Item("Nummer") = mf_Nummer.Text

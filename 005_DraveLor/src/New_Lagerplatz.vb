@@ -15,7 +15,7 @@ Public Class New_Lagerplatz
 
     Private Sub m_btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_btnSave.Click
         'write the data from the form into the DS
-        m_DS.Tables(0).Rows.Add()
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         ' Values go to Rows(0), so the new row is filled only if the table held no rows before
         ' Rows.Add.
         m_DS.Tables(0).Rows(0)("ID_GUID") = System.Guid.NewGuid

@@ -28,7 +28,7 @@ Public Class New_Produkte
 
         ' Values go into Rows(0), so the table is expected to arrive empty, making the added row
         ' the one filled.
-        Me.m_DS.Tables(0).Rows.Add()
+        If Me.m_DS.Tables(0).Rows.Count = 0 Then Me.m_DS.Tables(0).Rows.Add()
         Me.m_DS.Tables(0).Rows(0).Item("ID_GUID") = Guid.NewGuid
         Me.m_DS.Tables(0).Rows(0).Item("Name") = m_name.Text
         Me.m_DS.Tables(0).Rows(0).Item("Produktnummer") = m_produktnummer.Text

@@ -35,7 +35,7 @@ Public Class New_Spediteure
 
         ' Row 0 is filled, so the first table of the DataSet passed in must be empty for the new
         ' row to be the one written.
-        m_DS.Tables(0).Rows.Add()
+        If m_DS.Tables(0).Rows.Count = 0 Then m_DS.Tables(0).Rows.Add()
         m_DS.Tables(0).Rows(0).Item("ID_GUID") = System.Guid.NewGuid
         m_DS.Tables(0).Rows(0).Item("KundenCode") = m_KundenCode.Text
         m_DS.Tables(0).Rows(0).Item("straße") = m_strasse.Text

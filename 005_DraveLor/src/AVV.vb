@@ -17,6 +17,7 @@ Public Class AVV
     Public Overrides Sub OpenPrintDialog()
         Dim dia As New PrintSelection(m_printresult)
         dia.ShowDialog()
+        dia.Dispose()
 
         Dim curfilter As String = ""
         ' The print choice overwrites the grid's filter, so it is saved here and restored once the
@@ -73,6 +74,7 @@ Public Class AVV
 
         Dim f As New New_AVV(m_project, nds)
         f.ShowDialog()
+        f.Dispose()
 
         AddDatabinding()
         initalizeBindings()

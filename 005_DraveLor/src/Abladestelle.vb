@@ -37,6 +37,7 @@ Public Class Abladestelle
         ' selected row, and any other value returns without printing.
         Dim selection As New PrintSelection(m_printresult)
         selection.ShowDialog()
+        selection.Dispose()
         Dim filter As String = ""
         ' The user's filter is saved here and put back after the report closes, so the grid shows
         ' the same rows as before printing.
@@ -76,6 +77,7 @@ Public Class Abladestelle
         removeBindings()
         Dim myform As New New_Abladestelle(m_project, InputDataset)
         myform.ShowDialog()
+        myform.Dispose()
         AddDatabinding()
 
         initalizeBindings()
@@ -153,6 +155,7 @@ Public Class Abladestelle
         Dim detail As New Detail_Kunde(m_project, m_Kundennr, m_Kundenbez)
         detail.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         detail.ShowDialog()
+        detail.Dispose()
         ' Bindings are removed while the chosen customer number and name are written into the
         ' selected row, then rebuilt.
         Dim nr = m_Kundennr.Text, name = m_Kundenbez.Text

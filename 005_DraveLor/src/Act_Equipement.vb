@@ -21,6 +21,7 @@ Public Class Act_Equipement
     Public Overrides Sub OpenPrintDialog()
         Dim p As New PrintSelection(m_printresult)
         p.ShowDialog()
+        p.Dispose()
         Dim backup As String = ""
         backup = Me.m_DataView.RowFilter
         ' 0 prints every row, 1 prints the rows under the current filter, 2 prints only the
@@ -159,5 +160,6 @@ Public Class Act_Equipement
 
         Dim iform As New Detail_Equipement(m_project, iHelper)
         iform.ShowDialog()
+        iform.Dispose()
     End Sub
 End  Class

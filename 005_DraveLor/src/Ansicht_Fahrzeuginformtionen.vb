@@ -52,6 +52,7 @@ Public Class Ansicht_Fahrzeuginformtionen
 
         Dim iForm As New New_Fahrzeuginformation(Me.m_project, m_Kennzeichen.Text)
         iForm.ShowDialog()
+        iForm.Dispose()
         ' ShowDialog blocks, so the grid reloads only after the dialog closes, whatever its
         ' result.
         Me.refreshGrid()
@@ -68,6 +69,7 @@ Public Class Ansicht_Fahrzeuginformtionen
             ' Daten an das Edit Formular übergeben
             Dim iForm As New Edit_Fahrzeuginformation(Me.m_project, m_Grid.SelectedRows(0).Cells("ID_GUID").Value.ToString)
             iForm.ShowDialog()
+            iForm.Dispose()
             Me.refreshGrid()
         End If
     End Sub

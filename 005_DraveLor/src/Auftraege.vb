@@ -29,6 +29,7 @@ Public Class Auftraege
         'Printing-Options
         Dim n_print = New PrintSelection(MyBase.m_printresult)
         n_print.ShowDialog()
+        n_print.Dispose()
         Dim oldFilter As String = ""
         oldFilter = m_DataView.RowFilter
 
@@ -71,6 +72,7 @@ Public Class Auftraege
         removeBindings()
         Dim n_AufträgeInput As New New_Auftraege(m_project, n_userInput)
         n_AufträgeInput.ShowDialog()
+        n_AufträgeInput.Dispose()
 
 
         'hinzufügen von Sachen
@@ -114,6 +116,7 @@ Public Class Auftraege
         n_kundeSelector.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
 
         n_kundeSelector.ShowDialog()
+        n_kundeSelector.Dispose()
         ' Bindings are dropped while the picked values are written into the grid row, then rebuilt
         ' so the text boxes show the stored values.
         Dim nr = m_KundenNr.Text, name = m_KundenName.Text
@@ -126,6 +129,7 @@ Public Class Auftraege
         Dim n_ProduktSelector As New Detail_Produkt(m_project, m_SortenNr, m_SortenName)
         n_ProduktSelector.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         n_ProduktSelector.ShowDialog()
+        n_ProduktSelector.Dispose()
         Dim nr = m_SortenNr.Text, name = m_SortenName.Text
         removeBindings()
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(m_SortenNr.Name, 3)), m_DataGrid.SelectedRows(0).Index), nr)

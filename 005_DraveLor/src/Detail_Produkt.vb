@@ -88,6 +88,7 @@ Public Class Detail_Produkt
     Private Sub m_addnew_Click(sender As Object, e As EventArgs) Handles m_addnew.Click
         Dim inputform As New DraveLor.New_Produkte(m_project, m_project.Database.getdata("Produkt", "where ID_GUID = 'dummy'"))
         inputform.ShowDialog()
+        inputform.Dispose()
 
         refreshView()
         ' Clearing DataSource first makes the grid rebind when LoadData assigns the same view

@@ -87,6 +87,7 @@ Public Class Detail_Spediteur
     Private Sub m_addnew_Click(sender As Object, e As EventArgs) Handles m_addnew.Click
         Dim inputform As New DraveLor.New_Spediteure(m_project, m_project.Database.getdata("Spediteure", "where ID_GUID = 'dummy'"))
         inputform.ShowDialog()
+        inputform.Dispose()
 
         refreshView()
         ' Clearing DataSource first makes the grid rebind when LoadData assigns the same view

@@ -28,6 +28,7 @@ Public Class Fahrzeuge : Inherits template
     Public Overrides Sub OpenPrintDialog()
         Dim printdialog As New PrintSelection(m_printresult)
         printdialog.ShowDialog()
+        printdialog.Dispose()
         Dim filterstring As String = ""
         filterstring = m_DataView.RowFilter
         Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -71,6 +72,7 @@ Public Class Fahrzeuge : Inherits template
         removeBindings()
         Dim newrecord As New New_Fahrzeuge(m_project, DS)
         newrecord.ShowDialog()
+        newrecord.Dispose()
         MyBase.AddDatabinding()
         initalizeBindings()
         MyBase.FilterChange()
@@ -140,6 +142,7 @@ Public Class Fahrzeuge : Inherits template
     Private Sub m_kundeDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_kundeDetail.Click
         Dim detailForm As New Detail_Kunde(Me.m_project, Me.m_kundeNr, Me.m_kundeName) With {.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"}
         detailForm.ShowDialog()
+        detailForm.Dispose()
         ' The dialog wrote its choice into the passed text boxes. Those values go to CellEndEdit
         ' explicitly, and rebinding then reloads the boxes from the view.
         Dim nr = m_kundeNr.Text, name = m_kundeName.Text
@@ -151,6 +154,7 @@ Public Class Fahrzeuge : Inherits template
     Private Sub m_spediteurDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_spediteurDetail.Click
         Dim detailForm As New Detail_Spediteur(Me.m_project, Me.m_SpediteurNr, Me.m_SpediteurName) With {.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from Spediteure"}
         detailForm.ShowDialog()
+        detailForm.Dispose()
         Dim nr = m_SpediteurNr.Text, name = m_SpediteurName.Text
         removeBindings()
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("SpediteurNr"), m_DataGrid.SelectedRows(0).Index), nr)
@@ -160,6 +164,7 @@ Public Class Fahrzeuge : Inherits template
     Private Sub m_ProduktDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ProduktDetail.Click
         Dim detailForm As New Detail_Produkt(Me.m_project, Me.m_ProduktNr, Me.m_ProduktName) With {.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"}
         detailForm.ShowDialog()
+        detailForm.Dispose()
         Dim nr = m_ProduktNr.Text, name = m_ProduktName.Text
         removeBindings()
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("ProduktNr"), m_DataGrid.SelectedRows(0).Index), nr)
@@ -172,6 +177,7 @@ Public Class Fahrzeuge : Inherits template
         If m_DataGrid.SelectedRows.Count > 0 Then
             Dim Kennzeichen As New DraveLor.Ansicht_Fahrzeuginformtionen(Me.m_project, CStr(m_DataGrid.SelectedRows(0).Cells("Kennzeichen").Value))
             Kennzeichen.ShowDialog()
+            Kennzeichen.Dispose()
         End If
     End Sub
 End Class

@@ -27,6 +27,7 @@ Public Class Fremdstatistik
         Dim pndDialog As New PrintSelectionStatistic(m_printresult)
 
         pndDialog.ShowDialog()
+        pndDialog.Dispose()
         Dim iFilter As String = ""
         iFilter = m_DataView.RowFilter
         Dim DataTable As New DataTable

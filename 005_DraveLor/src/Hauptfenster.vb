@@ -268,6 +268,7 @@ Public Class Hauptfenster
     Private Sub m_mnuExcelImport_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuExcelImport.Click
         Dim import As New Winscale_Excel.ImportBaseFormExcel(m_project)
         import.ShowDialog()
+        import.Dispose()
         ' After an import the form ends the program with Application.Exit, which closes every
         ' window; on Mono the dialog's own loop takes the quit message, so the program ends here.
         If Application.OpenForms.Count = 0 Then End
@@ -276,11 +277,13 @@ Public Class Hauptfenster
     Private Sub m_mnuEinstellungen_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuEinstellungen.Click
         Dim einstellungen As New Configuration()
         einstellungen.ShowDialog()
+        einstellungen.Dispose()
     End Sub
 
     Private Sub m_mnuInfo_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_mnuInfo.Click
         Dim info As New InfoBox()
         info.ShowDialog()
+        info.Dispose()
     End Sub
 #End Region
 

@@ -21,6 +21,7 @@ Public Class Jahresstatistik
     Public Overrides Sub OpenPrintDialog()
         Dim psr As New PrintSelectionStatistic(m_printresult)
         psr.ShowDialog()
+        psr.Dispose()
 
         Dim strFilterLast As String = ""
         strFilterLast = m_DataView.RowFilter

@@ -66,6 +66,7 @@ Public Class Kunde_abladestelle
         removeBindings()
         Dim dlg As New New_KundenAbladestelle(m_project, New_Ds)
         dlg.ShowDialog()
+        dlg.Dispose()
         AddDatabinding()
         initalizeBindings()
         FilterChange()
@@ -152,6 +153,7 @@ Public Class Kunde_abladestelle
         Dim KundenDetail As New Detail_Kunde(m_project, m_kundenNr, m_kundenName)
         KundenDetail.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden" 'hier kann der anzeigeinhalt angepasst werden.. die Id wird dann vom Detailfeld zurückgegeben.
         KundenDetail.ShowDialog()
+        KundenDetail.Dispose()
         ' Bindings are dropped before the chosen number and name are written into the selected
         ' row, and rebuilt afterwards. This needs a selected row, and the column is found by the
         ' control's name without its m_ prefix.
@@ -175,6 +177,7 @@ Public Class Kunde_abladestelle
         Dim BaustellenDetail As New Detail_Baustelle(m_project, m_BaustellenNr, m_Bauname)
         BaustellenDetail.LinkedTable = "SELECT Nummer, Name from Baustellen" 'hier kann der anzeigeinhalt angepasst werden.. die Id wird dann vom Detailfeld zurückgegeben.
         BaustellenDetail.ShowDialog()
+        BaustellenDetail.Dispose()
         ' Same write-back as for the customer, for the site number and name.
         Dim nr = m_BaustellenNr.Text, name = m_Bauname.Text
         removeBindings()

@@ -25,6 +25,7 @@ Public Class Kunden
         Dim frm As New PrintSelection(m_printresult)
 
         frm.ShowDialog()
+        frm.Dispose()
         Dim draft As String = ""
         draft = m_DataView.RowFilter
         ' The chosen print scope arrives as the text of m_printresult and is matched against 0, 1
@@ -76,6 +77,7 @@ Public Class Kunden
         removeBindings()
         Dim frm As New New_Kunden(m_project, tempDV)
         frm.ShowDialog()
+        frm.Dispose()
         MyBase.AddDatabinding()
 
         initalizeBindings()
@@ -271,6 +273,7 @@ Public Class Kunden
         If m_DataGrid.SelectedRows.Count > 0 Then
             Dim frm As New Ansicht_Kundeninformation_container(m_project, CStr(m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value))
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 
@@ -278,6 +281,7 @@ Public Class Kunden
         If m_DataGrid.SelectedRows.Count > 0 Then
             Dim frm As New Ansicht_Kundeninformation(m_project, CStr(m_DataGrid.SelectedRows(0).Cells("ID_GUID").Value))
             frm.ShowDialog()
+            frm.Dispose()
         End If
     End Sub
 

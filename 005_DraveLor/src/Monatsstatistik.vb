@@ -43,6 +43,7 @@ Public Class Monatsstatistik
         selection.m_printQualitaet.Visible = True
         selection.m_printSorten.Visible = True
         selection.ShowDialog()
+        selection.Dispose()
         Dim FilterString As String = ""
         FilterString = m_DataView.RowFilter
 

@@ -51,6 +51,7 @@ Public Class New_Abladestelle
         Suchansicht = New Detail_Kunde(m_project, m_Kundennr, m_Kundenbez)
         Suchansicht.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         Suchansicht.ShowDialog()
+        Suchansicht.Dispose()
 
 
     End Sub

@@ -41,12 +41,14 @@ Public Class New_Auftraege
         Dim form As New Detail_Kunde(m_project, m_KundenNr, m_KundenName)
         form.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         form.ShowDialog()
+        form.Dispose()
     End Sub
 
     Private Sub m_ProduktDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_ProduktDetail.Click
         Dim form As New Detail_Produkt(m_project, m_SortenNr, m_SortenName)
         form.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         form.ShowDialog()
+        form.Dispose()
 
     End Sub
 

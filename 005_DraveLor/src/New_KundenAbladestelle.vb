@@ -41,11 +41,13 @@ Public Class New_KundenAbladestelle
         Dim t_detail As New Detail_Kunde(m_project, Me.m_kundenNr, Me.m_kundenName)
         t_detail.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         t_detail.ShowDialog()
+        t_detail.Dispose()
     End Sub
 
     Private Sub m_bautelleDetail_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_bautelleDetail.Click
         Dim t_detail As New Detail_Baustelle(m_project, Me.m_BaustelleNr, Me.m_Bauname)
         t_detail.LinkedTable = "SELECT Nummer, Name from Baustellen"
         t_detail.ShowDialog()
+        t_detail.Dispose()
     End Sub
 End Class

@@ -74,6 +74,7 @@ Public Class New_Produkte
         Dim formular As DraveLor.Detail_VNN = New DraveLor.Detail_VNN(m_project, Me.m_EAK_Nummer, Me.m_avv_bezeichnung)
         formular.LinkedTable = "SELECT EAK_Nummer, EAK_Bezeichnung from T_EAK_NUMMER"
         formular.ShowDialog()
+        formular.Dispose()
     End Sub
 
 

@@ -55,11 +55,13 @@ Public Class New_VENNummer
         Dim detailform As New Detail_Produkt(m_project, m_ProduktNr, m_ProduktName)
         detailform.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         detailform.ShowDialog()
+        detailform.Dispose()
     End Sub
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Dim detailform As New Detail_Kunde(m_project, m_entsorgernr, m_entsorgername)
         detailform.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         detailform.ShowDialog()
+        detailform.Dispose()
     End Sub
 End Class

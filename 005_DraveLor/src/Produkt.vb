@@ -39,6 +39,7 @@ Public Class Produkt
         Dim result As New PrintSelection(m_printresult)
         Dim old_filter As String = ""
         result.ShowDialog()
+        result.Dispose()
 
         ' The grid's filter is saved so it can be restored after the report closes. Case Else
         ' leaves before touching it.
@@ -92,6 +93,7 @@ Public Class Produkt
         Dim result As New New_Produkte(m_project, newrowdataset)
 
         result.ShowDialog()
+        result.Dispose()
 
         AddDatabinding()
         initalizeBindings()
@@ -245,6 +247,7 @@ Public Class Produkt
         ' Unlike the field handlers, this passes the text box value as the third argument instead
         ' of Nothing.
         tnn_select.ShowDialog()
+        tnn_select.Dispose()
         Dim nr = m_EAK_Nummer.Text, name = m_avv_bezeichnung.Text
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("EAK_Nummer"), m_DataGrid.SelectedRows(0).Index), nr)
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex("avv_bezeichnung"), m_DataGrid.SelectedRows(0).Index), name)

@@ -18,6 +18,7 @@ Public Class Spediteur
         Dim temp As New PrintSelection(m_printresult)
 
         temp.ShowDialog()
+        temp.Dispose()
         Dim Rief As String = ""
         ' The grid's filter is saved here because the print choice overwrites it; it is put back
         ' once the report viewer closes.
@@ -56,6 +57,7 @@ Public Class Spediteur
         Me.removeBindings()
         Dim frm As New New_Spediteure(m_project, temp)
         frm.ShowDialog()
+        frm.Dispose()
 
         AddDatabinding()
         Me.initalizeBindings()

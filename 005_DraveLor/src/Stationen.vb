@@ -68,6 +68,7 @@ Public Class Stationen
 
         Dim m_form As New New_Stationen(m_project, clonedds)
         m_form.ShowDialog()
+        m_form.Dispose()
 
         AddDatabinding()
 

@@ -31,6 +31,7 @@ Public Class Tagesstatistik
     Public Overrides Sub OpenPrintDialog()
         Dim _printresult As New PrintSelectionStatistic(m_printresult)
         _printresult.ShowDialog()
+        _printresult.Dispose()
 
         Dim tempfilter As String = ""
         tempfilter = m_DataView.RowFilter

@@ -39,6 +39,7 @@ Public Class Tankstatistik
 
         Dim selection As New PrintSelection(m_printresult)
         selection.ShowDialog()
+        selection.Dispose()
         Dim FilterString As String = ""
         FilterString = m_DataView.RowFilter
 

@@ -29,6 +29,7 @@ Public Class Transportstatistik
     Public Overrides Sub OpenPrintDialog()
         Dim _printresult As New PrintSelection(m_printresult)
         _printresult.ShowDialog()
+        _printresult.Dispose()
 
         Dim tempfilter As String = ""
         tempfilter = m_DataView.RowFilter

@@ -24,6 +24,7 @@ Public Class VEN
     Public Overrides Sub OpenPrintDialog()
         Dim t_PrintDialog As New PrintSelection(m_printresult)
         t_PrintDialog.ShowDialog()
+        t_PrintDialog.Dispose()
 
         Dim t_string As String = ""
         t_string = m_DataView.RowFilter
@@ -65,6 +66,7 @@ Public Class VEN
         removeBindings()
         Dim t_AnnahmeNummer As New New_VENNummer(m_project, t_DS)
         t_AnnahmeNummer.ShowDialog()
+        t_AnnahmeNummer.Dispose()
         AddDatabinding()
         initalizeBindings()
         FilterChange()
@@ -107,6 +109,7 @@ Public Class VEN
         Dim DetailProdukt As New Detail_Produkt(m_project, m_ProduktNr, m_ProduktName)
         DetailProdukt.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
         DetailProdukt.ShowDialog()
+        DetailProdukt.Dispose()
 
         ' Unbind first so the bound boxes and the view don't overwrite the values the dialog just
         ' set.
@@ -124,6 +127,7 @@ Public Class VEN
         Dim detailKunde As New Detail_Kunde(m_project, m_entsorgernr, m_entsorgername)
         detailKunde.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
         detailKunde.ShowDialog()
+        detailKunde.Dispose()
 
         Dim nr = m_entsorgernr.Text, name = m_entsorgername.Text
         removeBindings()

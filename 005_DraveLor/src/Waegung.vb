@@ -468,6 +468,7 @@ Public Class Waegung
         hoflisteForm.LinkedTable = "Wägungen"
         m_Project.SaveGuid = ""
         hoflisteForm.ShowDialog()
+        hoflisteForm.Dispose()
 
         ' Loads the picked weighing; its second weighing completes that record.
         LoadData()

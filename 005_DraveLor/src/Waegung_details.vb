@@ -43,6 +43,7 @@ Public Class Waegung_details
         Formular.LinkedTable = "SELECT EAK_Nummer, EAK_Bezeichnung from T_EAK_NUMMER"
 
         Formular.ShowDialog()
+        Formular.Dispose()
 
     End Sub
 #End Region

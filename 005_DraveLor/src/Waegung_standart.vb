@@ -54,6 +54,7 @@ Public Class Waegung_standart
         Dim detailFahrzeug As New Detail_Fahrzeug(m_Project, m_fahrzeugNr, m_Fahrzeug)
         detailFahrzeug.LinkedTable = "SELECT Kennzeichen, Kurzkennung, Spediteur from Fahrzeuge"
         detailFahrzeug.ShowDialog()
+        detailFahrzeug.Dispose()
         Dim myDataset As New DataSet
         ' Reads the vehicle row by licence plate. Setting m_spediteurNr below also fires
         ' m_spediteurNr_TextChanged, which loads the haulier's address, and the tare weight
@@ -71,6 +72,7 @@ Public Class Waegung_standart
         Dim detailAuftrag As New Detail_Auftraege(m_Project, m_AuftragNr, m_kundenr)
         detailAuftrag.LinkedTable = "SELECT VertragsNr, Kundennr, kundenname from T_Aufträge"
         detailAuftrag.ShowDialog()
+        detailAuftrag.Dispose()
         Dim myDataset As New DataSet
         ' The dialog has filled both the order number and the customer number. The order then
         ' supplies the product, so customer and product must both be set before CalculatePrice
@@ -100,6 +102,7 @@ Public Class Waegung_standart
             Dim detailKunde As New Detail_Kunde(m_Project, m_kundenr, m_kundename)
             detailKunde.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from kunden"
             detailKunde.ShowDialog()
+            detailKunde.Dispose()
             Call CalculatePrice()
         End If
     End Sub
@@ -112,6 +115,7 @@ Public Class Waegung_standart
             Dim detailProdukt As New Detail_Produkt(m_Project, m_produktnr, m_produktname)
             detailProdukt.LinkedTable = "SELECT Produktnummer, Name, EAK_Nummer from Produkt"
             detailProdukt.ShowDialog()
+            detailProdukt.Dispose()
             Call CalculatePrice()
         End If
 
@@ -121,6 +125,7 @@ Public Class Waegung_standart
         Dim detailSpediteur As New Detail_Spediteur(m_Project, m_spediteurNr, m_spediteurName)
         detailSpediteur.LinkedTable = "SELECT [KundenCode], Nachname, Firmenname from Spediteure"
         detailSpediteur.ShowDialog()
+        detailSpediteur.Dispose()
 
     End Sub
 
@@ -128,6 +133,7 @@ Public Class Waegung_standart
         Dim detailBaustelle As New Detail_Baustelle(m_Project, m_baustelleNr, m_baustelle)
         detailBaustelle.LinkedTable = "SELECT Nummer, Name from Baustellen"
         detailBaustelle.ShowDialog()
+        detailBaustelle.Dispose()
         Call CalculatePrice()
 
     End Sub
@@ -278,6 +284,7 @@ Public Class Waegung_standart
                 ' into m_baustellenpreis.
                 Dim FormPreiseBaustelle As New Select_PreiseBaustelle(m_Project, myDataset, m_baustellenpreis)
                 FormPreiseBaustelle.ShowDialog()
+                FormPreiseBaustelle.Dispose()
 
                 Dim baustellenpreis As Double
                 Dim einzelpreis As Double

@@ -96,6 +96,7 @@ Public Class Waegung_standart_NB
         'Sqlstring für die Suche zuweisen
         detail.LinkedTable = "SELECT KundenNr AS KundenCode, Kundenname AS Nachname from T_Kunden order by KundenNr"
         detail.ShowDialog()
+        detail.Dispose()
 
         If Me.TxtKundenNr.Text.Length > 0 Then
             ' Val turns non-numeric text into 0, so the lookup then asks for KundenNr=0.
@@ -127,6 +128,7 @@ Public Class Waegung_standart_NB
         'Sqlstring für die Suche zuweisen
         detail.LinkedTable = "SELECT MaterialNr, Materialbezeichnung,AVV_Nr from T_Material order by MaterialNr"
         detail.ShowDialog()
+        detail.Dispose()
         If Me.TxtMaterialNr.Text.Length > 0 Then
             ds = m_Project.Database.getdata("T_Material", "MaterialNr=" & CLng(Val(Me.TxtMaterialNr.Text)))
             If ds.Tables(0).Rows.Count > 0 Then
@@ -149,6 +151,7 @@ Public Class Waegung_standart_NB
         'Sqlstring für die Suche zuweisen
         detail.LinkedTable = "SELECT BehaelterNr, Bezeichnung,Taragewicht from T_Behaelter where (MaterialNr = 0 or MaterialNr is null or MaterialNr=" & CLng(Val(Me.TxtMaterialNr.Text)) & ") and (KundenNr = 0 or KundenNr is null or KundenNr=" & CLng(Val(Me.TxtKundenNr.Text)) & ") and (Gesperrt = 0 or Gesperrt is null) order by BehaelterNr"
         detail.ShowDialog()
+        detail.Dispose()
 
         If Me.TxtBehaelterNr.Text.Length > 0 Then
             ds = m_Project.Database.getdata("T_Behaelter", "BehaelterNr=" & CLng(Val(Me.TxtBehaelterNr.Text)))

@@ -21,6 +21,7 @@ Public Class Equipement_Types
     Public Overrides Sub OpenPrintDialog()
         Dim m_printform As New PrintSelection(m_printresult)
         m_printform.ShowDialog()
+        m_printform.Dispose()
 
         Dim lastfilter As String = ""
         Dim m_frm As CrystalDecisions.CrystalReports.Engine.ReportDocument
@@ -68,6 +69,7 @@ Public Class Equipement_Types
 
         Dim m_form As New New_Equipement_Type(m_project, clonedds)
         m_form.ShowDialog()
+        m_form.Dispose()
 
         AddDatabinding()
 

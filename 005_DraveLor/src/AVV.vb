@@ -56,6 +56,7 @@ Public Class AVV
         m_project.ReportViewer.Source = Report
         '4. Show the Report
         m_project.ReportViewer.ShowDialog()
+        Report.Dispose()
 
 
         m_DataView.RowFilter = curfilter

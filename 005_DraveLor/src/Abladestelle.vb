@@ -65,6 +65,7 @@ Public Class Abladestelle
         crpt.SetDataSource(crptdt)
         m_project.ReportViewer.Source = crpt
         m_project.ReportViewer.ShowDialog()
+        crpt.Dispose()
         m_DataView.RowFilter = filter
 
     End Sub

@@ -44,6 +44,7 @@ Public Class Act_Equipement
         report.SetDataSource(filtered)
         m_project.ReportViewer.Source = report
         m_project.ReportViewer.ShowDialog()
+        report.Dispose()
         ' Put the user's row filter back after the report dialog closes, so printing does not
         ' change what the grid shows.
         m_DataView.RowFilter = backup

@@ -60,6 +60,7 @@ Public Class Auftraege
 
         m_project.ReportViewer.Source = db_report
         m_project.ReportViewer.ShowDialog()
+        db_report.Dispose()
 
         ' Restored after the viewer closes because the print choice overwrote the grid's filter.
         m_DataView.RowFilter = oldFilter

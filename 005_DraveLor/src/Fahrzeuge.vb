@@ -57,6 +57,7 @@ Public Class Fahrzeuge : Inherits template
         report.SetDataSource(nt)
         m_project.ReportViewer.Source = report
         m_project.ReportViewer.ShowDialog()
+        report.Dispose()
         ' Puts back the user's filter after showAll or showselectedRows replaced it for the
         ' report.
         m_DataView.RowFilter = filterstring

@@ -74,6 +74,7 @@ Public Class Fremdstatistik
         End Select
         m_project.ReportViewer.Source = iReport
         m_project.ReportViewer.ShowDialog()
+        iReport.Dispose()
         m_project.ReportViewer.Close()
         ' Cases 0 and 2 overwrite the grid's filter for the report, so the filter saved before the
         ' Select is put back here.

@@ -82,6 +82,7 @@ Public Class Jahresstatistik
 
         m_project.ReportViewer.Source = rptdoc
         m_project.ReportViewer.ShowDialog()
+        rptdoc.Dispose()
 
 
         ' ShowDialog is modal, so the filter replaced by case 0 or 2 is put back only after the

@@ -47,6 +47,7 @@ Public Class Kunde_abladestelle
 
         m_project.ReportViewer.Source = _crystalReport
         m_project.ReportViewer.ShowDialog()
+        _crystalReport.Dispose()
 
         m_DataView.RowFilter = TempFilterMemory ' stelle den Filter wieder her
 

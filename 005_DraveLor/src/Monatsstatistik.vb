@@ -113,6 +113,7 @@ Public Class Monatsstatistik
 
         m_project.ReportViewer.Source = objRep
         m_project.ReportViewer.ShowDialog()
+        objRep.Dispose()
 
 
         m_DataView.RowFilter = FilterString

@@ -77,6 +77,7 @@ Public Class Produkt
         rptDoc.SetDataSource(result_table)
         m_project.ReportViewer.Source = rptDoc
         m_project.ReportViewer.ShowDialog()
+        rptDoc.Dispose()
 
         m_DataView.RowFilter = old_filter
 

@@ -45,6 +45,7 @@ Public Class Spediteur
         rd.SetDataSource(temptable)
         m_project.ReportViewer.Source = rd
         m_project.ReportViewer.ShowDialog()
+        rd.Dispose()
         m_DataView.RowFilter = Rief
     End Sub
     Public Overrides Sub AddNewRow()

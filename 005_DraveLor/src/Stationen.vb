@@ -54,6 +54,7 @@ Public Class Stationen
 
         m_project.ReportViewer.Source = m_frm
         m_project.ReportViewer.ShowDialog()
+        m_frm.Dispose()
 
         ' Put back the user's filter after the report closes.
         m_DataView.RowFilter = lastfilter

@@ -86,6 +86,7 @@ Public Class Tagesstatistik
 
         m_project.ReportViewer.Source = _report
         m_project.ReportViewer.ShowDialog()
+        _report.Dispose()
         m_project.ReportViewer.Close()
         m_DataView.RowFilter = tempfilter
     End Sub

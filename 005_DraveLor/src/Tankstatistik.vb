@@ -80,6 +80,7 @@ Public Class Tankstatistik
 
         m_project.ReportViewer.Source = objRep
         m_project.ReportViewer.ShowDialog()
+        objRep.Dispose()
 
 
         m_DataView.RowFilter = FilterString

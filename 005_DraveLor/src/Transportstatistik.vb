@@ -84,6 +84,7 @@ Public Class Transportstatistik
 
         m_project.ReportViewer.Source = _report
         m_project.ReportViewer.ShowDialog()
+        _report.Dispose()
         m_project.ReportViewer.Close()
         m_DataView.RowFilter = tempfilter
 

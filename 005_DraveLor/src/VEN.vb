@@ -52,6 +52,7 @@ Public Class VEN
         t_rep.SetDataSource(t_DT)
         m_project.ReportViewer.Source = t_rep
         m_project.ReportViewer.ShowDialog()
+        t_rep.Dispose()
         ' Put the caller's filter back, because cases 0 and 2 replaced it only for printing. The
         ' Case Else path returns before any change, so it needs no restore.
         m_DataView.RowFilter = t_string

@@ -383,6 +383,7 @@ Public Class Waegung
 
         cryRpt.SetDataSource(objtable)
         cryRpt.PrintToPrinter(1, False, 0, 0)
+        cryRpt.Dispose()
     End Sub
 
     Private Sub neueWiegung()

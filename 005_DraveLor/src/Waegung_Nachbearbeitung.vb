@@ -338,6 +338,7 @@ Public Class Waegung_Nachbearbeitung
         m_Project.ReportViewer.Source = r
         ' ShowDialog blocks this form until the report viewer is closed.
         m_Project.ReportViewer.ShowDialog()
+        r.Dispose()
 
 
     End Sub

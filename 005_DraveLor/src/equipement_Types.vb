@@ -55,6 +55,7 @@ Public Class Equipement_Types
 
         m_project.ReportViewer.Source = m_frm
         m_project.ReportViewer.ShowDialog()
+        m_frm.Dispose()
 
         ' Restore the user's filter, which the print choice may have replaced.
         m_DataView.RowFilter = lastfilter

@@ -153,6 +153,13 @@ Public Class MasterDataTests
         s.m_DataGrid.ClearSelection()
         Assert.Empty(Dialoge(Sub() s.m_btnRowDelete_Click(Nothing, Nothing), AddressOf Ja))
         Assert.Equal({"Auswahl Drucken"}, Dialoge(Sub() Knopf(s, "m_btnCallPrintOptions").PerformClick(), Sub(f) f.Close()))
+        ' Printing the selected row and leaving a detail box, with no row selected, do nothing.
+        Assert.Equal({"Auswahl Drucken"}, Dialoge(Sub() Knopf(s, "m_btnCallPrintOptions").PerformClick(),
+                                                  Sub(f)
+                                                      CType(Alle(f).First(Function(k) k.Name = "m_printSingleRow"), RadioButton).Checked = True
+                                                      Knopf(f, "OK_Button").PerformClick()
+                                                  End Sub))
+        GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Alle(s).First(Function(k) k.Name = "mf_Nummer"), {EventArgs.Empty})
         Schliesse(s)
     End Sub
 

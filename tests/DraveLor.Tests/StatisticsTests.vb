@@ -133,6 +133,14 @@ Public Class StatisticsTests
         Dialoge(Sub() s.m_btnCallPrintOptions.PerformClick(), "m_printAll")
         Assert.Equal({"stat-1", "stat-2", "stat-3", "stat-4"}, Bericht().Ids)
         Assert.Equal(filter, s.m_DataView.RowFilter)
+
+        ' A dialog filter narrows the rows in view; resetting it keeps the dates and the customer box.
+        Dim dialogfilter = CType(s, Control).Controls.Find("m_FilterStr", True)(0)
+        CType(s, Control).Controls.Find("m_FilterBoxForSystem", True)(0).Text = "Nettogewicht > 1000"
+        dialogfilter.Text = "Nettogewicht > 1000"
+        Summen(s, 1, 1200)
+        dialogfilter.Text = ""
+        Summen(s, 2, 1700)
     End Sub
 
     <Fact>

@@ -123,9 +123,9 @@ Public Class Waagenkopplung
 
         Else
             Stoptimer()
-            Dim asd As String = ""
-            ret = m_scaleocx.Execute("RN", 1, 1000, asd)
-            Dim scalevalues As New ScaleValues(asd)
+            Dim scaleString As String = ""
+            ret = m_scaleocx.Execute("RN", 1, 1000, scaleString)
+            Dim scalevalues As New ScaleValues(scaleString)
             alibidatum = scalevalues.Datum
             alibinr = scalevalues.AlibiNr
             Registierung = scalevalues.Gewichtswert
@@ -134,7 +134,7 @@ Public Class Waagenkopplung
     End Function
 
     Private Sub m_TimerHandler(ByVal sender As Object, ByVal e As System.Timers.ElapsedEventArgs)
-        Dim asd As String = ""
+        Dim scaleString As String = ""
         Dim gewichtsnettowert As Double = 0
         Dim simulation2 As Double = 0
 
@@ -163,15 +163,15 @@ Public Class Waagenkopplung
         Else
             Try
                 Dim result As String = m_scaleocx.select(1)      'select scale number
-                asd = m_scaleocx.execute("RM")    ' "RM" = Read current scale parameter for scale num passing RM command
+                scaleString = m_scaleocx.execute("RM")    ' "RM" = Read current scale parameter for scale num passing RM command
                 If m_waagemini IsNot Nothing Then
-                    m_waagemini.SetScaleValues1(asd)
+                    m_waagemini.SetScaleValues1(scaleString)
                 End If
                 If m_mcm.WaegungControl IsNot Nothing Then
-                    m_mcm.WaegungControl.WaegungWaageControl.SetScaleValues1(asd)
+                    m_mcm.WaegungControl.WaegungWaageControl.SetScaleValues1(scaleString)
                 End If
 
-                Dim waagevalues As New ScaleValues(asd)
+                Dim waagevalues As New ScaleValues(scaleString)
                 gewichtsnettowert = waagevalues.Gewichtswert
             Finally
                 m_Timer.Interval = m_Intervall

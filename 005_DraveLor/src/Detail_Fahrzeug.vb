@@ -75,10 +75,10 @@ Public Class Detail_Fahrzeug
     End Sub
 
     Private Sub m_addnew_Click(sender As Object, e As EventArgs) Handles m_addnew.Click
-        Dim testne As New New_Fahrzeuge(Me.m_project, Me.m_project.Database.getdata("Fahrzeuge", "where ID_GUID = 'dummy'"))
+        Dim newFahrzeug As New New_Fahrzeuge(Me.m_project, Me.m_project.Database.getdata("Fahrzeuge", "where ID_GUID = 'dummy'"))
         ' ShowDialog blocks, so the refresh runs only after the new-vehicle form has closed.
-        testne.ShowDialog()
-        testne.Dispose()
+        newFahrzeug.ShowDialog()
+        newFahrzeug.Dispose()
         refreshView()
         ' Clearing the source first makes the grid rebind, even though m_DataView is the same
         ' object as before.

@@ -24,7 +24,7 @@ Public Class Stationen
         m_printform.Dispose()
 
         Dim lastfilter As String = ""
-        Dim m_frm As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
         lastfilter = m_DataView.RowFilter
 
@@ -43,18 +43,18 @@ Public Class Stationen
         End Select
 
 
-        m_frm = New Winscale_Report.Rep_Stationen
+        report = New Winscale_Report.Rep_Stationen
 
         Dim m_table As New DataTable
 
         ' ToTable copies only the rows that pass the filter chosen above.
         m_table = m_DataView.ToTable
 
-        m_frm.SetDataSource(m_table)
+        report.SetDataSource(m_table)
 
-        m_project.ReportViewer.Source = m_frm
+        m_project.ReportViewer.Source = report
         m_project.ReportViewer.ShowDialog()
-        m_frm.Dispose()
+        report.Dispose()
 
         ' Put back the user's filter after the report closes.
         m_DataView.RowFilter = lastfilter

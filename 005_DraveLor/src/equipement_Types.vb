@@ -24,7 +24,7 @@ Public Class Equipement_Types
         m_printform.Dispose()
 
         Dim lastfilter As String = ""
-        Dim m_frm As CrystalDecisions.CrystalReports.Engine.ReportDocument
+        Dim report As CrystalDecisions.CrystalReports.Engine.ReportDocument
 
         lastfilter = m_DataView.RowFilter
 
@@ -44,18 +44,18 @@ Public Class Equipement_Types
         End Select
 
 
-        m_frm = New Winscale_Report.Rep_Equipement_Overview
+        report = New Winscale_Report.Rep_Equipement_Overview
 
         Dim m_table As New DataTable
 
         ' ToTable copies only the rows visible under the filter set above.
         m_table = m_DataView.ToTable
 
-        m_frm.SetDataSource(m_table)
+        report.SetDataSource(m_table)
 
-        m_project.ReportViewer.Source = m_frm
+        m_project.ReportViewer.Source = report
         m_project.ReportViewer.ShowDialog()
-        m_frm.Dispose()
+        report.Dispose()
 
         ' Restore the user's filter, which the print choice may have replaced.
         m_DataView.RowFilter = lastfilter

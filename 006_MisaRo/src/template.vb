@@ -81,10 +81,10 @@ Public Class template
         Else
             helper.GenerateColumnsInGridForaQuery(m_DataGrid, SqlString, m_linkedTable, m_FilterButtonPanel)
         End If
-        Dim test As New Control
-        For Each test In m_FilterButtonPanel.Controls()
-            If test.Name.Contains("_F_") Then
-                AddHandler test.TextChanged, AddressOf FiltersearchBar_TextChanged
+        Dim ctl As Control
+        For Each ctl In m_FilterButtonPanel.Controls()
+            If ctl.Name.Contains("_F_") Then
+                AddHandler ctl.TextChanged, AddressOf FiltersearchBar_TextChanged
             End If
         Next
 
@@ -103,22 +103,22 @@ Public Class template
     End Sub
     Private Sub FiltersearchBar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         m_quickbarFilter = ""
-        Dim test As New Control
-        For Each test In m_FilterButtonPanel.Controls()
-            If test.Name.Contains("_F_") Then
+        Dim ctl As Control
+        For Each ctl In m_FilterButtonPanel.Controls()
+            If ctl.Name.Contains("_F_") Then
                 ' Each non-empty box adds a prefix match, joined with AND. Single quotes are
                 ' doubled so the text stays inside the RowFilter literal.
-                If test.Text.Length > 0 Then
+                If ctl.Text.Length > 0 Then
                     If m_quickbarFilter.Length > 2 Then
                         m_quickbarFilter &= " AND "
                     End If
-                    If test.Name.Contains("_F_i") Then
+                    If ctl.Name.Contains("_F_i") Then
                         ' The column name is the control name minus its 4-character suffix, e.g.
                         ' "Amount_F_i" gives "Amount". Controls named "_F_i" are converted to
                         ' string so that Like can match non-text columns.
-                        m_quickbarFilter = m_quickbarFilter & "convert(" & Mid(test.Name, 1, test.Name.Length - 4) & ", 'System.String') Like '" & test.Text.Replace("'", "''") & "%'"
+                        m_quickbarFilter = m_quickbarFilter & "convert(" & Mid(ctl.Name, 1, ctl.Name.Length - 4) & ", 'System.String') Like '" & ctl.Text.Replace("'", "''") & "%'"
                     Else
-                        m_quickbarFilter &= Mid(test.Name, 1, test.Name.Length - 4) & " Like '" & test.Text.Replace("'", "''") & "%'"
+                        m_quickbarFilter &= Mid(ctl.Name, 1, ctl.Name.Length - 4) & " Like '" & ctl.Text.Replace("'", "''") & "%'"
                     End If
                 End If
             End If
@@ -354,11 +354,11 @@ Public Class template
     End Sub
 
     Private Sub m_quickfilterDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_quickfilterDelete.Click
-        Dim test As New Control
+        Dim ctl As Control
         ' Clearing each box fires its TextChanged handler. The filter is still reset explicitly
         ' afterwards.
-        For Each test In m_FilterButtonPanel.Controls()
-            test.Text = ""
+        For Each ctl In m_FilterButtonPanel.Controls()
+            ctl.Text = ""
         Next
         QuickBarFilter = ""
     End Sub

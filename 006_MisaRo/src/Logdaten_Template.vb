@@ -111,7 +111,7 @@ Public Class Logdaten_Template
         End If
 
 
-        Dim ctl As New Control
+        Dim ctl As Control
 
         ' Only controls whose name contains "_F_" take part in the quick filter; other panel
         ' children are ignored here.
@@ -141,7 +141,7 @@ Public Class Logdaten_Template
 
     Private Sub FiltersearchBar_TextChanged(sender As Object, e As EventArgs)
         m_quickbarFilter = ""
-        Dim ctl As New Control
+        Dim ctl As Control
 
         For Each ctl In m_FilterButtonPanel.Controls
             If ctl.Name.Contains("_F_") Then
@@ -356,7 +356,7 @@ Public Class Logdaten_Template
     End Sub
 
     Private Sub m_quickfilterDelete_Click(sender As System.Object, e As System.EventArgs) Handles m_quickfilterDelete.Click
-        Dim ctl As New Control
+        Dim ctl As Control
 
         For Each ctl In m_FilterButtonPanel.Controls
             ' Clearing the "_F_" boxes raises TextChanged on each once; the assignment

@@ -130,7 +130,7 @@ Public Class Statistic_template
     Private Sub FiltersearchBar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
 
         m_quickbarFilter = ""
-        Dim ctrl As New Control
+        Dim ctrl As Control
         For Each ctrl In m_FilterButtonPanel.Controls
             If ctrl.Name.Contains("_F_") Then
                 If ctrl.Text.Length > 0 Then
@@ -367,7 +367,7 @@ Public Class Statistic_template
     End Sub
 
     Private Sub m_quickfilterDelete_Click(sender As Object, e As EventArgs) Handles m_quickfilterDelete.Click
-        Dim ctrl As New Control
+        Dim ctrl As Control
         For Each ctrl In m_FilterButtonPanel.Controls
 
             ' Every control in the panel is cleared, and each quick search box fires TextChanged

@@ -110,7 +110,7 @@ Public Class Transport_Template
         Else
             dc.GenerateColumnsInGridForaQuery(m_DataGrid, m_SqlString, m_linkedTable, m_FilterButtonPanel)
         End If
-        Dim TextboxControl As New Control
+        Dim TextboxControl As Control
         ' Only controls whose name contains "_F_" are quick filter boxes. Each one rebuilds the
         ' whole quick filter when its text changes.
         For Each TextboxControl In m_FilterButtonPanel.Controls
@@ -144,7 +144,7 @@ Public Class Transport_Template
     ''' <remarks></remarks>
     Private Sub FiltersearchBar_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs)
         m_quickbarFilter = ""
-        Dim TextboxControl As New Control
+        Dim TextboxControl As Control
         For Each TextboxControl In m_FilterButtonPanel.Controls
             If (TextboxControl.Name).Contains("_F_") Then
                 If TextboxControl.Text.Length > 0 Then
@@ -462,7 +462,7 @@ Public Class Transport_Template
     ''' <param name="e"></param>
     ''' <remarks></remarks>
     Private Sub m_quickfilterDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles m_quickfilterDelete.Click
-        Dim TextBoxControl As New Control
+        Dim TextBoxControl As Control
         ' Every control in the panel is cleared, not only the "_F_" boxes. Each cleared box runs
         ' its own handler before the final reset below.
         For Each TextBoxControl In m_FilterButtonPanel.Controls

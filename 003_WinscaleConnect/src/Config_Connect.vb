@@ -24,12 +24,12 @@ Public Class ConfigDataDB
         linedata = sr.ReadLine
         data = linedata.Split(Chr(35))
 
-        DBConnectionServer = CStr(data(1))
+        DBConnectionServer = data(1)
 
         linedata = sr.ReadLine
         data = linedata.Split(Chr(35))
 
-        DBConnectionLocal = CStr(data(1))
+        DBConnectionLocal = data(1)
 
         sr.Close()
 
@@ -70,7 +70,7 @@ Public Class ConfigDataSAP
         ' ID, user, password, client, language, pool size. The three numbers must parse with CInt.
         data = linedata.Split(";")
 
-        AppServerHost = CStr(data(1))
+        AppServerHost = data(1)
 
         linedata = sr.ReadLine
         data = linedata.Split(";")
@@ -80,17 +80,17 @@ Public Class ConfigDataSAP
         linedata = sr.ReadLine
         data = linedata.Split(";")
 
-        SystemID = CStr(data(1))
+        SystemID = data(1)
 
         linedata = sr.ReadLine
         data = linedata.Split(";")
 
-        User = CStr(data(1))
+        User = data(1)
 
         linedata = sr.ReadLine
         data = linedata.Split(";")
 
-        Password = CStr(data(1))
+        Password = data(1)
 
         linedata = sr.ReadLine
         data = linedata.Split(";")
@@ -100,7 +100,7 @@ Public Class ConfigDataSAP
         linedata = sr.ReadLine
         data = linedata.Split(";")
 
-        Language = CStr(data(1))
+        Language = data(1)
 
         linedata = sr.ReadLine
         data = linedata.Split(";")

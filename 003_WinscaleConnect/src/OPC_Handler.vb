@@ -75,10 +75,9 @@ Public Class OPC_Handler
         If System.Threading.Interlocked.CompareExchange(Handlingflag, 1, 0) <> 0 Then
         Else
             Try
-            ' Without a connection nothing is sent or read. The flag is cleared so the next tick
-            ' tries again, and the stored old weights stay as they were.
+            ' Without a connection nothing is sent or read. The flag is cleared in Finally so the
+            ' next tick tries again, and the stored old weights stay as they were.
             If Not m_Project.OPC.OPCConnection.IsConnected() Then
-                System.Threading.Interlocked.Exchange(Handlingflag, 0)
                 Exit Sub
             End If
             ' --------------------------------------------------------------------

@@ -93,9 +93,8 @@ Partial Public Class OPC_connect
                             OPCGewicht_Behaelter26.Write(daten.Tables(0).Rows(i).Item("Tankinhalt"))
                     End Select
 
-                  Catch exRow As Exception
+                  Catch
                     ' A row that cannot be processed is skipped; the remaining tanks are still sent.
-                    gew = 0
                   End Try
                 Next
 

@@ -85,6 +85,7 @@ Partial Class Abladestelle
         Me.m_InputField.Controls.Add(Me.Label6)
         Me.m_InputField.Controls.Add(Me.m_nummer)
         Me.m_InputField.Controls.Add(Me.Label1)
+        Me.m_InputField.Enabled = False
         Me.m_InputField.Location = New System.Drawing.Point(3, 3)
         Me.m_InputField.Name = "m_InputField"
         Me.m_InputField.Size = New System.Drawing.Size(790, 103)

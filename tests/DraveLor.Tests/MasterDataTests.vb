@@ -142,7 +142,7 @@ Public Class MasterDataTests
         End Try
     End Sub
 
-    ''' <summary>Rights and the checked error paths: Add/Delete only with their rights; Delete with no row selected
+    ''' <summary>Rights and the checked error paths: Add/Delete and editing only with their rights; Delete with no row selected
     ''' and a cancelled print selection do nothing.</summary>
     <Fact>
     Public Sub RechteUndFehlerpfade()
@@ -161,6 +161,10 @@ Public Class MasterDataTests
                                                   End Sub))
         GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Alle(s).First(Function(k) k.Name = "mf_Nummer"), {EventArgs.Empty})
         Schliesse(s)
+        ' Without ac_modifyrows the input fields of Abladestelle stay disabled.
+        Dim a = Zeige(New Abladestelle(P), "Baustellen")
+        Assert.False(Alle(a).First(Function(k) k.Name = "m_InputField").Enabled)
+        Schliesse(a)
     End Sub
 
     ''' <summary>The customer picker of Fahrzeuge and of Abladestelle returns number and name into the selected

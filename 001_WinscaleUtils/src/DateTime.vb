@@ -46,9 +46,10 @@ Public Class DateTime
 
     Public Function ConvertDBStringToVBDate(ByVal iDateString As String) As System.DateTime
 
-        ' VB string equality treats Nothing as "", so Nothing also takes this path.
+        ' VB string equality treats Nothing as "", so Nothing also takes this path. An all-zero
+        ' date has no System.DateTime, so the earliest one stands for it.
         If iDateString = "0" Or iDateString = "" Then
-            iDateString = DefaultDateString
+            Return System.DateTime.MinValue
         End If
 
         Dim tmpdatum As System.DateTime

@@ -199,6 +199,8 @@ Public Class DateTimeTests
         Assert.Equal("20130729140509", D.ConvertVBDateToDBString(datum))
         Assert.Equal(20130729140509L, D.ConvertVBDateToDBFormat(datum).DateTimeValue)
         Assert.Equal(datum, D.ConvertDBStringToVBDate("20130729140509"))
+        ' The stored "no date" gives the earliest date.
+        Assert.Equal(System.DateTime.MinValue, D.ConvertDBStringToVBDate("0"))
         Assert.Equal(datum, D.ConvertDBFormatToVBDate(D.ConvertDBStringToDBDate("20130729140509")))
         Assert.Equal(datum, D.ConvertDBFormatToVBDate(D.ConvertFormatedDBStringToDBDate("2013-07-29#14:05:09")))
         Assert.Equal(datum.Date, D.ConvertDBFormatToVBDate(D.ConvertFormatedDBStringToDBDate("2013-07-29")))

@@ -221,7 +221,7 @@ Public Class Statistic_template
         ' Count and net weight of the rows the filter shows.
         m_RowCount.Text = m_DataView.Count
         If m_DataView.Count > 0 Then
-            m_sum_nettogewicht.Text = Format(CDbl(m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)), "###,##0")
+            m_sum_nettogewicht.Text = Format(checkNull(m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)), "###,##0")
         Else
             m_sum_nettogewicht.Text = 0
         End If

@@ -238,8 +238,8 @@ Public Class Transport_Template
             End If
         End If
         If m_quickbarFilter.Length > 1 Then
-            ' A quick filter replaces whatever the branches above chose. The two are not combined.
-            m_DataView.RowFilter = m_quickbarFilter
+            ' A quick filter narrows whatever the branches above chose.
+            m_DataView.RowFilter = IIf(m_DataView.RowFilter = "", "", m_DataView.RowFilter & " AND ") & m_quickbarFilter
         End If
         SetCalcualation()
     End Sub
@@ -268,9 +268,11 @@ Public Class Transport_Template
         If m_DataView.Count > 0 Then
             ' Compute sums the underlying table with the view's own filter expression, so the
             ' total covers exactly the visible rows. It is skipped when no rows match and the
-            ' total stays 0.
-            mengenumme = m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)
-            preissumme = m_DataView.Table.Compute("SUM(Endpreis)", m_DataView.RowFilter)
+            ' total stays 0; so is a sum over empty values only (DBNull).
+            Dim summe As Object = m_DataView.Table.Compute("SUM(Nettogewicht)", m_DataView.RowFilter)
+            If Not IsDBNull(summe) Then mengenumme = summe
+            summe = m_DataView.Table.Compute("SUM(Endpreis)", m_DataView.RowFilter)
+            If Not IsDBNull(summe) Then preissumme = summe
         Else
             mengenumme = 0
         End If
@@ -286,10 +288,10 @@ Public Class Transport_Template
     ''' <remarks></remarks>
     Public Sub SetNewFilter()
         If Not (m_initprocess) Then
-            ' Replaces any filter set by the dialog or the quick bar with the client, forwarder,
-            ' disposal company and date filter.
-            m_DataView.RowFilter = BuildFilterString()
-            SetCalcualation()
+            ' The client, forwarder, disposal company and date filter; FilterChange combines it with
+            ' the dialog and quick bar filters.
+            m_FilterFromForm = BuildFilterString()
+            FilterChange()
         End If
     End Sub
     ''' <summary>

@@ -141,6 +141,14 @@ Public Class StatisticsTests
         Summen(s, 1, 1200)
         dialogfilter.Text = ""
         Summen(s, 2, 1700)
+        ' Rows whose weight is empty sum to 0.
+        For Each zeile As DataRowView In s.m_DataView
+            zeile.Row("Nettogewicht") = DBNull.Value
+        Next
+        s.m_select_Kunde.Text = "K"
+        Summen(s, 3, 800)
+        s.m_select_Kunde.Text = "K1"
+        Summen(s, 2, 0)
     End Sub
 
     <Fact>
@@ -184,6 +192,15 @@ Public Class StatisticsTests
         Dialoge(Sub() s.m_btnCallPrintOptions.PerformClick(), "m_printSelection")
         Dim b = Bericht()
         Assert.Equal({"stat-2", "Transportstatistik"}, b.Ids.Append(CStr(b.Parameter("iHeaderText"))))
+        ' A quick filter narrows the date and client filter; a sum over empty values only is 0.
+        s.TxtMandant.Text = ""
+        CType(s, Control).Controls.Find("Fahrzeug_F_s", True)(0).Text = "HD"
+        Summen(s, 1, 1200)
+        s.m_DataView(0).Row("Nettogewicht") = DBNull.Value
+        s.m_DataView(0).Row("Endpreis") = DBNull.Value
+        s.TxtMandant.Text = "Bau"
+        Summen(s, 1, 0)
+        Assert.Equal(Format(0, "###,##0.00"), preis())
     End Sub
 
     <Fact>

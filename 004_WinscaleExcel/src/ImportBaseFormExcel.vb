@@ -220,8 +220,8 @@ Public Class ImportBaseFormExcel
                 For c = 0 To CInt(ColumnCountText.Text - 1)
 
                     ' The text in grid row 0 is used as the DataTable column name for every column
-                    ' up to ColumnCountText.
-                    dsData.Tables(0).Rows(r2).Item(ExcelSheetGrid(c, 0).Value) = ExcelSheetGrid(c, r).Value
+                    ' up to ColumnCountText; a column with no field assigned is left out.
+                    If Not CStr(ExcelSheetGrid(c, 0).Value) = "" Then dsData.Tables(0).Rows(r2).Item(ExcelSheetGrid(c, 0).Value) = ExcelSheetGrid(c, r).Value
 
                 Next
 
@@ -494,7 +494,7 @@ Public Class ImportBaseFormExcel
             lastAutofilterRow = excWrksheet.AutoFilter.Range.Rows.Count
             ' Capping the end keeps autofilterStartRowIndex + z at or below maxRows, the last row
             ' held in Values.
-            If lastAutofilterRow > maxRows Then
+            If autofilterStartRowIndex + lastAutofilterRow > maxRows Then
                 lastAutofilterRow = (maxRows - autofilterStartRowIndex)
             End If
             startrowIndex = startrowIndex + 2

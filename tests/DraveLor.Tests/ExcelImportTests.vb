@@ -54,15 +54,14 @@ Public Class ExcelImportTests
     End Function
 
     <Fact>
-    Public Sub SheetRowsLandInTableAfterEveryColumnIsAssigned()
+    Public Sub SheetRowsLandInTableForTheAssignedColumns()
         Dim tag = Guid.NewGuid().ToString("N").Substring(0, 8)
         Dim file = Path.Combine(Path.GetTempPath(), tag & ".xlsx")
-        WriteWorkbook(file, {"Nummer", "Bezeichnung"}, {"170101", tag}, {"170102", tag})
+        WriteWorkbook(file, Nothing, {"Nummer", "Notiz", "Bezeichnung"}, {"170101", "x", tag}, {"170102", "y", tag})
         Oeffne("T_EAK_Nummer", file)
         Assign(0, "EAK_Nummer")
-        Assert.Equal("Warnung", Import()) ' column B has no field yet
-        Assign(1, "EAK_Bezeichnung")
-        Assert.Equal("Hinweis", Import())
+        Assign(2, "EAK_Bezeichnung")
+        Assert.Equal("Hinweis", Import()) ' column B has no field and is left out
 
         Dim rows = m_project.Database.getdata("T_EAK_Nummer", "WHERE EAK_Bezeichnung = '" & tag & "'").Tables(0)
         Assert.Equal(2, rows.Rows.Count)
@@ -73,7 +72,7 @@ Public Class ExcelImportTests
     Public Sub SavedProfileLoadedIntoNewFormGivesSameAssignments()
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
         Dim profile = Path.ChangeExtension(file, ".SET")
-        WriteWorkbook(file, {"Nummer", "Text", "Bezeichnung"}, {"170101", "x", "a"}, {"170102", "y", "b"}, {"170103", "z", "c"})
+        WriteWorkbook(file, Nothing, {"Nummer", "Text", "Bezeichnung"}, {"170101", "x", "a"}, {"170102", "y", "b"}, {"170103", "z", "c"})
         Dim row0 = Function() Enumerable.Range(0, 3).Select(Function(c) CStr(Ctl(Of DataGridView)("ExcelSheetGrid")(c, 0).Value)).ToArray()
         Oeffne("T_EAK_Nummer", file)
         Assign(0, "EAK_Nummer")
@@ -98,7 +97,7 @@ Public Class ExcelImportTests
     Public Sub CustomersWithoutFlagColumnsGetZeroAndOpenInKunden()
         Dim nr = CStr(New Random().Next(100000, 999999))
         Dim file = Path.Combine(Path.GetTempPath(), nr & ".xlsx")
-        WriteWorkbook(file, {"Nr", "Name"}, {nr, "XLTest"})
+        WriteWorkbook(file, Nothing, {"Nr", "Name"}, {nr, "XLTest"})
         Oeffne("Kunden", file)
         Assign(0, "KundenCode")
         Assign(1, "Nachname")
@@ -118,8 +117,28 @@ Public Class ExcelImportTests
         End Try
     End Sub
 
-    ' The smallest .xlsx package ExcelDataReader reads: one sheet of text cells.
-    Private Shared Sub WriteWorkbook(file As String, ParamArray rows As String()())
+    ''' <summary>In manual mode a row count that ends inside the sheet's autofilter range reads the filter rows up
+    ''' to it.</summary>
+    <Fact>
+    Public Sub ManualRowCountEndingInsideTheAutofilter()
+        Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
+        WriteWorkbook(file, "A2:B5", {"Liste"}, {"Nummer", "Bezeichnung"}, {"170101", "a"}, {"170102", "b"}, {"170103", "c"})
+        m_form = New ImportBaseFormExcel(m_project)
+        m_form.Show()
+        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
+        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+        Ctl(Of CheckBox)("ManualCheckbox").Checked = True
+        Ctl(Of TextBox)("RowCountText").Text = "4"
+        Ctl(Of TextBox)("ColumnCountText").Text = "2"
+        Ctl(Of TextBox)("HeaderRowText").Text = "0"
+        Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
+        Dim grid = Ctl(Of DataGridView)("ExcelSheetGrid")
+        Assert.Equal({"3", "170101", "4", "170102"}, {grid.Rows(1).HeaderCell.Value, grid(0, 1).Value, grid.Rows(2).HeaderCell.Value, grid(0, 2).Value})
+        m_form.Close()
+    End Sub
+
+    ' The smallest .xlsx package ExcelDataReader reads: one sheet of text cells, with an autofilter range if given.
+    Private Shared Sub WriteWorkbook(file As String, autoFilter As String, ParamArray rows As String()())
         Const main = "xmlns=""http://schemas.openxmlformats.org/spreadsheetml/2006/main"" xmlns:r=""http://schemas.openxmlformats.org/officeDocument/2006/relationships"""
         Const rels = "<Relationships xmlns=""http://schemas.openxmlformats.org/package/2006/relationships""><Relationship Id=""rId1"" Type=""http://schemas.openxmlformats.org/officeDocument/2006/relationships/"
         Dim data = String.Concat(rows.Select(Function(r, i) "<row r=""" & (i + 1) & """>" &
@@ -128,7 +147,7 @@ Public Class ExcelImportTests
             For Each part In {({"_rels/.rels", rels & "officeDocument"" Target=""xl/workbook.xml""/></Relationships>"}),
                               ({"xl/workbook.xml", "<workbook " & main & "><sheets><sheet name=""Tabelle1"" sheetId=""1"" r:id=""rId1""/></sheets></workbook>"}),
                               ({"xl/_rels/workbook.xml.rels", rels & "worksheet"" Target=""worksheets/sheet1.xml""/></Relationships>"}),
-                              ({"xl/worksheets/sheet1.xml", "<worksheet " & main & "><sheetData>" & data & "</sheetData></worksheet>"})}
+                              ({"xl/worksheets/sheet1.xml", "<worksheet " & main & "><sheetData>" & data & "</sheetData>" & If(autoFilter Is Nothing, "", "<autoFilter ref=""" & autoFilter & """/>") & "</worksheet>"})}
                 Using w As New StreamWriter(zip.CreateEntry(part(0)).Open())
                     w.Write(part(1))
                 End Using

@@ -16,7 +16,7 @@ Public Class Import_Funktionen
         m_Project = iproject
     End Sub
 
-    Public Sub Import_Rebsorten(ByVal dateiname As String)
+    Public Function Import_Rebsorten(ByVal dateiname As String) As Boolean
         Dim sRebe As System.IO.StreamReader = Nothing
         Try
             ' The whole table is emptied before the file is opened, so a missing or unreadable
@@ -87,13 +87,14 @@ Public Class Import_Funktionen
             sRebe.Close()
 
             MsgBox("Die Sorten wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
+            Return True
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
         Finally
             If sRebe IsNot Nothing Then sRebe.Close()
         End Try
-    End Sub
-    Public Sub Import_Lagen(ByVal dateiname As String)
+    End Function
+    Public Function Import_Lagen(ByVal dateiname As String) As Boolean
         Dim sLage As System.IO.StreamReader = Nothing
         Try
             ' Lagen is emptied before the file is opened, so a failed open leaves it empty.
@@ -149,6 +150,7 @@ Public Class Import_Funktionen
             sLage.Close()
 
             MsgBox("Die Lagen wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
+            Return True
         Catch
 
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
@@ -156,8 +158,8 @@ Public Class Import_Funktionen
             If sLage IsNot Nothing Then sLage.Close()
         End Try
 
-    End Sub
-    Public Sub Import_Projekte(ByVal dateiname As String)
+    End Function
+    Public Function Import_Projekte(ByVal dateiname As String) As Boolean
         Dim sRebe As System.IO.StreamReader = Nothing
         Try
             ' T_Projekte is emptied before the file is opened, so a failed open leaves it empty.
@@ -219,14 +221,15 @@ Public Class Import_Funktionen
 
             sRebe.Close()
             MsgBox("Die Projekte wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
+            Return True
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
         Finally
             If sRebe IsNot Nothing Then sRebe.Close()
         End Try
-    End Sub
+    End Function
 
-    Public Sub Import_Mitglieder(ByVal dateiname As String)
+    Public Function Import_Mitglieder(ByVal dateiname As String) As Boolean
         Dim sMitglied As System.IO.StreamReader = Nothing
         Try
             ' Mitglieder is emptied before the file is opened, so a failed open leaves it empty.
@@ -333,13 +336,14 @@ Public Class Import_Funktionen
             sMitglied.Close()
 
             MsgBox("Die Mitglieder wurden erfolgreich importiert.", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Hinweis")
+            Return True
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
         Finally
             If sMitglied IsNot Nothing Then sMitglied.Close()
         End Try
-    End Sub
-    Public Sub Import_Mengenbegrenzung(ByVal dateiname As String)
+    End Function
+    Public Function Import_Mengenbegrenzung(ByVal dateiname As String) As Boolean
         Dim sMengenbegrenzung As System.IO.StreamReader = Nothing
         Try
             m_Project.Database.ExecuteNonQuery("Delete from T_Rebsorten_Mengenbegrenzung")
@@ -414,13 +418,14 @@ Public Class Import_Funktionen
             ' file recalculates.
             m_Project.Register.G_Import_Mengenbegrenzung = True
             If m_Project.Register.G_Import_Flächen_In_Lagen = True Then Berechne_Mengen()
+            Return True
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
         Finally
             If sMengenbegrenzung IsNot Nothing Then sMengenbegrenzung.Close()
         End Try
-    End Sub
-    Public Sub Import_Flächen_In_Lagen(ByVal dateiname As String)
+    End Function
+    Public Function Import_Flächen_In_Lagen(ByVal dateiname As String) As Boolean
 
 
         Dim typ As Integer
@@ -521,13 +526,14 @@ Public Class Import_Funktionen
             ' This is the same handshake as in Import_Mengenbegrenzung, because the calculation
             ' needs both tables filled.
             If m_Project.Register.G_Import_Mengenbegrenzung = True Then Berechne_Mengen()
+            Return True
 
         Catch
             MsgBox(Err.Description, MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Fehler beim Import")
         Finally
             If sFlaechen IsNot Nothing Then sFlaechen.Close()
         End Try
-    End Sub
+    End Function
 
     ''' <summary>
     ''' Imports every file in ImportPfad whose last three characters equal KA, and picks the import
@@ -549,45 +555,39 @@ Public Class Import_Funktionen
                     System.Windows.Forms.Application.DoEvents()
                     ' Path and name are joined without a separator, so ImportPfad has to end with
                     ' one.
-                    Import_Mitglieder(path & aFileInfo.Name)
-                    ' Each import catches its own errors, so the file is deleted even when its
-                    ' import failed.
-                    aFileInfo.Delete()
+                    ' Each import catches and shows its own errors and returns True only when it
+                    ' ran through; only then is the file deleted, so a failed one can be imported again.
+                    If Import_Mitglieder(path & aFileInfo.Name) Then aFileInfo.Delete()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 End If
                 If Left(aFileInfo.Name, 1) = "R" Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     System.Windows.Forms.Application.DoEvents()
-                    Import_Rebsorten(path & aFileInfo.Name)
-                    aFileInfo.Delete()
+                    If Import_Rebsorten(path & aFileInfo.Name) Then aFileInfo.Delete()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 End If
                 If Left(aFileInfo.Name, 1) = "L" Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     System.Windows.Forms.Application.DoEvents()
-                    Import_Lagen(path & aFileInfo.Name)
-                    aFileInfo.Delete()
+                    If Import_Lagen(path & aFileInfo.Name) Then aFileInfo.Delete()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 End If
                 If Left(aFileInfo.Name, 1) = "P" Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     System.Windows.Forms.Application.DoEvents()
-                    Import_Projekte(path & aFileInfo.Name)
-                    aFileInfo.Delete()
+                    If Import_Projekte(path & aFileInfo.Name) Then aFileInfo.Delete()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 End If
                 If Left(aFileInfo.Name, 1) = "B" Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     System.Windows.Forms.Application.DoEvents()
-                    Import_Mengenbegrenzung(path & aFileInfo.Name)
-                    aFileInfo.Delete()
+                    If Import_Mengenbegrenzung(path & aFileInfo.Name) Then aFileInfo.Delete()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 End If
                 If Left(aFileInfo.Name, 1) = "F" Then
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.WaitCursor
                     System.Windows.Forms.Application.DoEvents()
-                    Import_Flächen_In_Lagen(path & aFileInfo.Name)
-                    aFileInfo.Delete()
+                    If Import_Flächen_In_Lagen(path & aFileInfo.Name) Then aFileInfo.Delete()
                     System.Windows.Forms.Cursor.Current = System.Windows.Forms.Cursors.Default
                 End If
 

@@ -59,9 +59,14 @@ Public Class ImportFunktionenTests
         P.KonfigurationsDaten.ImportPfad = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "h7import")).FullName & "/"
         Dim pfad = P.KonfigurationsDaten.ImportPfad & "R_H7.KA"
         File.WriteAllText(pfad, "1    0817Silvaner" & vbCrLf)
-        Assert.Equal({"Hinweis"}, Quittiert(AddressOf New Import_Funktionen(P).Check_Import_Dateien))
+        ' A Lagen line too short for its name fails that import, and its file stays.
+        Dim lagen = P.KonfigurationsDaten.ImportPfad & "L_H7.KA"
+        File.WriteAllText(lagen, "1    000120" & vbCrLf)
+        Assert.Equal({"Fehler beim Import", "Hinweis"}, Quittiert(AddressOf New Import_Funktionen(P).Check_Import_Dateien).OrderBy(Function(t) t))
         Assert.Equal("Silvaner", Feld("Sorten", "where SortenNr=817", "Sortenname"))
         Assert.False(File.Exists(pfad))
+        Assert.True(File.Exists(lagen))
+        File.Delete(lagen)
     End Sub
 
     <Fact>

@@ -92,6 +92,8 @@ Public Class Waagenkopplung
     End Sub
 
     Public Sub Nullstellen(ByVal WaagenNr As Integer)
+        ' Without the interface (its start failed) there is nothing to zero.
+        If m_scaleocx Is Nothing Then Exit Sub
         ' Pause polling so no RM read runs on the interface during the zero command.
         Stoptimer()
         m_scaleocx.select(WaagenNr)
@@ -109,7 +111,7 @@ Public Class Waagenkopplung
             System.Windows.Forms.Application.DoEvents()
             System.Threading.Thread.Sleep(50)
         Next
-        m_scaleocx.Disconnect()
+        If m_scaleocx IsNot Nothing Then m_scaleocx.Disconnect()
     End Sub
 
     Public Function Registierung(ByVal WaagenNr As Integer, ByRef alibidatum As String, ByRef alibinr As String) As Double

@@ -10,12 +10,12 @@ Partial Public Class OPC_connect
         Try
             ' Single quotes in the name are doubled so they stay inside the SQL string literal.
             Ds = m_Project.Database.getdata("Tanklager", "TankNr='" & Replace(TankNr, "'", "''") & "'")
-            ' If no row matches, G_Ziel_PTRB keeps the value from the last successful lookup.
+            ' If no row matches, G_Ziel_PTRB is reset to 0, so no earlier target stays in place.
             If Ds.Tables(0).Rows.Count > 0 Then
 
                 ' Each tank name maps to a code of AnlageInt * 10000 plus an offset from 1001. For
                 ' example, AnlageInt 3 and tank P2 give 30000 + 1002 = 31002. A tank that is in
-                ' the table but not listed here leaves both Ziel_Wert and G_Ziel_PTRB unchanged.
+                ' the table but not listed here gives Ziel_Wert 0 and resets G_Ziel_PTRB to 0.
                 Select Case TankNr
                     Case "P1"
                         Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1001
@@ -96,10 +96,11 @@ Partial Public Class OPC_connect
                     Case "T39"
                         Ziel_Wert = m_Project.KonfigurationsDaten.AnlageInt * 10000 + 1026
                         G_Ziel_PTRB = 26
-
+                    Case Else
+                        G_Ziel_PTRB = 0
                 End Select
             Else
-                ' Only this message is shown. G_Ziel_PTRB is not reset for an unknown tank.
+                G_Ziel_PTRB = 0
                 MsgBox("Der Tank " & TankNr & " konnte nicht gefunden werden.", MsgBoxStyle.Exclamation, "Hinweis")
             End If
 

@@ -72,9 +72,11 @@ Public Class PlantLinkTests
         Assert.Equal({12L, 7L, 9L, 6L}, {Opc.G_Ziel_Tank1, Opc.G_Ziel_Tank2, Opc.G_Ziel_PTRA, Opc.G_Ziel_PTRB})
         Assert.Empty(Quittiert(Sub() Opc.ZielTank_PTRA_An_SPS("P7")))
         Assert.Equal(6L, Opc.G_Ziel_PTRA)
-        ' A tank that is not in Tanklager is answered and resets target 1.
-        Assert.Equal({"Hinweis"}, Quittiert(Sub() Opc.ZielTank1_An_SPS("T99")))
-        Assert.Equal(0L, Opc.G_Ziel_Tank1)
+        ' A tank that is not in Tanklager is answered and resets target 1 and route B.
+        Assert.Equal({"Hinweis", "Hinweis"}, Quittiert(Sub()
+                                                           Opc.ZielTank1_An_SPS("T99") : Opc.ZielTank_PTRB_An_SPS("T99")
+                                                       End Sub))
+        Assert.Equal({0L, 0L}, {Opc.G_Ziel_Tank1, Opc.G_Ziel_PTRB})
     End Sub
 
     <Fact>

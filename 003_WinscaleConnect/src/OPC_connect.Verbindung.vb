@@ -234,7 +234,7 @@ Partial Public Class OPC_connect
 
 
         ' Sende Status an Step 7
-        On Error Resume Next
+        Try
 
         ' ----------- Bef_Behaelter_1 ----------------------------------
 
@@ -244,8 +244,7 @@ Partial Public Class OPC_connect
             ' number the controller uses. P1 to P4 go to containers 1 to 4, S1 to 5 and P7 to 6.
             ' T10 to T19 go to 7 to 16, and T30 to T39 go to 17 to 26. For example "T12" writes
             ' Bef_Behaelter_9 to item TankBef_9. Containers 27 to 30 are never written here, and
-            ' any other name writes nothing. Because of On Error Resume Next, a failed Write is
-            ' skipped without notice and the sub returns normally.
+            ' any other name writes nothing. A failed Write is shown in a message box.
             Select Case G_OPC_TankNr
 
                 Case Is = "P1"
@@ -329,6 +328,9 @@ Partial Public Class OPC_connect
             End Select
 
         End If
+        Catch
+            MsgBox(Err.Description)
+        End Try
 
     End Sub
 

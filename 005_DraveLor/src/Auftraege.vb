@@ -139,6 +139,7 @@ Public Class Auftraege
     End Sub
 
     Private Sub m_VertragsNr_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles m_VertragsNr.TextChanged
+        If m_DataGrid.SelectedRows.Count = 0 Then Exit Sub
         m_DataGrid_CellEndEdit(Me, New DataGridViewCellEventArgs(GetColumnIndex(Mid(sender.Name, 3)), m_DataGrid.SelectedRows(0).Index), Nothing)
     End Sub
 

@@ -161,6 +161,11 @@ Public Class MasterDataTests
                                                   End Sub))
         GetType(Control).GetMethod("OnValidated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(Alle(s).First(Function(k) k.Name = "mf_Nummer"), {EventArgs.Empty})
         Schliesse(s)
+        ' So does typing in the contract number of Auftraege.
+        Dim o = Zeige(New Auftraege(P), "T_Aufträge")
+        o.m_DataGrid.ClearSelection()
+        Alle(o).First(Function(k) k.Name = "m_VertragsNr").Text = "V-1"
+        Schliesse(o)
         ' Without ac_modifyrows the input fields of Abladestelle stay disabled.
         Dim a = Zeige(New Abladestelle(P), "Baustellen")
         Assert.False(Alle(a).First(Function(k) k.Name = "m_InputField").Enabled)

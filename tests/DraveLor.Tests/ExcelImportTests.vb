@@ -23,12 +23,17 @@ Public Class ExcelImportTests
         Ctl(Of Button)("AssignButton").PerformClick()
     End Sub
 
-    ''' <summary>Opens the form on the table and reads the workbook's first sheet with one header row.</summary>
-    Private Sub Oeffne(table As String, file As String)
+    ''' <summary>Opens the form on the table and reads the workbook, with no sheet chosen yet.</summary>
+    Private Sub Lade(table As String, file As String)
         m_form = New ImportBaseFormExcel(m_project)
         m_form.Show()
         Ctl(Of ComboBox)("m_cbTables").SelectedItem = table
         GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+    End Sub
+
+    ''' <summary>Opens the form on the table and reads the workbook's first sheet with one header row.</summary>
+    Private Sub Oeffne(table As String, file As String)
+        Lade(table, file)
         Ctl(Of CheckBox)("HeaderCheckbox").Checked = True
         Ctl(Of TextBox)("HeaderRowText").Text = "1"
         Ctl(Of ListBox)("SheetsListbox").SelectedIndex = 0
@@ -123,10 +128,7 @@ Public Class ExcelImportTests
     Public Sub ManualRowCountEndingInsideTheAutofilter()
         Dim file = Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N") & ".xlsx")
         WriteWorkbook(file, "A2:B5", {"Liste"}, {"Nummer", "Bezeichnung"}, {"170101", "a"}, {"170102", "b"}, {"170103", "c"})
-        m_form = New ImportBaseFormExcel(m_project)
-        m_form.Show()
-        Ctl(Of ComboBox)("m_cbTables").SelectedItem = "T_EAK_Nummer"
-        GetType(ImportBaseFormExcel).GetMethod("ReadWorkBook", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(m_form, {file})
+        Lade("T_EAK_Nummer", file)
         Ctl(Of CheckBox)("ManualCheckbox").Checked = True
         Ctl(Of TextBox)("RowCountText").Text = "4"
         Ctl(Of TextBox)("ColumnCountText").Text = "2"

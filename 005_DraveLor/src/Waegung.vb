@@ -400,6 +400,7 @@ Public Class Waegung
         WaegungWaageControl = Nothing
         ControlDocking()
         Btn_Erstwiegung.Visible = True
+        Btn_Zweitwiegung.Visible = False
         BtnHofliste.Visible = True
         Btn_Uebernehmen.Visible = True
         btn_storno.Visible = False
@@ -444,8 +445,8 @@ Public Class Waegung
         ' The price must be calculated before the cash log reads the final price and before the
         ' record is saved.
         WaegungStandartControl.SetPrice()
-        ' This runs for every second weighing, before the record is saved.
-        SaveKassenProtokoll()
+        ' Only a cash sale goes into the cash balance and its log, before the record is saved.
+        If WaegungStandartControl.m_Lieferrechnung.Text = "Barverkauf" Then SaveKassenProtokoll()
 
         ' Saving with a new number must come before printing, because drucken looks the record up
         ' by that number and refuses 0.

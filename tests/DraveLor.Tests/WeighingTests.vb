@@ -132,8 +132,9 @@ Public Class WeighingTests
     End Function
 
     <Fact>
-    Public Sub FirstAndSecondWeighingStoreOneRecordWithPriceNoteAndCashLog()
+    Public Sub FirstAndSecondWeighingStoreOneRecordWithPriceAndNote()
         Dim kasse = CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
+        Dim lognummer = P.Database.GetHighestID("T_Kassenprotokoll", "Nummer")
         Dim nummer = P.KonfigurationsDaten.WiegescheinNr
         ErstePicks()
         Wiegen(12400, "Btn_Erstwiegung_Click")
@@ -148,6 +149,17 @@ Public Class WeighingTests
         Assert.Equal({CObj(Nr.ToString()), "Huber", "Hausen", "Ring 2", "Halde", "Fix", 2}, {r("Kunde"), r("kunNachname"), r("kunStadt"), r("bauStraße"), r("bauName"), r("spNachname"), r("EinAusgang")})
         Assert.Equal(nummer + 1, CLng(r("Lieferscheinnummer")))
         Assert.Contains((nummer + 1).ToString(), File.ReadAllText(Directory.GetFiles(Spool).Single()))
+        ' A Wiegeschein is no cash sale: the cash balance and its log stay as they were.
+        Assert.Equal(kasse, CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
+        Assert.Equal(lognummer, P.Database.GetHighestID("T_Kassenprotokoll", "Nummer"))
+    End Sub
+
+    <Fact>
+    Public Sub CashSaleWeighsAtPG0AndRaisesTheCashBalanceWithALogEntry()
+        Dim kasse = CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
+        W.WaegungStandartControl.m_Lieferrechnung.Text = "Barverkauf"
+        Dim r = Gewogen(9000, 4000)
+        Assert.Equal({20.0, 100000.0, 2}, {r("Preis"), r("Gewichtspreis"), r("LieferRechnung")})
         Assert.Equal(kasse + CDbl(r("Endpreis")), CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
         Dim log = P.Database.getdata("T_Kassenprotokoll", "where Nummer = " & P.Database.GetHighestID("T_Kassenprotokoll", "Nummer")).Tables(0).Rows(0)
         Assert.Equal({kasse, kasse + CDbl(r("Endpreis")), r("Endpreis")}, {log("KassenstandVorher"), log("KassenstandNachher"), log("Betrag")})
@@ -183,6 +195,7 @@ Public Class WeighingTests
         Wiegen(15000, "Btn_Erstwiegung_Click")
         Dim guid = Feld(Of String)(W, "m_guid")
         Klick(W, "m_neueWaegung_Click")
+        Assert.False(Feld(Of Button)(W, "Btn_Zweitwiegung").Visible)
         Wahl = guid
         Bedienen(W, "BtnHofliste_Click")
         Assert.Equal(guid, Feld(Of String)(W, "m_guid"))

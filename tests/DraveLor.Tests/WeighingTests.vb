@@ -117,6 +117,10 @@ Public Class WeighingTests
         Return P.Database.getdata("Wägungen", "where ID_GUID = '" & guid & "'").Tables(0).Rows(0)
     End Function
 
+    Private Function Kassenstand() As Double
+        Return CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
+    End Function
+
     Private Sub ErstePicks()
         Picken("KA-" & Nr, "m_FahrzeugDetail_Click")
         Picken(Nr.ToString(), "m_detailAuftrag_Click")
@@ -133,7 +137,7 @@ Public Class WeighingTests
 
     <Fact>
     Public Sub FirstAndSecondWeighingStoreOneRecordWithPriceAndNote()
-        Dim kasse = CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
+        Dim kasse = Kassenstand()
         Dim lognummer = P.Database.GetHighestID("T_Kassenprotokoll", "Nummer")
         Dim nummer = P.KonfigurationsDaten.WiegescheinNr
         ErstePicks()
@@ -150,17 +154,17 @@ Public Class WeighingTests
         Assert.Equal(nummer + 1, CLng(r("Lieferscheinnummer")))
         Assert.Contains((nummer + 1).ToString(), File.ReadAllText(Directory.GetFiles(Spool).Single()))
         ' A Wiegeschein is no cash sale: the cash balance and its log stay as they were.
-        Assert.Equal(kasse, CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
+        Assert.Equal(kasse, Kassenstand(), 2)
         Assert.Equal(lognummer, P.Database.GetHighestID("T_Kassenprotokoll", "Nummer"))
     End Sub
 
     <Fact>
     Public Sub CashSaleWeighsAtPG0AndRaisesTheCashBalanceWithALogEntry()
-        Dim kasse = CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand"))
+        Dim kasse = Kassenstand()
         W.WaegungStandartControl.m_Lieferrechnung.Text = "Barverkauf"
         Dim r = Gewogen(9000, 4000)
         Assert.Equal({20.0, 100000.0, 2}, {r("Preis"), r("Gewichtspreis"), r("LieferRechnung")})
-        Assert.Equal(kasse + CDbl(r("Endpreis")), CDbl(P.Database.getdata("T_Kassenstand", "").Tables(0).Rows(0)("Kassenstand")), 2)
+        Assert.Equal(kasse + CDbl(r("Endpreis")), Kassenstand(), 2)
         Dim log = P.Database.getdata("T_Kassenprotokoll", "where Nummer = " & P.Database.GetHighestID("T_Kassenprotokoll", "Nummer")).Tables(0).Rows(0)
         Assert.Equal({kasse, kasse + CDbl(r("Endpreis")), r("Endpreis")}, {log("KassenstandVorher"), log("KassenstandNachher"), log("Betrag")})
     End Sub
